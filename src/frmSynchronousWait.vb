@@ -1,0 +1,59 @@
+''' <summary>
+''' Wait notice whose bounds persist per user, keyed by the form's Name.
+''' </summary>
+Public Class frmSynchronousWait
+    Private m_TimeoutLength As Integer
+
+    Public Sub New(ByVal TimeoutLength As Integer)
+        InitializeComponent()
+
+        ' Milliseconds to whole seconds; the Double quotient is rounded to even on assignment,
+        ' so 30000 gives 30 and 2500 gives 2.
+        m_TimeoutLength = TimeoutLength / 1000
+    End Sub
+
+    Private Sub frmSynchronousWait_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim regMapWin As Microsoft.Win32.RegistryKey
+        ' Completes the designer sentence that ends in "complete in ".
+        Me.lblSubMessage.Text += m_TimeoutLength.ToString & " seconds."
+        Try
+            ' A missing key or value throws inside the Try, leaving the designer size and
+            ' centred position.
+            regMapWin = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\\AlteDorODP", False)
+            If regMapWin.GetValue(Me.Name & "_x").ToString <> "" _
+                And regMapWin.GetValue(Me.Name & "_y").ToString <> "" _
+                And regMapWin.GetValue(Me.Name & "_w").ToString <> "" _
+                And regMapWin.GetValue(Me.Name & "_h").ToString <> "" Then
+                ' Values are written as integers and parsed invariantly, so saved bounds read
+                ' back unchanged.
+                Me.Location = New System.Drawing.Point(Double.Parse(regMapWin.GetValue(Me.Name & "_x").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_y").ToString, System.Globalization.CultureInfo.InvariantCulture()))
+                Me.Size = New System.Drawing.Size(Double.Parse(regMapWin.GetValue(Me.Name & "_w").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_h").ToString, System.Globalization.CultureInfo.InvariantCulture()))
+            End If
+        Catch
+        End Try
+    End Sub
+
+    Private Sub form_Move(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Move
+        Dim regMapWin As Microsoft.Win32.RegistryKey
+        regMapWin = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
+        ' Nothing is stored while hidden, as during designer setup, or while minimized, so
+        ' only on-screen bounds persist.
+        If Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
+            regMapWin.SetValue(Me.Name & "_x", Me.Location.X)
+            regMapWin.SetValue(Me.Name & "_y", Me.Location.Y)
+            regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)
+            regMapWin.SetValue(Me.Name & "_h", Me.Size.Height)
+        End If
+    End Sub
+
+    Private Sub form_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+        Dim regMapWin As Microsoft.Win32.RegistryKey
+        regMapWin = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
+        If Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
+            regMapWin.SetValue(Me.Name & "_x", Me.Location.X)
+            regMapWin.SetValue(Me.Name & "_y", Me.Location.Y)
+            regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)
+            regMapWin.SetValue(Me.Name & "_h", Me.Size.Height)
+        End If
+    End Sub
+End Class
