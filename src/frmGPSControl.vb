@@ -303,7 +303,7 @@ Partial Public Class frmGPSControl
         g_GPS.StartReceiving()
     End Sub
 
-    Private Sub btnAddGps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddGps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddGps.Click
         Dim result As DialogResult
 
         Dim gps As New clsGPSController
@@ -396,7 +396,7 @@ Partial Public Class frmGPSControl
         frmSettings = New frmGpsMic 'clear the object instance so they get new id's
     End Sub
 
-    Private Sub GpsGrid_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GpsGrid_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GpsGrid.MouseDown
         If (e.Button = MouseButtons.Right) Then
             Dim ht As DataGridView.HitTestInfo
             'The MouseDowd event occured. Figure out which row was clicked:
@@ -416,7 +416,7 @@ Partial Public Class frmGPSControl
             End If
         End If
     End Sub
-    Private Sub mnuRemoveBeacon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRemoveBeacon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRemoveBeacon.Click
         Dim rw As Integer
         rw = GpsGrid.SelectedRows().Item(0).Index '0 is the first selected row
 
@@ -429,7 +429,7 @@ Partial Public Class frmGPSControl
 
         End Try
     End Sub
-    Private Sub mnuEditBeacon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditBeacon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditBeacon.Click
         Dim gpsMic As clsGpsMic
         Dim rw As Integer
 
@@ -501,7 +501,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub txtTrackSensitivity_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtTrackSensitivity_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTrackSensitivity.TextChanged
         If IsNumeric(txtTrackSensitivity.Text) = False Then
             MsgBox("All values in this field must be numeric.  Please enter a numeric value.", , "Numeric Value?")
             txtTrackSensitivity.Text = ""
@@ -518,7 +518,7 @@ Partial Public Class frmGPSControl
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLicense.Click
         Dim frm As New frmLicense
         frm.ShowDialog()
         frm.Close()
@@ -556,7 +556,7 @@ Partial Public Class frmGPSControl
 
     End Sub
 
-    Private Sub chkbxLogDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogDate.CheckedChanged
         ' "Select None" is offered only when all eight log boxes are checked; any unchecked box
         ' makes the button offer "Select All".
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
@@ -566,7 +566,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub chkbxLogElev_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogElev_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogElev.CheckedChanged
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
             btnNMEALog.Text = "Select None"
         Else
@@ -574,7 +574,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub chkbxLogHDOP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogHDOP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogHDOP.CheckedChanged
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
             btnNMEALog.Text = "Select None"
         Else
@@ -582,7 +582,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub chkbxLogPDOP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogPDOP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogPDOP.CheckedChanged
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
             btnNMEALog.Text = "Select None"
         Else
@@ -590,7 +590,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub chkbxLogTime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogTime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogTime.CheckedChanged
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
             btnNMEALog.Text = "Select None"
         Else
@@ -598,7 +598,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub chkbxLogVDOP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogVDOP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogVDOP.CheckedChanged
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
             btnNMEALog.Text = "Select None"
         Else
@@ -606,7 +606,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub chkbxLogX_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogX_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogX.CheckedChanged
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
             btnNMEALog.Text = "Select None"
         Else
@@ -614,7 +614,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub chkbxLogY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkbxLogY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxLogY.CheckedChanged
         If (chkbxLogDate.Checked = True And chkbxLogElev.Checked = True And chkbxLogHDOP.Checked = True And chkbxLogPDOP.Checked = True And chkbxLogTime.Checked = True And chkbxLogVDOP.Checked = True And chkbxLogX.Checked = True And chkbxLogY.Checked = True) Then
             btnNMEALog.Text = "Select None"
         Else
@@ -622,7 +622,7 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub btnNMEALog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNMEALog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNMEALog.Click
         ' The branch is chosen by the button caption, so these strings must match the ones the
         ' CheckedChanged handlers write. Each Checked change below runs those handlers and
         ' rewrites the caption; the last line of each branch sets it once more.
@@ -653,7 +653,7 @@ Partial Public Class frmGPSControl
 
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
         Dim box As New AboutBox1
         box.ShowDialog()
     End Sub

@@ -1,0 +1,287 @@
+Imports MapWinGIS
+
+''' <summary>
+''' The main window: the map and its legend, the menu that opens each screen, the toolbar's
+''' beacon and forwarding switches, and the auto-save and auto-backup timers.
+''' </summary>
+Public Class frmGISMain
+
+    Public Project As New MapProject
+    Public RoutesSF As MapWinGIS.Shapefile
+    Public AreasSF As MapWinGIS.Shapefile
+    ''' <summary>The drawing layer the screens write polygons into by column index.</summary>
+    Public DrawingSF As MapWinGIS.Shapefile
+    Public RoutesLayer As Integer = -1
+    Public AreasLayer As Integer = -1
+    Public DrawingLayer As Integer = -1
+
+    Public Sub New()
+        InitializeComponent()
+        tmrAutoSave.Interval = Math.Max(1, CInt(AppOptions.pAutoSaveFreq))
+        tmrAutoSave.Enabled = AppOptions.pAutoSave
+        tmrAutoBackup.Interval = Math.Max(1, CInt(AppOptions.pAutoBackupFreq))
+        tmrAutoBackup.Enabled = AppOptions.pAutoBackup
+        OpenDefaultMap()
+    End Sub
+
+    ''' <summary>
+    ''' Opens (or creates) the default map's routes, areas and drawing layers in DefaultMapPath and
+    ''' fills the default route and area collections from their records.
+    ''' </summary>
+    Public Sub OpenDefaultMap()
+        If Dir(DefaultMapPath, FileAttribute.Directory) = "" Then MkDir(DefaultMapPath)
+        RoutesSF = OpenShapefile(DefaultMapPath, "Routes_LN")
+        RoutesSF.StopEditingShapes()
+        AreasSF = OpenShapefile(DefaultMapPath, "Areas_PLY")
+        AreasSF.StopEditingShapes()
+        DrawingSF = New MapWinGIS.Shapefile
+        If Not DrawingSF.Open(DefaultMapPath & "\Drawing.shp") Then
+            DrawingSF.CreateNew(DefaultMapPath & "\Drawing.shp", ShpfileType.SHP_POLYGON)
+            For i As Integer = 0 To 27
+                Dim fld As New MapWinGIS.Field
+                fld.Name = Choose(Array.IndexOf(New Integer() {0, 1, 2, 17, 27}, i) + 2, "Field" & i, "ID", "ObjectType", "ObjectID", "Color", "Width")
+                fld.Type = If(i = 0 Or i = 2, FieldType.INTEGER_FIELD, FieldType.STRING_FIELD)
+                fld.Width = 20
+                DrawingSF.EditInsertField(fld, i)
+            Next
+            DrawingSF.StopEditingShapes()
+        End If
+
+        For i As Integer = 0 To RoutesSF.NumShapes - 1
+            Dim pTrail As New clsTrail
+            pTrail.TrailLine = RoutesSF.Shape(i)
+            pTrail.IdRec = i
+            pTrail.TrailName = CStr(Cell(RoutesSF, "Name", i))
+            pTrail.TrailId = ToInteger(Cell(RoutesSF, "ID", i))
+            pTrail.Desc = CStr(Cell(RoutesSF, "Desc", i))
+            pTrail.Overlay = CStr(Cell(RoutesSF, "Overlay", i))
+            pTrail.TrailColor = ToInteger(Cell(RoutesSF, "Color", i))
+            pTrail.LineWidth = ToInteger(Cell(RoutesSF, "LineWidth", i))
+            pTrail.StartElevation = ToDouble(Cell(RoutesSF, "StartElev", i), 0)
+            pTrail.EndElevation = ToDouble(Cell(RoutesSF, "EndElev", i), 0)
+            pTrail.DescElevation = ToDouble(Cell(RoutesSF, "DescElev", i), 0)
+            pTrail.AscElevation = ToDouble(Cell(RoutesSF, "AscElev", i), 0)
+            pDefaultTrailsCol.Add(pTrail)
+        Next
+        For i As Integer = 0 To AreasSF.NumShapes - 1
+            Dim pArea As New clsArea
+            pArea.AreaPolygon = AreasSF.Shape(i)
+            pArea.IdRec = i
+            pArea.Areaname = CStr(Cell(AreasSF, "Name", i))
+            pArea.AreaID = ToInteger(Cell(AreasSF, "ID", i))
+            pArea.Desc = CStr(Cell(AreasSF, "Desc", i))
+            pArea.Overlay = CStr(Cell(AreasSF, "Overlay", i))
+            pArea.AreaColor = ToInteger(Cell(AreasSF, "Color", i))
+            pArea.POD = ToDouble(Cell(AreasSF, "POD", i), 0)
+            pArea.PDEN = ToDouble(Cell(AreasSF, "PDEN", i), 0)
+            pArea.POS = ToDouble(Cell(AreasSF, "POS", i), 0)
+            pDefaultAreasCol.Add(pArea)
+        Next
+
+        AreasLayer = AddMapLayer(AreasSF)
+        RoutesLayer = AddMapLayer(RoutesSF)
+        DrawingLayer = AddMapLayer(DrawingSF)
+    End Sub
+
+    ''' <summary>The value of the named column of a record as text; empty when the column is missing.</summary>
+    Private Shared Function Cell(ByVal sf As MapWinGIS.Shapefile, ByVal FieldName As String, ByVal ShapeIndex As Integer) As String
+        Dim idx As Integer = Globals.getShapefileFieldByName(sf, FieldName)
+        If idx = -1 Then Return ""
+        Return CStr(If(sf.CellValue(idx, ShapeIndex), ""))
+    End Function
+
+    Public Function AddMapLayer(ByVal sf As MapWinGIS.Shapefile) As Integer
+        Dim handle As Integer = MapMain.AddLayer(sf, True)
+        Legend.AddLayer(handle, MapMain.LayerName(handle))
+        Return handle
+    End Function
+
+    ''' <summary>
+    ''' Redraws the map from the program's state: route and area visibility, and the labels of the
+    ''' layers in pLayerLabelCol.
+    ''' </summary>
+    Public Sub UpdateMapStyle()
+        For Each pTrail As clsTrail In GetAllTrails()
+            MapMain.ShapeVisible(RoutesLayer, pTrail.IdRec) = pTrail.Visible
+        Next
+        For Each pArea As clsArea In GetAllAreas()
+            MapMain.ShapeVisible(AreasLayer, pArea.IdRec) = pArea.Visible
+        Next
+
+        For Each entry As MapLegend.LegendEntry In Legend.Items
+            MapMain.ClearLabels(entry.Handle)
+            For Each pLabel As clsLayerLabel In pLayerLabelCol
+                If pLabel.Name <> MapMain.LayerName(entry.Handle) OrElse pLabel.State <> "Show" Then Continue For
+                Dim sf As MapWinGIS.Shapefile = MapMain.GetObject(entry.Handle)
+                MapMain.LayerFont(entry.Handle, pLabel.FontFamily, pLabel.Size)
+                Dim just As AxMapWinGIS.tkHJustification = AxMapWinGIS.tkHJustification.hjLeft
+                If pLabel.Justification = "Right" Then just = AxMapWinGIS.tkHJustification.hjRight
+                If pLabel.Justification = "Center" Then just = AxMapWinGIS.tkHJustification.hjCenter
+                For i As Integer = 0 To sf.NumShapes - 1
+                    Dim ext As MapWinGIS.Extents = sf.Shape(i).Extents
+                    ' Position names are row (u, c, l) then column (l, m, r) of the shape's extents.
+                    Dim x As Double = Choose(InStr("lmr", Mid(pLabel.Position, 2, 1)), ext.xMin, (ext.xMin + ext.xMax) / 2, ext.xMax)
+                    Dim y As Double = Choose(InStr("ucl", Mid(pLabel.Position, 1, 1)), ext.yMax, (ext.yMin + ext.yMax) / 2, ext.yMin)
+                    MapMain.AddLabel(entry.Handle, CStr(If(sf.CellValue(pLabel.LabelField, i), "")), CUInt(pLabel.Color And &HFFFFFF), x, y, just)
+                Next
+            Next
+        Next
+        MapMain.Refresh()
+    End Sub
+
+    ''' <summary>Writes the map's layers (and the configuration) to disk.</summary>
+    Public Sub SaveMap()
+        SaveRunning = True
+        Try
+            For Each entry As MapLegend.LegendEntry In Legend.Items
+                Dim sf As MapWinGIS.Shapefile = MapMain.GetObject(entry.Handle)
+                sf.StartEditingShapes(True)
+                sf.StopEditingShapes(True, True)
+            Next
+        Finally
+            SaveRunning = False
+        End Try
+    End Sub
+
+    ''' <summary>Copies the default map's folder to a backup folder beside it.</summary>
+    Public Sub BackupMap()
+        BackupRunning = True
+        Try
+            My.Computer.FileSystem.CopyDirectory(DefaultMapPath, DefaultMapPath & "_Backup", True)
+        Finally
+            BackupRunning = False
+        End Try
+    End Sub
+
+    Private Sub tmrAutoSave_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoSave.Tick
+        SaveMap()
+    End Sub
+
+    Private Sub tmrAutoBackup_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoBackup.Tick
+        BackupMap()
+    End Sub
+
+    Private Sub mnuAddLayer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuAddLayer.Click
+        Using dlg As New OpenFileDialog
+            dlg.Filter = "Shapefiles (*.shp)|*.shp"
+            If AppOptions.AddLayerPath <> "" Then dlg.InitialDirectory = AppOptions.AddLayerPath
+            If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+            Dim sf As New MapWinGIS.Shapefile
+            If Not sf.Open(dlg.FileName) Then
+                MsgBox("Could not open " & dlg.FileName & ": " & sf.ErrorMsg(sf.LastErrorCode), MsgBoxStyle.OkOnly, "GIS Module")
+                Exit Sub
+            End If
+            AddMapLayer(sf)
+            AppOptions.AddLayerPath = IO.Path.GetDirectoryName(dlg.FileName)
+        End Using
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
+        Close()
+    End Sub
+
+    Private Sub mnuOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuOptions.Click
+        Dim dlg As New frmOptions
+        dlg.ShowDialog()
+        If dlg.OkPressed Then UpdateMapStyle()
+    End Sub
+
+    Private Sub mnuDataDisplay_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDataDisplay.Click
+        If DataDisplayDlg Is Nothing Then DataDisplayDlg = New frmDataCon
+        DataDisplayDlg.MainMap = MapMain
+        DataDisplayDlg.CallCol = pCallAssCol
+        DataDisplayDlg.Trails = GetAllTrails()
+        DataDisplayDlg.Areas = GetAllAreas()
+        DataDisplayDlg.Setup()
+        DataDisplayDlg.ShowDialog()
+        UpdateMapStyle()
+    End Sub
+
+    Private Sub mnuBufferRoute_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBufferRoute.Click
+        Dim dlg As New frmBufferTrails
+        dlg.sf = DrawingSF
+        dlg.SetMap(MapMain)
+        dlg.UpdateValues()
+        dlg.ShowDialog()
+        If dlg.okclicked Then MapMain.Refresh()
+    End Sub
+
+    Private Sub mnuLabelLayer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuLabelLayer.Click
+        Dim dlg As New frmLabelEdit
+        dlg.ShowDialog()
+    End Sub
+
+    Private Sub mnuBeaconSetup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBeaconSetup.Click
+        Dim dlg As New frmSpotSetup
+        dlg.ShowDialog()
+    End Sub
+
+    Private Sub mnuGpsUnits_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuGpsUnits.Click
+        Dim dlg As New frmGPSControl
+        dlg.ShowDialog()
+    End Sub
+
+    Private Sub mnuUnitHealth_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUnitHealth.Click
+        Dim dlg As New frmUnitHealth
+        dlg.ShowDialog()
+    End Sub
+
+    Private Sub mnuEnterText_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEnterText.Click
+        Dim dlg As New frmTrailName
+        dlg.ShowDialog()
+        If dlg.OkClicked Then lblStatus.Text = "Text: " & dlg.Text1.Text & " (" & dlg.cboFontList.Text & ", " & dlg.cboFontSizes.Text & ")"
+    End Sub
+
+    Private Sub mnuKmlAction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuKmlAction.Click
+        Dim dlg As New frmKmlAction
+        dlg.ShowDialog()
+        lblStatus.Text = "KML: " & If(dlg.GeClicked, "Google Earth", If(dlg.EmailClicked, "e-mail", If(dlg.FolderClicked, "folder", "cancelled")))
+    End Sub
+
+    Private Sub mnuWait_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuWait.Click
+        Dim dlg As New frmSynchronousWait(30000)
+        dlg.ShowDialog()
+    End Sub
+
+    Private Sub mnuWmsUrl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuWmsUrl.Click
+        Dim dlg As New frmTrapWMSURL
+        dlg.ShowDialog()
+        lblStatus.Text = "WMS URL: " & dlg.TextBox1.Text
+    End Sub
+
+    Private Sub mnuImage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuImage.Click
+        Dim dlg As New frmImageTest
+        dlg.ShowDialog()
+    End Sub
+End Class
+
+''' <summary>The map's project settings: its units and its projection (proj4).</summary>
+Public Class MapProject
+    Public MapUnits As String = "Meters"
+    Public ProjectProjection As String = "+proj=utm +zone=10 +ellps=GRS80 +datum=NAD83 +units=m +no_defs "
+End Class
+
+''' <summary>The map's legend: a list of its layers; SelectedLayer is the handle of the chosen one.</summary>
+Public Class MapLegend
+    Inherits ListBox
+
+    Public Class LegendEntry
+        Public Handle As Integer
+        Public Name As String
+        Public Overrides Function ToString() As String
+            Return Name
+        End Function
+    End Class
+
+    Public Sub AddLayer(ByVal Handle As Integer, ByVal Name As String)
+        Items.Add(New LegendEntry With {.Handle = Handle, .Name = Name})
+    End Sub
+
+    ''' <summary>The handle of the selected layer, or -1 when none is selected.</summary>
+    Public ReadOnly Property SelectedLayer As Integer
+        Get
+            Dim entry = TryCast(SelectedItem, LegendEntry)
+            Return If(entry Is Nothing, -1, entry.Handle)
+        End Get
+    End Property
+End Class

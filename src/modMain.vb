@@ -1,0 +1,66 @@
+''' <summary>
+''' The program's start: sets up the state the other files read, then shows the main window.
+''' </summary>
+Module modMain
+    ''' <summary>
+    ''' The main window. Its class has another name, so that the files' bare frmMain reaches this
+    ''' instance rather than a default instance of a form class.
+    ''' </summary>
+    Public frmMain As frmGISMain
+
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        Setup()
+        Application.Run(frmMain)
+    End Sub
+
+    ''' <summary>
+    ''' Creates the Module1 collections that are declared without New, loads the options from the
+    ''' INI file beside the program and creates the main window.
+    ''' </summary>
+    Public Sub Setup()
+        pAreasCol = New Collection
+        pTrailsCol = New Collection
+        pConRingCol = New Collection
+        pConRingBehavCol = New Collection
+        pCapturedSpotCol = New Collection
+        pBearingCol = New Collection
+        pPntIntCol = New Collection
+        pTextCol = New Collection
+        pArcCol = New Collection
+        pPolyCol = New Collection
+        pSectorAngleCol = New Collection
+        pCallAssCol = New Collection
+        pDefaultAreasCol = New Collection
+        pDefaultAreas_Deleted = New Collection
+        pMissionAreas_Deleted = New Collection
+        pDefaultRoutes_Deleted = New Collection
+        pMissionRoutes_Deleted = New Collection
+        pGpsPointsCol = New Collection
+        pTrackingUnitsCol = New Collection
+        pGridLinesX = New Collection
+        pGridLinesY = New Collection
+        pGridPointsX = New Collection
+        pGridPointsY = New Collection
+        pGridTextX = New Collection
+        pGridTextY = New Collection
+        pUTMLines = New Collection
+        pLatLonLines = New Collection
+        FontList = New Collection
+        pWMSLayers = New Collection
+        pReceivedMessages = New Collection
+        pDefaultReceivedMessages = New Collection
+        pMissionReceivedMessages = New Collection
+        pSpotReceivedMessages = New Collection
+        pGpsUnitsCol = New Collection
+
+        ProgramPath = My.Application.Info.DirectoryPath
+        DefaultMapPath = ProgramPath & "\DefaultMap"
+        MapType = "DEFAULT"
+        Options = New AppOptions
+        Options.IniName = ProgramPath & "\AlteDor.ini"
+        Options.Load()
+
+        frmMain = New frmGISMain
+    End Sub
+End Module
