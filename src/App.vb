@@ -5,9 +5,8 @@ Module App
     Friend ReadOnly Property Path() As String
         Get
             Dim MWFullName As String = Application.ExecutablePath
-            ' Keeps everything before the last backslash, with no trailing one. A path with no
-            ' backslash gives -1, and Left throws.
-            Path = Left(MWFullName, MWFullName.LastIndexOf("\"))
+            ' Keeps the folder, with no trailing separator.
+            Path = System.IO.Path.GetDirectoryName(MWFullName)
         End Get
     End Property
     Friend ReadOnly Property Major() As Integer

@@ -21,8 +21,6 @@ Module Module1
     Public cnn1 As ADODB.Connection
     Public SerialPortReceiving As Boolean = False
 
-    Private Declare Function GetProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As Object, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Private Declare Function WriteProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As Object, ByVal lpString As Object, ByVal lpFileName As String) As Integer
 
     ''' <summary>
     ''' Collections declared without New stay Nothing until assigned, so Count on them fails before
@@ -231,7 +229,7 @@ Module Module1
         Dim p2ProjList As New clsA2ProjectionList
         Dim optionsTmp As New AppOptions
 
-        If Options.CallSignProjection <> 0 Then
+        If Options.GPSProjection <> 0 Then
             GPSDisplay = p2ProjList.GetProjInfoFromEPSG(Options.GPSProjection)(5)
         Else
             GPSDisplay = "+proj=utm +zone=10 +ellps=GRS80 +datum=NAD83 +units=m +no_defs "
@@ -258,7 +256,7 @@ errHand:
 
         GetCoordSysType = p2ProjList.GetCRSType(Code)
 
-        MsgBox("Could not determine coordinate system type for: " & sCode, MsgBoxStyle.OkOnly, "GIS Module")
+        If GetCoordSysType = "" Then MsgBox("Could not determine coordinate system type for: " & sCode, MsgBoxStyle.OkOnly, "GIS Module")
         Exit Function
 
 errHand:
@@ -331,6 +329,7 @@ errHand:
 
         Try
             NewSection = Section
+            GetProfileString(NewSection, KeyName, "", GetValue, 255, IniPath)
         Catch ex As Exception
             MsgBox("Error in GetValue: " & vbCrLf & ex.Message & vbCrLf & ex.StackTrace)
         End Try
@@ -345,8 +344,7 @@ errHand:
 
         On Error GoTo errHand
         NewSection = Section
-        ' The ANSI API variant is used, so characters outside the system code page are not written
-        ' as given. IniPath must be set before this runs.
+        ' IniPath must be set before this runs.
         Temp = WriteProfileString(NewSection, KeyName, Value, IniPath)
         Exit Sub
 
@@ -768,8 +766,8 @@ errHand:
             X = Shape.Point(0).X
             y = Shape.Point(0).y
             MapWinGeoProc.SpatialReference.ProjectPoint(X, y, LatDisplay, WorldDisplay)
-            pShpNew.Point(0).X = X
-            pShpNew.Point(0).y = y
+            pShpNew.ShapeType = Shape.ShapeType
+            pShpNew.InsertPoint(New MapWinGIS.Point With {.X = X, .Y = y}, 0)
         Else
             pShpNew.ShapeType = Shape.ShapeType
             For i = 0 To Shape.numPoints - 1
@@ -809,8 +807,8 @@ errHand:
             X = Shape.Point(0).X
             y = Shape.Point(0).y
             MapWinGeoProc.SpatialReference.ProjectPoint(X, y, WorldDisplay, LatDisplay)
-            pShpNew.Point(0).X = X
-            pShpNew.Point(0).y = y
+            pShpNew.ShapeType = Shape.ShapeType
+            pShpNew.InsertPoint(New MapWinGIS.Point With {.X = X, .Y = y}, 0)
 
         Else
 

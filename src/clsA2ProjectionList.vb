@@ -1307,9 +1307,9 @@ Public Class clsA2ProjectionList
             connectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbPath
 
             If x >= 0 Then
-                zoneIdx = Math.Floor((180 - x) / 6)
+                zoneIdx = Math.Floor((180 + x) / 6) + 1
             Else
-                zoneIdx = Math.Floor(Math.Abs(-180 - x) / 6)
+                zoneIdx = Math.Floor(Math.Abs(-180 - x) / 6) + 1
             End If
 
             zoneIdxStr2 = ""

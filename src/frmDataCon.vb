@@ -190,8 +190,9 @@ ErrHandler:
 	End Sub
 	
 	Private Sub frmDataCon_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
+        ' Closing by the user only hides the shared dialog, so Module1.DataDisplayDlg stays usable.
+        Dim Cancel As Boolean = eventArgs.Cancel Or UnloadMode = System.Windows.Forms.CloseReason.UserClosing
         Me.Hide()
         eventArgs.Cancel = Cancel
     End Sub

@@ -42,7 +42,7 @@ Public Class frmLabelEdit
         ur.Checked = True
 
         'Add the fields to the field combobox
-        For sfile = 0 To sf.NumFields
+        For sfile = 0 To sf.NumFields - 1
             Try
                 cbxField.Items.Add(sf.Field(sfile).Name)
             Catch ex As Exception

@@ -9,9 +9,15 @@ Partial Friend Class frmOptions
 
 #Region "Windows Form Designer generated code "
     Public WithEvents btnSave As System.Windows.Forms.Button
+    Public WithEvents btnSelectForCallSigns As System.Windows.Forms.Button
+    Public WithEvents btnCallSignDefault As System.Windows.Forms.Button
+    Public WithEvents btnCallSignShowParams As System.Windows.Forms.Button
+    Public WithEvents btnSelectForGPS As System.Windows.Forms.Button
+    Public WithEvents btnGPSDefault As System.Windows.Forms.Button
+    Public WithEvents btnGPSShowParams As System.Windows.Forms.Button
 #End Region
 
-    Private Sub btnCallSignDefault_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnCallSignDefault_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCallSignDefault.Click
         On Error GoTo ErrHandler
 
         ' The option is set before SetCallSignCoordSys runs.
@@ -23,7 +29,7 @@ ErrHandler:
         MsgBox("Error in btnCallSignDefault_Click: " & Err.Description, MsgBoxStyle.OkOnly, "GIS Module")
     End Sub
 
-    Private Sub btnGPSDefault_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnGPSDefault_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnGPSDefault.Click
         On Error GoTo ErrHandler
 
         ' The option is set before SetGPSCoordSys runs.
@@ -35,7 +41,7 @@ ErrHandler:
         MsgBox("Error in btnGPSDefault_Click: " & Err.Description, MsgBoxStyle.OkOnly, "GIS Module")
     End Sub
 
-    Private Sub btnCallSignShowParams_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnCallSignShowParams_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnCallSignShowParams.Click
 
         DlgProjector = New frmProjector
         ' ShowParams True opens the projector read-only for the given CoordSys. False, as in the
@@ -48,7 +54,7 @@ ErrHandler:
 
     End Sub
 
-    Private Sub btnGPSShowParams_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnGPSShowParams_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnGPSShowParams.Click
         On Error GoTo ErrHandler
 
         DlgProjector = New frmProjector
@@ -63,7 +69,7 @@ ErrHandler:
 
     End Sub
 
-    Private Sub btnSelectForCallSigns_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnSelectForCallSigns_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnSelectForCallSigns.Click
 
         DlgProjector = New frmProjector
         DlgProjector.ShowParams = False
@@ -80,7 +86,7 @@ ErrHandler:
 
     End Sub
 
-    Private Sub btnSelectForGPS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnSelectForGPS_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnSelectForGPS.Click
         On Error GoTo ErrHandler
 
         DlgProjector = New frmProjector

@@ -41,7 +41,7 @@ Partial Friend Class frmOptions
             txtLatLonGridMinutes.Text = AppOptions.LatLonGridWidthMin
 
             chkShowLatLonGrid.Checked = AppOptions.ShowLatLonGrid
-            chkShowUTMGrid.Checked = AppOptions.ShowLatLonGrid
+            chkShowUTMGrid.Checked = AppOptions.ShowUTMGrid
 
             txtSelBuff.Text = AppOptions.pSelectionBuffer
 

@@ -70,6 +70,13 @@ Partial Class frmOptions
         Me._rbColorScheme_0 = New System.Windows.Forms.RadioButton
         Me._rbColorScheme_1 = New System.Windows.Forms.RadioButton
         Me._rbColorScheme_2 = New System.Windows.Forms.RadioButton
+        Me.rbDataDisplay = New Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray(Me.components)
+        Me.rbColorScheme = New Microsoft.VisualBasic.Compatibility.VB6.RadioButtonArray(Me.components)
+        Me.rbDataDisplay.SetIndex(Me._rbDataDisplay_0, CType(0, Short))
+        Me.rbDataDisplay.SetIndex(Me._rbDataDisplay_1, CType(1, Short))
+        Me.rbColorScheme.SetIndex(Me._rbColorScheme_0, CType(0, Short))
+        Me.rbColorScheme.SetIndex(Me._rbColorScheme_1, CType(1, Short))
+        Me.rbColorScheme.SetIndex(Me._rbColorScheme_2, CType(2, Short))
         Me._TabOptions_TabPage1 = New System.Windows.Forms.TabPage
         Me.Label23 = New System.Windows.Forms.Label
         Me.SymbolList = New System.Windows.Forms.PictureBox
@@ -1538,6 +1545,16 @@ Partial Class frmOptions
         Me.Frame6.TabIndex = 30
         Me.Frame6.TabStop = False
         Me.Frame6.Text = "Measurements"
+        '
+        'coordinate system buttons
+        '
+        Me.btnSelectForCallSigns = New System.Windows.Forms.Button With {.Text = "Call signs: select...", .Location = New System.Drawing.Point(300, 20), .Size = New System.Drawing.Size(125, 23)}
+        Me.btnCallSignDefault = New System.Windows.Forms.Button With {.Text = "Call signs: default", .Location = New System.Drawing.Point(300, 49), .Size = New System.Drawing.Size(125, 23)}
+        Me.btnCallSignShowParams = New System.Windows.Forms.Button With {.Text = "Call signs: parameters", .Location = New System.Drawing.Point(300, 78), .Size = New System.Drawing.Size(125, 23)}
+        Me.btnSelectForGPS = New System.Windows.Forms.Button With {.Text = "GPS: select...", .Location = New System.Drawing.Point(430, 20), .Size = New System.Drawing.Size(125, 23)}
+        Me.btnGPSDefault = New System.Windows.Forms.Button With {.Text = "GPS: default", .Location = New System.Drawing.Point(430, 49), .Size = New System.Drawing.Size(125, 23)}
+        Me.btnGPSShowParams = New System.Windows.Forms.Button With {.Text = "GPS: parameters", .Location = New System.Drawing.Point(430, 78), .Size = New System.Drawing.Size(125, 23)}
+        Me.Frame6.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSelectForCallSigns, Me.btnCallSignDefault, Me.btnCallSignShowParams, Me.btnSelectForGPS, Me.btnGPSDefault, Me.btnGPSShowParams})
         '
         'rbDegreesMinutesSeconds
         '

@@ -131,7 +131,6 @@ Friend Class frmProjector
 				CS = projection.GetProjInfoFromName(cboCoordinateSystem.Text)(1)
                 ' Int runs under ErrHandler, so a non-numeric CS shows the raw error text. In that
                 ' case CoordSysNum is left unchanged.
-                AppOptions.CallSignProjection = Int(CS)
 				' Conversion errors go to CS_ERROR, which zeroes CoordSysNum and keeps the dialog
 				' open. A value outside Short range, such as 40000, or a non-numeric one, lands
 				' there.

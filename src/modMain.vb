@@ -10,13 +10,15 @@ Module modMain
 
     Public Sub Main()
         Application.EnableVisualStyles()
+        AddHandler Application.ThreadException, AddressOf New clsUnhandledExceptionHandler().OnThreadException
         Setup()
         Application.Run(frmMain)
     End Sub
 
     ''' <summary>
-    ''' Creates the Module1 collections that are declared without New, loads the options from the
-    ''' INI file beside the program and creates the main window.
+    ''' Creates the Module1 collections that are declared without New, puts the four default point
+    ''' symbols first in FontSymbols (AppOptions saves the list from the fifth on), loads the options
+    ''' from the INI file beside the program and the configuration, and creates the main window.
     ''' </summary>
     Public Sub Setup()
         pAreasCol = New Collection
@@ -59,7 +61,12 @@ Module modMain
         MapType = "DEFAULT"
         Options = New AppOptions
         Options.IniName = ProgramPath & "\AlteDor.ini"
+        For Each ch As Short In New Short() {108, 110, 117, 115}
+            FontSymbols.Add(New clsFontSymbol With {.FontName = "Wingdings", .CharNumber = ch})
+        Next
         Options.Load()
+        Dim config As New XmlProjectFile
+        config.LoadConfig()
 
         frmMain = New frmGISMain
     End Sub

@@ -1,6 +1,8 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
-''' Starts the program's state once for the tests (modMain.Setup, as Sub Main does) and gives each
-''' test a fresh folder.
+''' Starts the program's state once for the tests (modMain.Setup, as Sub Main does), gives each
+''' test a fresh folder, and answers the modal message boxes a screen shows during a call.
 ''' </summary>
 Public Module TestSupport
     Private m_started As Boolean
@@ -15,5 +17,30 @@ Public Module TestSupport
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "altedor-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
         Return dir
+    End Function
+
+    ''' <summary>
+    ''' Runs Action while a timer closes each modal window that opens (message boxes and dialogs),
+    ''' first letting Answer act on it; returns the texts of the windows it closed.
+    ''' </summary>
+    Public Function Answering(ByVal Action As Action, Optional ByVal Answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If before.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+                                   seen.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                   If Answer IsNot Nothing Then Answer(f)
+                                   If f.Visible Then f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Action()
+        Finally
+            t.Stop()
+        End Try
+        Return seen
     End Function
 End Module
