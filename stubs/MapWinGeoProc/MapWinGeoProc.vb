@@ -145,14 +145,32 @@ Namespace MapWinGeoProc
             Return Nothing
         End Function
 
+        Private Shared Function Geographic(ByVal cs As CoordinateSystem) As CoordinateSystem
+            If TypeOf cs Is ProjectedCoordinateSystem Then Return CType(cs, ProjectedCoordinateSystem).GeographicCoordinateSystem
+            Return cs
+        End Function
+
+        Private Shared Function Transform(ByVal fromCs As CoordinateSystem, ByVal toCs As CoordinateSystem, ByVal xy() As Double) As Double()
+            If fromCs Is toCs Then Return xy
+            Return New CoordinateTransformationFactory().CreateFromCoordinateSystems(fromCs, toCs).MathTransform.Transform(xy)
+        End Function
+
         ''' <summary>Transforms x, y from one proj4 coordinate system to another, in place.</summary>
         Public Shared Function ProjectPoint(ByRef x As Double, ByRef y As Double, ByVal sourceProj As String, ByVal destProj As String) As Boolean
             Try
                 Dim src = Parse(sourceProj), dst = Parse(destProj)
                 Dim shift As Boolean = ToWgs84(src) IsNot Nothing AndAlso ToWgs84(dst) IsNot Nothing
                 Dim factory As New CoordinateSystemFactory()
-                Dim t = New CoordinateTransformationFactory().CreateFromCoordinateSystems(factory.CreateFromWkt(ToWkt(src, shift)), factory.CreateFromWkt(ToWkt(dst, shift)))
-                Dim r() As Double = t.MathTransform.Transform(New Double() {x, y})
+                Dim srcCs As CoordinateSystem = factory.CreateFromWkt(ToWkt(src, shift))
+                Dim dstCs As CoordinateSystem = factory.CreateFromWkt(ToWkt(dst, shift))
+                Dim r() As Double = {x, y}
+                If shift Then
+                    r = Transform(srcCs, dstCs, r)
+                Else
+                    ' Without a datum shift the longitude and latitude carry over between the two ellipsoids.
+                    r = Transform(srcCs, Geographic(srcCs), r)
+                    r = Transform(Geographic(dstCs), dstCs, r)
+                End If
                 x = r(0)
                 y = r(1)
                 Return True

@@ -1,0 +1,141 @@
+Imports MapWinGIS
+
+Public Class GeoProcTests
+    Private Const Nad83Utm10 As String = "+proj=utm +zone=10 +ellps=GRS80 +datum=NAD83 +units=m +no_defs "
+    Private Const Nad83LonLat As String = "+proj=longlat +ellps=GRS80 +datum=NAD83 +no_defs "
+
+    Private Shared Function NewShape(ByVal type As ShpfileType, ByVal ParamArray xy() As Double) As Shape
+        Dim shp As New Shape With {.ShapeType = type}
+        For i As Integer = 0 To xy.Length - 1 Step 2
+            shp.InsertPoint(New MapWinGIS.Point With {.X = xy(i), .Y = xy(i + 1)}, shp.numPoints)
+        Next
+        Return shp
+    End Function
+
+    <Fact>
+    Public Sub ReprojectionHelpersProjectPointsAndLines()
+        LatDisplay = Nad83LonLat
+        WorldDisplay = Nad83Utm10
+        Dim pt As Shape = Module1.GetProjShape(NewShape(ShpfileType.SHP_POINT, -123, 45))
+        Assert.Equal(500000.0, pt.Point(0).X, 2)
+        Assert.Equal(4982950.4, pt.Point(0).Y, 2)
+        Dim line As Shape = Module1.GetUTMShape(NewShape(ShpfileType.SHP_POLYLINE, -123, 45, -122.9, 45.1))
+        Assert.Equal(2, line.numPoints)
+        Assert.Equal(500000.0, line.Point(0).X, 2)
+        Dim back As Shape = Module1.GetLatLonShape(pt)
+        Assert.Equal(-123.0, back.Point(0).X, 6)
+        Assert.Equal(45.0, back.Point(0).Y, 6)
+        For Each datum In {"NAD83", "NAD27", "WGS84", "WGS72"}
+            Dim ll As Shape = Module1.GetLatLonShape2(line, datum)
+            Assert.Equal(-123.0, ll.Point(0).X, 6)
+            Assert.Equal(45.0, ll.Point(0).Y, 6)
+        Next
+        Assert.Null(Module1.GetLatLonShape2(line, "nad83"))
+    End Sub
+
+    <Fact>
+    Public Sub DatumShiftOnlyWhenBothSidesHaveOne()
+        Dim x As Double = -123, y As Double = 45
+        Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, "+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs", "+proj=longlat +ellps=clrk66 +datum=NAD27 +no_defs"))
+        Assert.Equal(-123.0, x, 9)
+        x = -123 : y = 45
+        Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, "+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs", "+proj=longlat +ellps=clrk66 +towgs84=-8,160,176,0,0,0,0 +no_defs"))
+        Assert.NotEqual(-123.0, x, 4)
+        Assert.Equal(10, MapWinGeoProc.SpatialReference.GetUTMZone(-123))
+        Assert.Equal(1, MapWinGeoProc.SpatialReference.GetUTMZone(-180))
+        Assert.Equal(60, MapWinGeoProc.SpatialReference.GetUTMZone(180))
+    End Sub
+
+    <Fact>
+    Public Sub BufferRouteAddsPolygonsAroundTheRoute()
+        TestSupport.Start()
+        Dim trail As New clsTrail With {.TrailName = "Ridge", .TrailId = 42, .TrailLine = NewShape(ShpfileType.SHP_POLYLINE, 0, 0, 1000, 0)}
+        pDefaultTrailsCol.Clear()
+        pDefaultTrailsCol.Add(trail)
+        Dim before As Integer = frmMain.DrawingSF.NumShapes
+        Dim dlg As New frmBufferTrails
+        dlg.sf = frmMain.DrawingSF
+        dlg.UpdateValues()
+        dlg.Show()
+        dlg.txtBuffer1.Text = "abc"
+        dlg.bntBuffer.PerformClick()
+        Assert.Equal(before, frmMain.DrawingSF.NumShapes)
+        dlg.txtBuffer1.Text = "100"
+        dlg.txtBuffer2.Text = "200"
+        dlg.bntBuffer.PerformClick()
+        Assert.True(dlg.okclicked)
+        Assert.Equal(before + 2, frmMain.DrawingSF.NumShapes)
+        Dim stored As clsTrail = pDefaultTrailsCol(1)
+        Assert.True(stored.Buffer2.Area > stored.Buffer1.Area)
+        Assert.Equal(100.0, stored.Buffer1Width)
+        Assert.Equal(42, CInt(frmMain.DrawingSF.CellValue(2, before)))
+        Assert.Equal(dlg.PictureBox1.BackColor.R & "|" & dlg.PictureBox1.BackColor.G & "|" & dlg.PictureBox1.BackColor.B, frmMain.DrawingSF.CellValue(17, before))
+        pDefaultTrailsCol.Clear()
+        dlg.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GridLinesAreClippedToTheArea()
+        Dim dir As String = TestSupport.NewFolder()
+        Dim sf As New MapWinGIS.Shapefile
+        sf.CreateNew(dir & "\grid.shp", ShpfileType.SHP_POLYLINE)
+        For i As Integer = 0 To 18
+            sf.EditInsertField(New MapWinGIS.Field With {.Name = "F" & i}, i)
+        Next
+        sf.StopEditingShapes()
+        Dim area As Shape = NewShape(ShpfileType.SHP_POLYGON, 0, 0, 0, 1000, 500, 1000, 500, 0, 0, 0)
+        Dim geo As New clsGeometry With {.Area = New clsArea With {.AreaID = 3}}
+        Dim ext As New Extents
+        ext.SetBounds(-500, -500, 0, 1500, 1500, 0)
+        geo.CreateGridLines(area, ext, 100, 1, "vert", 0, sf, 3, New AxMapWinGIS.AxMap)
+        Assert.True(sf.NumShapes >= 4)
+        For i As Integer = 0 To sf.NumShapes - 1
+            Dim e As Extents = sf.Shape(i).Extents
+            Assert.InRange(e.xMin, -0.001, 500.001)
+            Assert.InRange(e.yMin, -0.001, 1000.001)
+            Assert.InRange(e.yMax, -0.001, 1000.001)
+        Next
+        Assert.Equal(sf.NumShapes, geo.Area.GetGridCount())
+        Assert.False(IO.File.Exists(dir & "\grid_temp.shp"))
+    End Sub
+
+    <Fact>
+    Public Sub GeometryHelpersGiveRightValues()
+        Dim geo As New clsGeometry
+        Dim circle As Shape = geo.CreateCircle(10, 5, 5)
+        Assert.Equal(73, circle.numPoints)
+        Assert.Equal(Math.PI * 100, circle.Area, 0)
+        Dim ext As New Extents
+        ext.SetBounds(0, 0, 0, 100, 100, 0)
+        Assert.True(geo.IsInside(New MapWinGIS.Point With {.X = 100, .Y = 0}, ext))
+        Assert.False(geo.IsInside(New MapWinGIS.Point With {.X = 101, .Y = 0}, ext))
+        Dim pan As Extents = geo.NewPanExtents(New MapWinGIS.Point With {.X = -10, .Y = 50}, ext)
+        Assert.Equal(-22.0, pan.xMin, 9)
+        Assert.Equal(78.0, pan.xMax, 9)
+        Assert.Equal(0.0, pan.yMin, 9)
+        Assert.Equal(3.218688, geo.ConvertUnits("Miles", "kilometers", 2), 9)
+        Assert.Equal(0.0, geo.ConvertUnits("furlongs", "meters", 2))
+        Dim r() As Double = geo.RotateCoordinates(1, 0, 0, 0, 90)
+        Assert.Equal(0.0, r(0), 9)
+        Assert.Equal(-1.0, r(1), 9)
+        Assert.Equal(0.0, geo.GetAngleFromPoints(0, 1, 0, 0), 9)
+        Assert.Equal(90.0, geo.GetAngleFromPoints(-1, 0, 0, 0), 9)
+        Assert.Equal(180.0, geo.GetAngleFromPoints(0, -1, 0, 0), 9)
+    End Sub
+
+    <Fact>
+    Public Sub BufferGrowsWithWidthAndClipKeepsOnlyInside()
+        Dim line As Shape = NewShape(ShpfileType.SHP_POLYLINE, 0, 0, 100, 0)
+        Dim small As Shape = Nothing, large As Shape = Nothing
+        Assert.True(MapWinGeoProc.SpatialOperations.BufferLine(line, 5, MapWinGeoProc.Enumerations.Buffer_LineSide.Buffer_Both, MapWinGeoProc.Enumerations.Buffer_CapStyle.Buffer_Rounded, small))
+        Assert.True(MapWinGeoProc.SpatialOperations.BufferLine(line, 10, MapWinGeoProc.Enumerations.Buffer_LineSide.Buffer_Both, MapWinGeoProc.Enumerations.Buffer_CapStyle.Buffer_Rounded, large))
+        Assert.NotSame(small, large)
+        Assert.InRange(large.Area, 100 * 20 + Math.PI * 100 - 10, 100 * 20 + Math.PI * 100 + 10)
+        Assert.True(large.Area > small.Area)
+        Assert.False(MapWinGeoProc.SpatialOperations.BufferLine(NewShape(ShpfileType.SHP_POLYLINE, 0, 0), 5, MapWinGeoProc.Enumerations.Buffer_LineSide.Buffer_Both, MapWinGeoProc.Enumerations.Buffer_CapStyle.Buffer_Rounded, small))
+        Assert.Equal(MapWinGeoProc.UnitOfMeasure.Meters, MapWinGeoProc.UnitConverter.StringToUOM("no such unit"))
+        Assert.Equal(MapWinGeoProc.UnitOfMeasure.DecimalDegrees, MapWinGeoProc.UnitConverter.StringToUOM("Decimal Degrees"))
+        Assert.False(MapWinGeoProc.SpatialOperations.ClipShapesWithPolygon(TestSupport.NewFolder() & "\none.shp", small, TestSupport.NewFolder() & "\out.shp"))
+        Assert.NotEqual("", MapWinGeoProc.Error.GetLastErrorMsg())
+    End Sub
+End Class
