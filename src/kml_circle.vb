@@ -188,7 +188,7 @@ Module kml_circle
         kml = kml & "  <outerBoundaryIs><LinearRing><coordinates>" & CRLF
 
         For Each pt In circle_points(centre, meters, segments, offset)
-            kml = kml & "    " & CStr(pt.longitude) & "," & CStr(pt.latitude) & "," & CStr(altitude) & CRLF
+            kml = kml & "    " & pt.longitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & pt.latitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & altitude.ToString(Globalization.CultureInfo.InvariantCulture) & CRLF
         Next
 
         kml = kml & "  </coordinates></LinearRing></outerBoundaryIs>" & CRLF
@@ -218,7 +218,7 @@ Module kml_circle
         kml = kml & "  <outerBoundaryIs><LinearRing><coordinates>" & CRLF
 
         For Each pt In cd
-            kml = kml & "    " & CStr(pt.longitude) & "," & CStr(pt.latitude) & CRLF
+            kml = kml & "    " & pt.longitude.ToString(Globalization.CultureInfo.InvariantCulture) & "," & pt.latitude.ToString(Globalization.CultureInfo.InvariantCulture) & CRLF
         Next
 
         kml = kml & "  </coordinates></LinearRing></outerBoundaryIs>" & CRLF
