@@ -14,6 +14,7 @@ Public Class frmGISMain
     Public RoutesLayer As Integer = -1
     Public AreasLayer As Integer = -1
     Public DrawingLayer As Integer = -1
+    Private m_BeaconDrawing As Integer = -1
 
     Public Sub New()
         InitializeComponent()
@@ -97,8 +98,8 @@ Public Class frmGISMain
     End Function
 
     ''' <summary>
-    ''' Redraws the map from the program's state: route and area visibility, and the labels of the
-    ''' layers in pLayerLabelCol.
+    ''' Redraws the map from the program's state: route and area visibility, the labels of the
+    ''' layers in pLayerLabelCol, and the beacons.
     ''' </summary>
     Public Sub UpdateMapStyle()
         For Each pTrail As clsTrail In GetAllTrails()
@@ -126,10 +127,22 @@ Public Class frmGISMain
                 Next
             Next
         Next
+
+        ' Beacons: the captured positions of the visible beacons, in their colours, with their call signs.
+        If m_BeaconDrawing <> -1 Then MapMain.ClearDrawing(m_BeaconDrawing)
+        m_BeaconDrawing = MapMain.NewDrawing(tkDrawReferenceList.dlSpatiallyReferencedList)
+        For Each pSpot As clsSpot In pSpotBeaconsCol
+            If Not pSpot.Visible Then Continue For
+            For Each pCaptured As clsCapturedSpot In pCapturedSpotCol
+                If pCaptured.SpotName <> pSpot.ICCallSign Then Continue For
+                MapMain.DrawCircle(pCaptured.MapPnt.X, pCaptured.MapPnt.Y, Math.Max(pSpot.SpotCharSize, 4), CUInt(pSpot.pColor And &HFFFFFF), True)
+                If pSpot.ShowCallSign Then MapMain.AddLabel(DrawingLayer, pSpot.ICCallSign, CUInt(pSpot.pColor And &HFFFFFF), pCaptured.MapPnt.X, pCaptured.MapPnt.Y, AxMapWinGIS.tkHJustification.hjLeft)
+            Next
+        Next
         MapMain.Refresh()
     End Sub
 
-    ''' <summary>Writes the map's layers (and the configuration) to disk.</summary>
+    ''' <summary>Writes the map's layers and the configuration to disk.</summary>
     Public Sub SaveMap()
         SaveRunning = True
         Try
@@ -138,6 +151,8 @@ Public Class frmGISMain
                 sf.StartEditingShapes(True)
                 sf.StopEditingShapes(True, True)
             Next
+            Dim config As New XmlProjectFile
+            config.SaveConfig()
         Finally
             SaveRunning = False
         End Try
@@ -159,6 +174,11 @@ Public Class frmGISMain
 
     Private Sub tmrAutoBackup_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoBackup.Tick
         BackupMap()
+    End Sub
+
+    ''' <summary>The forwarding lists can be edited (Options, Message Center) while either forwarding switch is on.</summary>
+    Private Sub tbbForwarding_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tbbForwardEmail.CheckedChanged, tbbSpotForwarding.CheckedChanged
+        ForwardingEnabled = tbbForwardEmail.Checked Or tbbSpotForwarding.Checked
     End Sub
 
     Private Sub mnuAddLayer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuAddLayer.Click

@@ -239,8 +239,8 @@ ErrHand:
         Position = 0
         ' CellSize is only set when the grid is drawn. Before the first draw it is 0, the division
         ' gives infinity or NaN, and CShort raises an error that ErrHand reports.
-        CurrentCol = CShort(X / CellSize + 1)
-        CurrentRow = CShort(Y / CellSize + 1)
+        CurrentCol = CShort(Int(X / CellSize) + 1)
+        CurrentRow = CShort(Int(Y / CellSize) + 1)
         If CurrentRow > 1 Then
             ' Cells are numbered row by row from 1. For example, with 10 columns, row 2, column 3
             ' gives position 13.

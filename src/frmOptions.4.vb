@@ -327,8 +327,8 @@ Partial Friend Class frmOptions
             ' if a Paint or MouseDown Event request has been issued and
             ' how to draw a symbol box
             slPosition = 0
-            CurrentCol = CShort((X / CellSize) + 1)
-            CurrentRow = CShort((Y / CellSize) + 1)
+            CurrentCol = CShort(Int(X / CellSize) + 1)
+            CurrentRow = CShort(Int(Y / CellSize) + 1)
             If CurrentRow > 1 Then
                 ' The 1-based cell index runs across rows of Columns cells: row 2, column 3 with 8
                 ' columns gives 11. Columns must equal Columns2 in the paint loop or clicks land
@@ -532,8 +532,8 @@ Partial Friend Class frmOptions
             fntsym = FontSymbols(cnt)
 
             sTempFont = New System.Drawing.Font(fntsym.FontName, 32)
-            SymbolList.Font = sTempFont
-            If SymbolList.Font.Name <> fntsym.FontName Then
+            ' Checked on the font itself: setting SymbolList.Font here would repaint the list without end.
+            If sTempFont.Name <> fntsym.FontName Then
                 MissingCount = MissingCount + 1
                 MissingFonts(MissingCount) = fntsym.FontName
             End If

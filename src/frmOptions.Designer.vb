@@ -1548,12 +1548,12 @@ Partial Class frmOptions
         '
         'coordinate system buttons
         '
-        Me.btnSelectForCallSigns = New System.Windows.Forms.Button With {.Text = "Call signs: select...", .Location = New System.Drawing.Point(300, 20), .Size = New System.Drawing.Size(125, 23)}
-        Me.btnCallSignDefault = New System.Windows.Forms.Button With {.Text = "Call signs: default", .Location = New System.Drawing.Point(300, 49), .Size = New System.Drawing.Size(125, 23)}
-        Me.btnCallSignShowParams = New System.Windows.Forms.Button With {.Text = "Call signs: parameters", .Location = New System.Drawing.Point(300, 78), .Size = New System.Drawing.Size(125, 23)}
-        Me.btnSelectForGPS = New System.Windows.Forms.Button With {.Text = "GPS: select...", .Location = New System.Drawing.Point(430, 20), .Size = New System.Drawing.Size(125, 23)}
-        Me.btnGPSDefault = New System.Windows.Forms.Button With {.Text = "GPS: default", .Location = New System.Drawing.Point(430, 49), .Size = New System.Drawing.Size(125, 23)}
-        Me.btnGPSShowParams = New System.Windows.Forms.Button With {.Text = "GPS: parameters", .Location = New System.Drawing.Point(430, 78), .Size = New System.Drawing.Size(125, 23)}
+        Me.btnSelectForCallSigns = New System.Windows.Forms.Button With {.Text = "Call signs: select...", .Location = New System.Drawing.Point(320, 50), .Size = New System.Drawing.Size(115, 23)}
+        Me.btnCallSignDefault = New System.Windows.Forms.Button With {.Text = "Call signs: default", .Location = New System.Drawing.Point(320, 79), .Size = New System.Drawing.Size(115, 23)}
+        Me.btnCallSignShowParams = New System.Windows.Forms.Button With {.Text = "Call signs: params", .Location = New System.Drawing.Point(320, 108), .Size = New System.Drawing.Size(115, 23)}
+        Me.btnSelectForGPS = New System.Windows.Forms.Button With {.Text = "GPS: select...", .Location = New System.Drawing.Point(440, 50), .Size = New System.Drawing.Size(115, 23)}
+        Me.btnGPSDefault = New System.Windows.Forms.Button With {.Text = "GPS: default", .Location = New System.Drawing.Point(440, 79), .Size = New System.Drawing.Size(115, 23)}
+        Me.btnGPSShowParams = New System.Windows.Forms.Button With {.Text = "GPS: parameters", .Location = New System.Drawing.Point(440, 108), .Size = New System.Drawing.Size(115, 23)}
         Me.Frame6.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSelectForCallSigns, Me.btnCallSignDefault, Me.btnCallSignShowParams, Me.btnSelectForGPS, Me.btnGPSDefault, Me.btnGPSShowParams})
         '
         'rbDegreesMinutesSeconds

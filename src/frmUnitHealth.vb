@@ -1,6 +1,7 @@
 Public Class frmUnitHealth
 
     Private Sub frmUnitHealth_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        grdUnitHealth.Rows.Add(pTrackingUnitsCol.Count + 1)
         If g_GPS.IsConnected = True Then
             Dim GPSAttached As New clsGpsMic
             ' If no unit's type is "attached", the loop ends on the last unit in the collection
@@ -11,13 +12,18 @@ Public Class frmUnitHealth
                     Exit For
                 End If
             Next
-            grdUnitHealth.Rows.Add(pTrackingUnitsCol.Count + 1)
             grdUnitHealth.Rows(0).Cells(0).Value = GPSAttached.UnitID
             grdUnitHealth.Rows(0).Cells(1).Value = "Attached"
             grdUnitHealth.Rows(0).Cells(2).Value = "N/A"
             grdUnitHealth.Rows(0).Cells(3).Value = g_GPS.HasFix.ToString
             grdUnitHealth.Rows(0).Cells(4).Value = "N/A"
             grdUnitHealth.Rows(0).Cells(5).Value = "Current"
+        Else
+            ' Row 0 says that no GPS is attached; the tracking units are listed all the same.
+            grdUnitHealth.Rows(0).Cells(0).Value = "No GPS connected"
+            grdUnitHealth.Rows(0).Cells(1).Value = "Attached"
+            grdUnitHealth.Rows(0).Cells(5).Value = "Not connected"
+        End If
 
             Dim GPSTransmitter As New clsTrackingUnits
             For I = 1 To pTrackingUnitsCol.Count
@@ -29,7 +35,6 @@ Public Class frmUnitHealth
                 grdUnitHealth.Rows(I).Cells(4).Value = Now() - GPSTransmitter.TimeReceived
                 grdUnitHealth.Rows(I).Cells(5).Value = "Current"
             Next
-        End If
 
     End Sub
 End Class

@@ -12,7 +12,20 @@ Module modMain
         Application.EnableVisualStyles()
         AddHandler Application.ThreadException, AddressOf New clsUnhandledExceptionHandler().OnThreadException
         Setup()
+        AddHandler Application.Idle, AddressOf EnableAfterModal
         Application.Run(frmMain)
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a modal dialog that ends by hiding itself (as most of the program's dialogs do)
+    ''' leaves the window under it disabled. When idle, the topmost visible modal window, or every
+    ''' window when none is modal, is enabled again.
+    ''' </summary>
+    Private Sub EnableAfterModal(ByVal sender As Object, ByVal e As EventArgs)
+        Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.Modal)
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso Not f.Enabled AndAlso (top Is Nothing OrElse f Is top) Then f.Enabled = True
+        Next
     End Sub
 
     ''' <summary>
@@ -62,7 +75,7 @@ Module modMain
         Options = New AppOptions
         Options.IniName = ProgramPath & "\AlteDor.ini"
         For Each ch As Short In New Short() {108, 110, 117, 115}
-            FontSymbols.Add(New clsFontSymbol With {.FontName = "Wingdings", .CharNumber = ch})
+            FontSymbols.Add(New clsFontSymbol With {.FontName = "D050000L", .CharNumber = ch})
         Next
         Options.Load()
         Dim config As New XmlProjectFile

@@ -64,7 +64,7 @@ Public Class ScreenTests
         dlg.Close()
         Dim health As New frmUnitHealth
         health.Show()
-        Assert.Equal(0, health.grdUnitHealth.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+        Assert.Equal("No GPS connected", health.grdUnitHealth.Rows(0).Cells(0).Value)
         health.Close()
     End Sub
 

@@ -8,16 +8,19 @@ Friend Module Kernel32
         Return New List(Of String)
     End Function
 
-    ''' <summary>Index of the key's line in the section (-1 if absent) and of the section header (-1 if absent).</summary>
-    Private Function Find(ByVal lines As List(Of String), ByVal Section As String, ByVal Key As String, ByRef SectionLine As Integer) As Integer
-        SectionLine = -1
+    ''' <summary>Index of the key's line in the section (-1 if absent), and of the section's last line (-1 if no section).</summary>
+    Private Function Find(ByVal lines As List(Of String), ByVal Section As String, ByVal Key As String, ByRef SectionEnd As Integer) As Integer
+        SectionEnd = -1
         Dim inSection As Boolean = False
         For i As Integer = 0 To lines.Count - 1
             Dim l As String = lines(i).Trim()
             If l.StartsWith("[") AndAlso l.EndsWith("]") Then
                 inSection = String.Equals(l.Substring(1, l.Length - 2).Trim(), Section, StringComparison.OrdinalIgnoreCase)
-                If inSection Then SectionLine = i
-            ElseIf inSection AndAlso l.Contains("=") AndAlso String.Equals(l.Substring(0, l.IndexOf("=")).Trim(), Key, StringComparison.OrdinalIgnoreCase) Then
+                If inSection Then SectionEnd = i
+            ElseIf inSection AndAlso l <> "" Then
+                SectionEnd = i
+            End If
+            If inSection AndAlso Not l.StartsWith("[") AndAlso l.Contains("=") AndAlso String.Equals(l.Substring(0, l.IndexOf("=")).Trim(), Key, StringComparison.OrdinalIgnoreCase) Then
                 Return i
             End If
         Next
@@ -26,8 +29,8 @@ Friend Module Kernel32
 
     Public Function GetProfileString(ByVal lpApplicationName As String, ByVal lpKeyName As Object, ByVal lpDefault As String, ByRef lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
         Dim lines As List(Of String) = ReadLines(lpFileName)
-        Dim sectionLine As Integer
-        Dim idx As Integer = Find(lines, lpApplicationName, CStr(lpKeyName), sectionLine)
+        Dim sectionEnd As Integer
+        Dim idx As Integer = Find(lines, lpApplicationName, CStr(lpKeyName), sectionEnd)
         lpReturnedString = If(idx = -1, lpDefault, lines(idx).Substring(lines(idx).IndexOf("=") + 1).Trim())
         If lpReturnedString.Length > nSize - 1 Then lpReturnedString = lpReturnedString.Substring(0, Math.Max(nSize - 1, 0))
         Return lpReturnedString.Length
@@ -35,13 +38,13 @@ Friend Module Kernel32
 
     Public Function WriteProfileString(ByVal lpApplicationName As String, ByVal lpKeyName As Object, ByVal lpString As Object, ByVal lpFileName As String) As Integer
         Dim lines As List(Of String) = ReadLines(lpFileName)
-        Dim sectionLine As Integer
-        Dim idx As Integer = Find(lines, lpApplicationName, CStr(lpKeyName), sectionLine)
+        Dim sectionEnd As Integer
+        Dim idx As Integer = Find(lines, lpApplicationName, CStr(lpKeyName), sectionEnd)
         Dim entry As String = CStr(lpKeyName) & "=" & CStr(lpString)
         If idx <> -1 Then
             lines(idx) = entry
-        ElseIf sectionLine <> -1 Then
-            lines.Insert(sectionLine + 1, entry)
+        ElseIf sectionEnd <> -1 Then
+            lines.Insert(sectionEnd + 1, entry)
         Else
             lines.Add("[" & lpApplicationName & "]")
             lines.Add(entry)

@@ -128,6 +128,7 @@ Namespace MapWinGIS
         Private ReadOnly m_fields As New List(Of Field)
         Private ReadOnly m_shapes As New List(Of Shape)
         Private ReadOnly m_rows As New List(Of List(Of Object))
+        Private m_editingShapes As Boolean
         Private m_editingTable As Boolean
         Private m_lastError As Integer
         Private m_lastMessage As String = ""
@@ -209,6 +210,7 @@ Namespace MapWinGIS
         Public Function CreateNew(ByVal ShapefileName As String, ByVal ShapefileType As ShpfileType) As Boolean
             Reset(IO.Path.ChangeExtension(IO.Path.GetFullPath(ShapefileName), ".shp"), ShapefileType)
             If Not IO.Directory.Exists(IO.Path.GetDirectoryName(m_filename)) Then Return Fail(1, "The folder of " & ShapefileName & " does not exist")
+            m_editingShapes = True
             m_editingTable = True
             Return True
         End Function
@@ -216,6 +218,7 @@ Namespace MapWinGIS
         Public Function Open(ByVal ShapefileName As String, Optional ByVal cBack As Object = Nothing) As Boolean
             Dim path As String = IO.Path.GetFullPath(ShapefileName)
             Reset(path, ShpfileType.SHP_NULLSHAPE)
+            m_editingShapes = False
             m_editingTable = False
             If Not IO.File.Exists(path) Then Return Fail(2, "File not found: " & ShapefileName)
             Try
@@ -242,11 +245,13 @@ Namespace MapWinGIS
 
         Public Function Close() As Boolean
             Reset("", ShpfileType.SHP_NULLSHAPE)
+            m_editingShapes = False
             m_editingTable = False
             Return True
         End Function
 
         Public Function StartEditingShapes(Optional ByVal StartEditTable As Boolean = True, Optional ByVal cBack As Object = Nothing) As Boolean
+            m_editingShapes = True
             If StartEditTable Then m_editingTable = True
             Return True
         End Function
@@ -256,7 +261,10 @@ Namespace MapWinGIS
             Return True
         End Function
 
+        ''' <summary>Writes the files when the shapes or the table were being edited; a quiet no-op otherwise.</summary>
         Public Function StopEditingShapes(Optional ByVal ApplyChanges As Boolean = True, Optional ByVal StopEditTable As Boolean = True, Optional ByVal cBack As Object = Nothing) As Boolean
+            If Not (m_editingShapes Or m_editingTable) Then Return True
+            m_editingShapes = False
             If StopEditTable Then m_editingTable = False
             If ApplyChanges Then Return Save()
             Return True
