@@ -32,6 +32,9 @@ Partial Class frmGISMain
         Me.mnuWait = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuWmsUrl = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuImage = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRegistration = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
         Me.tbbReceiveSpot = New System.Windows.Forms.ToolStripButton
         Me.tbbForwardEmail = New System.Windows.Forms.ToolStripButton
@@ -48,7 +51,7 @@ Partial Class frmGISMain
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuTools})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuTools, Me.mnuHelp})
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddLayer, Me.mnuExit})
         Me.mnuFile.Text = "&File"
@@ -68,6 +71,10 @@ Partial Class frmGISMain
         Me.mnuWait.Text = "&Wait..."
         Me.mnuWmsUrl.Text = "W&MS URL..."
         Me.mnuImage.Text = "&Image..."
+        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuRegistration, Me.mnuAbout})
+        Me.mnuHelp.Text = "&Help"
+        Me.mnuRegistration.Text = "Tracking Unit &Registration..."
+        Me.mnuAbout.Text = "&About..."
         '
         'ToolStrip1
         '
@@ -130,6 +137,9 @@ Partial Class frmGISMain
     Friend WithEvents mnuWait As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuWmsUrl As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuImage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegistration As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents tbbReceiveSpot As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbbForwardEmail As System.Windows.Forms.ToolStripButton

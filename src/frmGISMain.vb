@@ -102,11 +102,19 @@ Public Class frmGISMain
     ''' layers in pLayerLabelCol, and the beacons.
     ''' </summary>
     Public Sub UpdateMapStyle()
+        Dim showRoutes As Boolean = DataDisplayDlg Is Nothing OrElse DataDisplayDlg.ShowRoutes
+        Dim showAreas As Boolean = DataDisplayDlg Is Nothing OrElse DataDisplayDlg.ShowAreas
         For Each pTrail As clsTrail In GetAllTrails()
-            MapMain.ShapeVisible(RoutesLayer, pTrail.IdRec) = pTrail.Visible
+            MapMain.ShapeVisible(RoutesLayer, pTrail.IdRec) = pTrail.Visible And showRoutes
+            ' The route's buffers: drawing-layer rows of type Buffer1 to Buffer10 whose object ID is the route's.
+            For i As Integer = 0 To DrawingSF.NumShapes - 1
+                If CStr(DrawingSF.CellValue(1, i)) Like "Buffer*" AndAlso ToInteger(CStr(DrawingSF.CellValue(2, i))) = pTrail.TrailId Then
+                    MapMain.ShapeVisible(DrawingLayer, i) = pTrail.Visible And pTrail.BufferVisible And showRoutes
+                End If
+            Next
         Next
         For Each pArea As clsArea In GetAllAreas()
-            MapMain.ShapeVisible(AreasLayer, pArea.IdRec) = pArea.Visible
+            MapMain.ShapeVisible(AreasLayer, pArea.IdRec) = pArea.Visible And showAreas
         Next
 
         For Each entry As MapLegend.LegendEntry In Legend.Items
@@ -119,6 +127,7 @@ Public Class frmGISMain
                 If pLabel.Justification = "Right" Then just = AxMapWinGIS.tkHJustification.hjRight
                 If pLabel.Justification = "Center" Then just = AxMapWinGIS.tkHJustification.hjCenter
                 For i As Integer = 0 To sf.NumShapes - 1
+                    If Not MapMain.ShapeVisible(entry.Handle, i) Then Continue For
                     Dim ext As MapWinGIS.Extents = sf.Shape(i).Extents
                     ' Position names are row (u, c, l) then column (l, m, r) of the shape's extents.
                     Dim x As Double = Choose(InStr("lmr", Mid(pLabel.Position, 2, 1)), ext.xMin, (ext.xMin + ext.xMax) / 2, ext.xMax)
@@ -223,22 +232,32 @@ Public Class frmGISMain
         dlg.SetMap(MapMain)
         dlg.UpdateValues()
         dlg.ShowDialog()
-        If dlg.okclicked Then MapMain.Refresh()
+        If dlg.okclicked Then UpdateMapStyle()
     End Sub
 
     Private Sub mnuLabelLayer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuLabelLayer.Click
         Dim dlg As New frmLabelEdit
         dlg.ShowDialog()
+        If dlg.okclicked Then UpdateMapStyle()
     End Sub
 
     Private Sub mnuBeaconSetup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuBeaconSetup.Click
         Dim dlg As New frmSpotSetup
         dlg.ShowDialog()
+        KeepConfig()
     End Sub
 
     Private Sub mnuGpsUnits_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuGpsUnits.Click
         Dim dlg As New frmGPSControl
         dlg.ShowDialog()
+        KeepConfig()
+    End Sub
+
+    ''' <summary>Saves the configuration after a screen whose removals and edits do not save it themselves, and redraws.</summary>
+    Private Sub KeepConfig()
+        Dim config As New XmlProjectFile
+        config.SaveConfig()
+        UpdateMapStyle()
     End Sub
 
     Private Sub mnuUnitHealth_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUnitHealth.Click
@@ -260,6 +279,7 @@ Public Class frmGISMain
 
     Private Sub mnuWait_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuWait.Click
         Dim dlg As New frmSynchronousWait(30000)
+        dlg.lblCurrentTask.Text = "Current Task: none"
         dlg.ShowDialog()
     End Sub
 
@@ -267,6 +287,16 @@ Public Class frmGISMain
         Dim dlg As New frmTrapWMSURL
         dlg.ShowDialog()
         lblStatus.Text = "WMS URL: " & dlg.TextBox1.Text
+    End Sub
+
+    Private Sub mnuRegistration_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRegistration.Click
+        Dim dlg As New frmLicense
+        dlg.ShowDialog()
+    End Sub
+
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuAbout.Click
+        Dim dlg As New AboutBox1
+        dlg.ShowDialog()
     End Sub
 
     Private Sub mnuImage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuImage.Click

@@ -501,14 +501,13 @@ Partial Public Class frmGPSControl
         End If
     End Sub
 
-    Private Sub txtTrackSensitivity_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTrackSensitivity.TextChanged
+    Private Sub txtTrackSensitivity_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTrackSensitivity.Leave
         If IsNumeric(txtTrackSensitivity.Text) = False Then
             MsgBox("All values in this field must be numeric.  Please enter a numeric value.", , "Numeric Value?")
             txtTrackSensitivity.Text = ""
         Else
-            ' Writing the rounded value back raises TextChanged once more; the second pass finds a
-            ' whole number and leaves it alone. For example, "12.6" becomes "13". Math.Round
-            ' rounds halves to even by default, so "2.5" becomes "2".
+            ' Checked when the box is left, so a value can be typed whole. For example, "12.6"
+            ' becomes "13". Math.Round rounds halves to even by default, so "2.5" becomes "2".
             txtTrackSensitivity.Text = CStr(Math.Round(CDbl(txtTrackSensitivity.Text), 0))
             AppInfo.TrackingTolerance = CInt(Math.Round(CDbl(txtTrackSensitivity.Text), 0))
         End If

@@ -102,39 +102,39 @@ Public Class frmLabelEdit
     Private Sub ul_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ul.CheckedChanged
         ' pos stores the radio button's Name, so renaming these controls changes the saved
         ' position value.
-        pos = ul.Name
+        If ul.Checked Then pos = ul.Name
     End Sub
 
     Private Sub um_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles um.CheckedChanged
-        pos = um.Name
+        If um.Checked Then pos = um.Name
     End Sub
 
     Private Sub ur_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ur.CheckedChanged
-        pos = ur.Name
+        If ur.Checked Then pos = ur.Name
     End Sub
 
     Private Sub cl_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cl.CheckedChanged
-        pos = cl.Name
+        If cl.Checked Then pos = cl.Name
     End Sub
 
     Private Sub cm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cm.CheckedChanged
-        pos = cm.Name
+        If cm.Checked Then pos = cm.Name
     End Sub
 
     Private Sub cr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cr.CheckedChanged
-        pos = cr.Name
+        If cr.Checked Then pos = cr.Name
     End Sub
 
     Private Sub ll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ll.CheckedChanged
-        pos = ll.Name
+        If ll.Checked Then pos = ll.Name
     End Sub
 
     Private Sub lm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lm.CheckedChanged
-        pos = lm.Name
+        If lm.Checked Then pos = lm.Name
     End Sub
 
     Private Sub lr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lr.CheckedChanged
-        pos = lr.Name
+        If lr.Checked Then pos = lr.Name
     End Sub
 
     

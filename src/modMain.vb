@@ -31,7 +31,8 @@ Module modMain
     ''' <summary>
     ''' Creates the Module1 collections that are declared without New, puts the four default point
     ''' symbols first in FontSymbols (AppOptions saves the list from the fifth on), loads the options
-    ''' from the INI file beside the program and the configuration, and creates the main window.
+    ''' from the INI file beside the program and the configuration, sets the call-sign and GPS
+    ''' coordinate systems they name, and creates the main window.
     ''' </summary>
     Public Sub Setup()
         pAreasCol = New Collection
@@ -80,6 +81,8 @@ Module modMain
         Options.Load()
         Dim config As New XmlProjectFile
         config.LoadConfig()
+        SetCallSignCoordSys()
+        SetGPSCoordSys()
 
         frmMain = New frmGISMain
     End Sub

@@ -57,9 +57,14 @@ Public Class ScreenTests
         sf.Open(path)
         Assert.Equal(4, sf.NumFields)
         Assert.Equal("Elev", sf.Field(3).Name)
-        seen = TestSupport.Answering(Sub() dlg.txtTrackSensitivity.Text = "abc")
+        Dim leave = dlg.GetType().GetMethod("txtTrackSensitivity_TextChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        dlg.txtTrackSensitivity.Text = "abc"
+        seen = TestSupport.Answering(Sub() leave.Invoke(dlg, {dlg, EventArgs.Empty}))
+        Assert.Single(seen)
         Assert.Equal("", dlg.txtTrackSensitivity.Text)
         dlg.txtTrackSensitivity.Text = "12.6"
+        leave.Invoke(dlg, {dlg, EventArgs.Empty})
+        Assert.Equal("13", dlg.txtTrackSensitivity.Text)
         Assert.Equal(13, AppInfo.TrackingTolerance)
         dlg.Close()
         Dim health As New frmUnitHealth

@@ -35,6 +35,10 @@ Namespace ComctlLib
                     Item.SubItems.Add("")
                 End While
                 Item.SubItems(Index).Text = value
+                ' The columns the ActiveX state defined: one a sub-item, so that it shows.
+                While Item.ListView IsNot Nothing AndAlso Item.ListView.Columns.Count <= Index
+                    Item.ListView.Columns.Add("", 200)
+                End While
             End Set
         End Property
     End Class
@@ -79,6 +83,7 @@ Namespace AxComctlLib
 
         Public Sub New()
             View = System.Windows.Forms.View.Details
+            HeaderStyle = ColumnHeaderStyle.None
             ColumnHeaders = New ComctlLib.ColumnHeaders(Me)
             ListItems = New ComctlLib.ListItems(Me)
         End Sub
