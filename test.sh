@@ -6,7 +6,7 @@ dotnet build tests/AlteDor.Tests.vbproj -nologo -v q
 out=$(mktemp)
 set +e
 (cd tests/bin/Debug/net48 && MONO_IOMAP=all XDG_CONFIG_HOME="$(mktemp -d)" xvfb-run -a \
-  mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe AlteDor.Tests.dll -noshadow) 2>&1 | tee "$out"
+  mono xunit.console.exe AlteDor.Tests.dll -noshadow ${XUNIT_ARGS:-}) 2>&1 | tee "$out"
 rc=${PIPESTATUS[0]}
 set -e
 total=$(grep -o 'Total: [0-9]*' "$out" | tail -1 | grep -o '[0-9]*' || echo 0)

@@ -119,3 +119,183 @@ Public Class ScreenTests
         Assert.False(String.IsNullOrEmpty(App.Path))
     End Sub
 End Class
+
+Public Class ScreenJobTests
+    Private Shared Function Click(Of T As Form)(ByVal act As Action(Of T)) As Action(Of Form)
+        Return Sub(f As Form)
+                   If TypeOf f Is T Then act(CType(f, T))
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub BeaconEditAndRemoveKeepTheConfiguration()
+        TestSupport.Start()
+        pSpotBeaconsCol.Clear()
+        pSpotBeaconsCol.Add(New clsSpot With {.ICCallSign = "Team 1", .SpotID = "0-1", .Visible = True, .SpotChar = 110, .SpotCharSize = 10})
+        pSpotBeaconsCol.Add(New clsSpot With {.ICCallSign = "Team 2", .SpotID = "0-2", .Visible = True, .SpotChar = 110, .SpotCharSize = 10})
+        Dim dlg As New frmSpotSetup
+        dlg.Show()
+        dlg.SpotGrid.Rows(1).Selected = True
+        dlg.GetType().GetField("rw", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(dlg, 1)
+        Dim shown As String = Nothing
+        TestSupport.Answering(Sub() dlg.mnuEditBeacon.PerformClick(), Click(Of frmAddSpot)(Sub(f)
+                                                                                             shown = f.txtCallSign.Text
+                                                                                             f.txtCallSign.Text = "Air 2"
+                                                                                             f.btnAdd.PerformClick()
+                                                                                         End Sub))
+        Assert.Equal("Team 2", shown)
+        Assert.Equal("Air 2", CType(pSpotBeaconsCol(2), clsSpot).ICCallSign)
+        Assert.Equal("Air 2", dlg.SpotGrid.Item(1, 1).Value)
+        Assert.Contains("<ICCallSign>Air 2</ICCallSign>", IO.File.ReadAllText(IO.Path.Combine(XmlProjectFile.GetApplicationDataDir(), "config.xml")))
+        dlg.SpotGrid.ClearSelection()
+        dlg.SpotGrid.Rows(0).Selected = True
+        dlg.mnuRemoveBeacon.PerformClick()
+        Assert.Equal(1, pSpotBeaconsCol.Count)
+        Assert.Equal("Air 2", dlg.SpotGrid.Item(1, 0).Value)
+        dlg.Close()
+        frmMain.tbbReceiveSpot.Checked = True
+        Dim seen As List(Of String) = TestSupport.Answering(Sub() dlg.GetType().GetMethod("SpotGrid_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {dlg.SpotGrid, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)}))
+        Assert.Contains(seen, Function(t) t.StartsWith("SPOT Beacon"))
+        frmMain.tbbReceiveSpot.Checked = False
+        pSpotBeaconsCol.Clear()
+    End Sub
+
+    <Fact>
+    Public Sub GpsUnitEditAndRemove()
+        TestSupport.Start()
+        pGpsUnitsCol.Clear()
+        pGpsUnitsCol.Add(New clsGpsMic With {.UnitID = "GPS-7", .GroupID = "Ground", .Type = "Attached", .CharNum = 108, .CharSize = 12})
+        Dim dlg As New frmGPSControl
+        dlg.Show()
+        Assert.Equal("GPS-7", dlg.GpsGrid.Item(2, 0).Value)
+        dlg.GpsGrid.Rows(0).Selected = True
+        TestSupport.Answering(Sub() dlg.mnuEditBeacon.PerformClick(), Click(Of frmGpsMic)(Sub(f)
+                                                                                           f.txtGroup.Text = "Air"
+                                                                                           f.btnAdd.PerformClick()
+                                                                                       End Sub))
+        Assert.Equal("Air", CType(pGpsUnitsCol(1), clsGpsMic).GroupID)
+        Assert.Equal("Air", dlg.GpsGrid.Item(3, 0).Value)
+        dlg.mnuRemoveBeacon.PerformClick()
+        Assert.Equal(0, pGpsUnitsCol.Count)
+        dlg.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DataDisplayHidesRoutesAndKeepsTheInterval()
+        TestSupport.Start()
+        pDefaultTrailsCol.Clear()
+        pDefaultTrailsCol.Add(New clsTrail With {.TrailName = "North", .IdRec = 0})
+        pDefaultTrailsCol.Add(New clsTrail With {.TrailName = "Creek", .IdRec = 1})
+        Try
+            TestSupport.Answering(Sub() frmMain.mnuDataDisplay.PerformClick(), Click(Of frmDataCon)(Sub(f)
+                                                                                                         f.lstRoutes.SetItemChecked(1, False)
+                                                                                                         f.txtUpdateInterval.Text = "3"
+                                                                                                         f.btnClose.PerformClick()
+                                                                                                     End Sub))
+            Assert.True(CType(pDefaultTrailsCol(1), clsTrail).Visible)
+            Assert.False(CType(pDefaultTrailsCol(2), clsTrail).Visible)
+            Assert.True(frmMain.MapMain.ShapeVisible(frmMain.RoutesLayer, 0))
+            Assert.False(frmMain.MapMain.ShapeVisible(frmMain.RoutesLayer, 1))
+            Assert.Equal(3.0, AppOptions.CallSignUpdateInterval)
+            TestSupport.Answering(Sub() frmMain.mnuDataDisplay.PerformClick(), Sub(f) f.Close())
+            Assert.False(DataDisplayDlg.IsDisposed)
+        Finally
+            pDefaultTrailsCol.Clear()
+            frmMain.UpdateMapStyle()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LabelLayerShowsLabelsAndReplacesTheStoredChoice()
+        TestSupport.Start()
+        Dim saved As frmGISMain = frmMain, savedPath As String = DefaultMapPath
+        DefaultMapPath = TestSupport.NewFolder()
+        Dim sf As MapWinGIS.Shapefile = Module1.OpenShapefile(DefaultMapPath, "Routes_LN")
+        For i As Integer = 0 To 1
+            Dim shp As New MapWinGIS.Shape With {.ShapeType = MapWinGIS.ShpfileType.SHP_POLYLINE}
+            shp.InsertPoint(New MapWinGIS.Point With {.X = i, .Y = 0}, 0)
+            shp.InsertPoint(New MapWinGIS.Point With {.X = i, .Y = 10}, 1)
+            sf.EditInsertShape(shp, i)
+            sf.EditCellValue(0, i, "Route " & i)
+        Next
+        sf.StopEditingShapes()
+        pDefaultTrailsCol.Clear()
+        frmMain = New frmGISMain
+        Try
+            frmMain.Legend.SelectedIndex = 1
+            pLayerLabelCol.Clear()
+            For Each size In {"12", "14"}
+                Dim shown As String = Nothing
+                TestSupport.Answering(Sub() frmMain.mnuLabelLayer.PerformClick(), Click(Of frmLabelEdit)(Sub(f)
+                                                                                                              shown = f.cboSize.Text
+                                                                                                              f.cbxField.SelectedIndex = 0
+                                                                                                              f.cboSize.SelectedIndex = f.cboSize.Items.IndexOf(CInt(size))
+                                                                                                              f.cm.Checked = True
+                                                                                                              f.Button2.PerformClick()
+                                                                                                          End Sub))
+                If size = "14" Then Assert.Equal("12", shown)
+            Next
+            Assert.Equal(1, pLayerLabelCol.Count)
+            Dim stored As clsLayerLabel = pLayerLabelCol(1)
+            Assert.Equal("Routes_LN", stored.Name)
+            Assert.Equal(14, stored.Size)
+            Assert.Equal("cm", stored.Position)
+            Assert.Equal(2, frmMain.MapMain.NumLabels(frmMain.RoutesLayer))
+        Finally
+            pLayerLabelCol.Clear()
+            pDefaultTrailsCol.Clear()
+            frmMain = saved
+            DefaultMapPath = savedPath
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SmallScreensReturnTheirValues()
+        TestSupport.Start()
+        TestSupport.Answering(Sub() frmMain.mnuEnterText.PerformClick(), Click(Of frmTrailName)(Sub(f)
+                                                                                                     f.Text1.Text = "Command post"
+                                                                                                     f.Command1.PerformClick()
+                                                                                                 End Sub))
+        Assert.StartsWith("Text: Command post", frmMain.lblStatus.Text)
+        TestSupport.Answering(Sub() frmMain.mnuKmlAction.PerformClick(), Click(Of frmKmlAction)(Sub(f) f.btnKmlEmail.PerformClick()))
+        Assert.Equal("KML: e-mail", frmMain.lblStatus.Text)
+        TestSupport.Answering(Sub() frmMain.mnuWmsUrl.PerformClick(), Click(Of frmTrapWMSURL)(Sub(f) f.TextBox1.Text = "http://127.0.0.1/wms"))
+        Assert.Equal("WMS URL: http://127.0.0.1/wms", frmMain.lblStatus.Text)
+        Dim opened As New List(Of String)
+        TestSupport.Answering(Sub() frmMain.mnuWait.PerformClick(), Sub(f) opened.Add(f.Name))
+        TestSupport.Answering(Sub() frmMain.mnuImage.PerformClick(), Sub(f) opened.Add(f.Name))
+        Assert.Equal({"frmSynchronousWait", "frmImageTest"}, opened.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub PointSymbolPickerSetsTheCallSignSymbol()
+        TestSupport.Start()
+        Dim picker As New frmPointSymbols With {.NameOfFont = "D050000L", .CharNumber = 110, .SizeOfFont = 10, .PointColor = Color.Red.ToArgb()}
+        picker.Config(False)
+        picker.Show()
+        Assert.Equal(1, picker.cboSymbol.SelectedIndex)
+        picker.cboSymbol.SelectedIndex = 2
+        picker.btnOK.PerformClick()
+        Assert.True(picker.OkPressed)
+        Assert.Equal(CShort(117), picker.CharNumber)
+        Assert.Equal(CShort(10), picker.SizeOfFont)
+        Assert.Equal(Color.Red.ToArgb(), picker.PointColor)
+    End Sub
+
+    <Fact>
+    Public Sub UnhandledExceptionsReachTheErrorLogAndKnownOnesAMessage()
+        Dim handler As New clsUnhandledExceptionHandler
+        handler.OnThreadException(Nothing, New Threading.ThreadExceptionEventArgs(New InvalidOperationException("layer broke")))
+        Dim log As frmErrorLog = Application.OpenForms.OfType(Of frmErrorLog)().Last()
+        Assert.Contains("layer broke", log.TextBox1.Text)
+        log.Close()
+        Dim known As New frmErrorLog
+        Dim seen As List(Of String) = TestSupport.Answering(Sub() known.Add(New Exception("The remote name could not be resolved: 'x'")))
+        Assert.Contains(seen, Function(t) t.StartsWith("Server Cannot Be Resolved"))
+        Assert.Equal("", known.TextBox1.Text)
+        known.Show()
+        Assert.Empty(TestSupport.Answering(Sub() known.Button1.PerformClick()))
+        Assert.True(known.Visible)
+        known.Close()
+    End Sub
+End Class
