@@ -20,21 +20,110 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub CoordinateSystemScreensSetAndShowTheSystem()
+    Public Sub OptionsSelectAndShowTheCoordinateSystems()
         TestSupport.Start()
-        Dim dlg As New frmProjector With {.ShowParams = False}
+        Dim dlg As New frmOptions
         dlg.Show()
-        dlg.cboCoordinateSystem.SelectedIndex = dlg.cboCoordinateSystem.Items.IndexOf("NAD83 / UTM zone 11N")
-        dlg.cmdClose.PerformClick()
-        Assert.Equal(26911, dlg.CoordSysNum)
-        AppOptions.GPSProjection = dlg.CoordSysNum
-        SetGPSCoordSys()
-        Assert.Equal("+proj=utm +zone=11 +ellps=GRS80 +datum=NAD83 +units=m +no_defs ", GPSDisplay)
-        Dim show As New frmProjector With {.ShowParams = True, .CoordSys = GPSDisplay}
-        show.Show()
-        Assert.Equal("Name:", show.lvwParameters.Items(0).Text)
-        Assert.Equal("NAD83 / UTM zone 11N", show.lvwParameters.Items(0).SubItems(1).Text)
-        show.Close()
+        TestSupport.Answering(Sub() dlg.btnSelectForCallSigns.PerformClick(), Sub(f)
+                                                                                   Dim p = CType(f, frmProjector)
+                                                                                   p.cboCoordinateSystem.SelectedIndex = p.cboCoordinateSystem.Items.IndexOf("NAD83 / UTM zone 12N")
+                                                                                   p.cmdClose.PerformClick()
+                                                                               End Sub)
+        Assert.Equal(26912, AppOptions.CallSignProjection)
+        Assert.Equal("+proj=utm +zone=12 +ellps=GRS80 +datum=NAD83 +units=m +no_defs ", CallSignDisplay)
+        Dim gpsList As New List(Of String)
+        TestSupport.Answering(Sub() dlg.btnSelectForGPS.PerformClick(), Sub(f)
+                                                                             Dim p = CType(f, frmProjector)
+                                                                             p.rbGeographic.Checked = True
+                                                                             gpsList.AddRange(p.cboCoordinateSystem.Items.Cast(Of String)())
+                                                                             p.cboCoordinateSystem.SelectedIndex = p.cboCoordinateSystem.Items.IndexOf("WGS 84")
+                                                                             p.cmdClose.PerformClick()
+                                                                         End Sub)
+        Assert.Equal({"NAD27", "NAD83", "NAD83(CSRS)", "WGS 72", "WGS 84"}, gpsList.ToArray())
+        Assert.Equal(4326, AppOptions.GPSProjection)
+        Assert.Equal(26912, AppOptions.CallSignProjection)
+        Assert.Equal("+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs ", GPSDisplay)
+        Dim shown As New List(Of String)
+        TestSupport.Answering(Sub() dlg.btnCallSignShowParams.PerformClick(), Sub(f)
+                                                                                   For Each item As ListViewItem In CType(f, frmProjector).lvwParameters.Items
+                                                                                       shown.Add(item.Text & If(item.SubItems.Count > 1, item.SubItems(1).Text, ""))
+                                                                                   Next
+                                                                               End Sub)
+        Assert.Contains("Name:NAD83 / UTM zone 12N", shown)
+        Assert.Contains("Datum:North_American_Datum_1983", shown)
+        Assert.Contains("    central_meridian:-111", shown)
+        dlg.btnGPSDefault.PerformClick()
+        Assert.Equal(4617, AppOptions.GPSProjection)
+        Assert.Equal("+proj=longlat +ellps=GRS80 +no_defs ", GPSDisplay)
+        dlg.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ForwardingListsAddRemoveAndClear()
+        TestSupport.Start()
+        ForwardingEnabled = True
+        Dim dlg As New frmOptions
+        dlg.Show()
+        dlg.tbcMessage.SelectedIndex = 0
+        Dim answer As Action(Of Form) = Sub(f)
+                                            If TypeOf f Is frmAddEmail Then
+                                                CType(f, frmAddEmail).cbxEmailAddress.Text = "team@example.org"
+                                                CType(f, frmAddEmail).btnAdd.PerformClick()
+                                            Else
+                                                CType(f.Controls.Cast(Of Control)().First(Function(c) c.Text.Replace("&", "") = "Yes"), Button).PerformClick()
+                                            End If
+                                        End Sub
+        TestSupport.Answering(Sub() TestSupport.Raise(dlg, "btnAddAddress_Click"), answer)
+        Assert.Equal({"team@example.org"}, dlg.lstBeaconFwd.Items.Cast(Of String)().ToArray())
+        Assert.Contains("team@example.org", IO.File.ReadAllLines(IO.Path.Combine(XmlProjectFile.GetApplicationDataDir(), "sargisemail.txt")))
+        dlg.lstBeaconFwd.Items.Add("other@example.org")
+        dlg.lstBeaconFwd.SelectedIndex = 0
+        TestSupport.Raise(dlg, "btnRemoveAddress_Click")
+        Assert.Equal({"other@example.org"}, dlg.lstBeaconFwd.Items.Cast(Of String)().ToArray())
+        TestSupport.Raise(dlg, "btnClearAll_Click")
+        Assert.Empty(dlg.lstBeaconFwd.Items)
+        dlg.Close()
+        ForwardingEnabled = False
+    End Sub
+
+    <Fact>
+    Public Sub PointSymbolsAddDeleteAndPage()
+        TestSupport.Start()
+        Dim count As Integer = FontSymbols.Count
+        Dim dlg As New frmOptions
+        dlg.Show()
+        dlg.cboFontList.SelectedIndex = dlg.cboFontList.Items.IndexOf("DejaVu Sans")
+        Dim down = GetType(frmOptions).GetMethod("FontDisplay_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim pick As Action(Of Integer) = Sub(cell) down.Invoke(dlg, {dlg.FontDisplay, New MouseEventArgs(MouseButtons.Left, 1, (cell Mod 8) * 34 + 30, (cell \ 8) * 34 + 30, 0)})
+        For cell As Integer = 0 To 3
+            pick(cell)
+            TestSupport.Raise(dlg, "btnCopy_Click")
+        Next
+        Assert.Equal(count + 4, FontSymbols.Count)
+        Assert.Equal(CShort(36), CType(FontSymbols(FontSymbols.Count), clsFontSymbol).CharNumber)
+        pick(3)
+        Dim seen As List(Of String) = TestSupport.Answering(Sub() TestSupport.Raise(dlg, "btnCopy_Click"))
+        Assert.Equal(count + 4, FontSymbols.Count)
+        Assert.Single(seen)
+        TestSupport.Raise(dlg, "btnNext_Click")
+        Assert.Equal("Chars: 113 - 192", dlg.txtPosition.Text)
+        TestSupport.Raise(dlg, "btnNext_Click") : TestSupport.Raise(dlg, "btnNext_Click")
+        Assert.Equal("Chars: 193 - 255", dlg.txtPosition.Text)
+        TestSupport.Raise(dlg, "btnPrevious_Click")
+        Assert.Equal("Chars: 113 - 192", dlg.txtPosition.Text)
+        Dim listDown = GetType(frmOptions).GetMethod("SymbolList_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        listDown.Invoke(dlg, {dlg.SymbolList, New MouseEventArgs(MouseButtons.Left, 1, 30, 10, 0)})
+        seen = TestSupport.Answering(Sub() TestSupport.Raise(dlg, "btnDelete_Click"))
+        Assert.Single(seen)
+        Assert.Equal(count + 4, FontSymbols.Count)
+        listDown.Invoke(dlg, {dlg.SymbolList, New MouseEventArgs(MouseButtons.Left, 1, 7 * 34 + 10, 10, 0)})
+        TestSupport.Raise(dlg, "btnDelete_Click")
+        Assert.Equal(count + 3, FontSymbols.Count)
+        Assert.Equal(CShort(35), CType(FontSymbols(FontSymbols.Count), clsFontSymbol).CharNumber)
+        dlg.Close()
+        While FontSymbols.Count > count
+            FontSymbols.Remove(FontSymbols.Count)
+        End While
     End Sub
 
     <Fact>

@@ -19,6 +19,11 @@ Public Module TestSupport
         Return dir
     End Function
 
+    ''' <summary>Runs a form's event handler, as a click on a control of a tab page that is not shown would.</summary>
+    Public Sub Raise(ByVal Form As Object, ByVal Handler As String)
+        Form.GetType().GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form, EventArgs.Empty})
+    End Sub
+
     ''' <summary>
     ''' Runs Action while a timer closes each modal window that opens (message boxes and dialogs),
     ''' first letting Answer act on it; returns the texts of the windows it closed.
@@ -27,12 +32,17 @@ Public Module TestSupport
         Dim seen As New List(Of String)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim t As New Timer With {.Interval = 200}
+        ' The answer runs after the tick returns, so a window it opens in turn is answered by a later tick.
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If before.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
+                                   before.Add(f)
                                    seen.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                                   If Answer IsNot Nothing Then Answer(f)
-                                   If f.Visible Then f.Close()
+                                   f.BeginInvoke(Sub()
+                                                     If Answer IsNot Nothing Then Answer(f)
+                                                     If f.Visible Then f.Close()
+                                                     before.Remove(f)
+                                                 End Sub)
                                Next
                            End Sub
         t.Start()
