@@ -129,8 +129,6 @@ Friend Class frmProjector
 				' Index 1 of the returned info is the system number, the same slot WriteParams
 				' shows as "PCS Number".
 				CS = projection.GetProjInfoFromName(cboCoordinateSystem.Text)(1)
-                ' Int runs under ErrHandler, so a non-numeric CS shows the raw error text. In that
-                ' case CoordSysNum is left unchanged.
 				' Conversion errors go to CS_ERROR, which zeroes CoordSysNum and keeps the dialog
 				' open. A value outside Short range, such as 40000, or a non-numeric one, lands
 				' there.

@@ -8,6 +8,16 @@ Public Class ScreenTests
         Dim seen As List(Of String) = TestSupport.Answering(Sub() dlg.btnAdd.PerformClick())
         Assert.Contains(seen, Function(t) t.Contains("Tracking Unit Licenses"))
         Assert.Equal(0, pSpotBeaconsCol.Count)
+        ' Beacons and tracking units share the licences: one of each fills two.
+        TrackingLicenses = 2
+        pSpotBeaconsCol.Add(New clsSpot With {.SpotID = "0-9"})
+        pTrackingUnitsCol.Add(New clsTrackingUnits With {.UnitID = "T1"})
+        seen = TestSupport.Answering(Sub() dlg.btnAdd.PerformClick())
+        Assert.Contains(seen, Function(t) t.Contains("Tracking Unit Licenses"))
+        Assert.Equal(1, pSpotBeaconsCol.Count)
+        TrackingLicenses = 0
+        pSpotBeaconsCol.Clear()
+        pTrackingUnitsCol.Clear()
         dlg.Close()
     End Sub
 
@@ -57,6 +67,14 @@ Public Class ScreenTests
         sf.Open(path)
         Assert.Equal(4, sf.NumFields)
         Assert.Equal("Elev", sf.Field(3).Name)
+        dlg.GetType().GetMethod("appendToTrackFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {path})
+        sf.Open(path)
+        Assert.Equal(4, sf.NumFields)
+        Dim linePath As String = IO.Path.GetDirectoryName(path) & "/line.shp"
+        dlg.GetType().GetMethod("createNewTrackLineFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {linePath})
+        sf.Open(linePath)
+        Assert.Equal(MapWinGIS.ShpfileType.SHP_POLYLINE, sf.ShapefileType)
+        Assert.Equal("MWShapeID", sf.Field(0).Name)
         Dim leave = dlg.GetType().GetMethod("txtTrackSensitivity_TextChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         dlg.txtTrackSensitivity.Text = "abc"
         seen = TestSupport.Answering(Sub() leave.Invoke(dlg, {dlg, EventArgs.Empty}))
@@ -98,7 +116,9 @@ Public Class ScreenTests
             Net.WebRequest.DefaultWebProxy = saved
             listener.Stop()
         End Try
+        Assert.StartsWith("prog=OnlineDataPlugin-", body)
         Assert.Contains("map+broke", body)
+        Assert.Contains("comments=Last Server", body)
         Assert.Equal("", log.TextBox1.Text)
     End Sub
 

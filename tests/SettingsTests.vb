@@ -120,6 +120,13 @@ Public Class SettingsTests
         TestSupport.Raise(dlg, "btnDelete_Click")
         Assert.Equal(count + 3, FontSymbols.Count)
         Assert.Equal(CShort(35), CType(FontSymbols(FontSymbols.Count), clsFontSymbol).CharNumber)
+        While FontSymbols.Count < 88
+            FontSymbols.Add(New clsFontSymbol With {.FontName = "DejaVu Sans", .CharNumber = 40})
+        End While
+        pick(5)
+        seen = TestSupport.Answering(Sub() TestSupport.Raise(dlg, "btnCopy_Click"))
+        Assert.Contains(seen, Function(t) t.StartsWith("GIS Module"))
+        Assert.Equal(88, FontSymbols.Count)
         dlg.Close()
         While FontSymbols.Count > count
             FontSymbols.Remove(FontSymbols.Count)
