@@ -39,7 +39,7 @@ Public Class frmErrorLog
         Else
             ' Line breaks are stripped so each exception takes one line, with the timestamp
             ' directly in front of its text.
-            TextBox1.Text &= vbCrLf & Now.ToString() & m_e.ToString.Replace(vbCrLf, "")
+            TextBox1.Text &= vbCrLf & Now.ToString() & m_e.ToString.Replace(Environment.NewLine, "")
             Me.Show()
         End If
 

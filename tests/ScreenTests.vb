@@ -308,6 +308,7 @@ Public Class ScreenJobTests
         handler.OnThreadException(Nothing, New Threading.ThreadExceptionEventArgs(New InvalidOperationException("layer broke")))
         Dim log As frmErrorLog = Application.OpenForms.OfType(Of frmErrorLog)().Last()
         Assert.Contains("layer broke", log.TextBox1.Text)
+        Assert.Single(log.TextBox1.Text.Trim().Split(ControlChars.Lf))
         log.Close()
         Dim known As New frmErrorLog
         Dim seen As List(Of String) = TestSupport.Answering(Sub() known.Add(New Exception("The remote name could not be resolved: 'x'")))
