@@ -35,6 +35,11 @@ Public Class ScreenTests
         Assert.Equal("Team 1", dlg.SpotGrid.Item(1, 0).Value)
         Assert.Equal("0-123", dlg.SpotGrid.Item(2, 0).Value)
         dlg.Close()
+        CType(pSpotBeaconsCol(1), clsSpot).ShowCallSign = True
+        pCapturedSpotCol.Add(New clsCapturedSpot With {.SpotName = "Team 1"})
+        frmMain.UpdateMapStyle()
+        Assert.Equal(1, frmMain.MapMain.NumLabels(frmMain.DrawingLayer))
+        pCapturedSpotCol.Clear()
         pSpotBeaconsCol.Clear()
         Dim gpx As String = TestSupport.NewFolder() & "/My_Tracks/BEACON_1.gpx"
         Call New clsGPX().CreateFile(gpx)
