@@ -52,10 +52,10 @@ Public Class frmGISMain
             Dim pTrail As New clsTrail
             pTrail.TrailLine = RoutesSF.Shape(i)
             pTrail.IdRec = i
-            pTrail.TrailName = CStr(Cell(RoutesSF, "Name", i))
+            pTrail.TrailName = Cell(RoutesSF, "Name", i)
             pTrail.TrailId = ToInteger(Cell(RoutesSF, "ID", i))
-            pTrail.Desc = CStr(Cell(RoutesSF, "Desc", i))
-            pTrail.Overlay = CStr(Cell(RoutesSF, "Overlay", i))
+            pTrail.Desc = Cell(RoutesSF, "Desc", i)
+            pTrail.Overlay = Cell(RoutesSF, "Overlay", i)
             pTrail.TrailColor = ToInteger(Cell(RoutesSF, "Color", i))
             pTrail.LineWidth = ToInteger(Cell(RoutesSF, "LineWidth", i))
             pTrail.StartElevation = ToDouble(Cell(RoutesSF, "StartElev", i), 0)
@@ -68,10 +68,10 @@ Public Class frmGISMain
             Dim pArea As New clsArea
             pArea.AreaPolygon = AreasSF.Shape(i)
             pArea.IdRec = i
-            pArea.Areaname = CStr(Cell(AreasSF, "Name", i))
+            pArea.Areaname = Cell(AreasSF, "Name", i)
             pArea.AreaID = ToInteger(Cell(AreasSF, "ID", i))
-            pArea.Desc = CStr(Cell(AreasSF, "Desc", i))
-            pArea.Overlay = CStr(Cell(AreasSF, "Overlay", i))
+            pArea.Desc = Cell(AreasSF, "Desc", i)
+            pArea.Overlay = Cell(AreasSF, "Overlay", i)
             pArea.AreaColor = ToInteger(Cell(AreasSF, "Color", i))
             pArea.POD = ToDouble(Cell(AreasSF, "POD", i), 0)
             pArea.PDEN = ToDouble(Cell(AreasSF, "PDEN", i), 0)
