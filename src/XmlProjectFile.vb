@@ -45,11 +45,13 @@ Public Class XmlProjectFile
         End Using
     End Sub
 
-    ''' <summary>Reads back what SaveConfig wrote; nothing happens when there is no file yet.</summary>
+    ''' <summary>Reads back what SaveConfig wrote, in place of the beacons and GPS units held; nothing happens when there is no file yet.</summary>
     Public Sub LoadConfig()
         If Not IO.File.Exists(ConfigPath) Then Exit Sub
         Dim doc As New XmlDocument
         doc.Load(ConfigPath)
+        pSpotBeaconsCol.Clear()
+        pGpsUnitsCol.Clear()
         For Each node As XmlElement In doc.DocumentElement.ChildNodes
             Select Case node.Name
                 Case "AppInfo" : ReadFields(node, GetType(AppInfo), Nothing)
