@@ -65,11 +65,6 @@ Namespace ComctlLib
             m_view.Items.Add(i.Item)
             Return i
         End Function
-        Public ReadOnly Property Count As Integer
-            Get
-                Return m_view.Items.Count
-            End Get
-        End Property
     End Class
 End Namespace
 

@@ -81,12 +81,6 @@ Namespace AxMapWinGIS
             m_ext.SetBounds(x0 - pad, y0 - pad, 0, x1 + pad, y1 + pad, 0)
         End Sub
 
-        Public ReadOnly Property NumLayers As Integer
-            Get
-                Return m_layers.Count
-            End Get
-        End Property
-
         Public Function GetObject(ByVal LayerHandle As Integer) As Object
             Dim lyr As Layer = FindLayer(LayerHandle)
             Return If(lyr Is Nothing, Nothing, lyr.Item)
