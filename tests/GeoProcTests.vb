@@ -40,7 +40,17 @@ Public Class GeoProcTests
         Assert.Equal(-123.0, x, 9)
         x = -123 : y = 45
         Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, "+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs", "+proj=longlat +ellps=clrk66 +towgs84=-8,160,176,0,0,0,0 +no_defs"))
-        Assert.NotEqual(-123.0, x, 4)
+        Assert.Equal(-122.99880973, x, 6)
+        Assert.Equal(45.00019489, y, 6)
+        ' Lambert conformal conic in US feet and transverse Mercator, against cs2cs.
+        x = -122 : y = 37.5
+        Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, Nad83LonLat, "+proj=lcc +lat_1=38.43333333333333 +lat_2=37.06666666666667 +lat_0=36.5 +lon_0=-120.5 +x_0=2000000.0001016 +y_0=500000.0001016001 +ellps=GRS80 +datum=NAD83 +units=us-ft +no_defs"))
+        Assert.Equal(6126548.244, x, 2)
+        Assert.Equal(2008012.813, y, 2)
+        x = -84 : y = 33
+        Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, Nad83LonLat, "+proj=tmerc +lat_0=30 +lon_0=-84.16666666666667 +k=0.9999 +x_0=700000 +y_0=0 +ellps=GRS80 +datum=NAD83 +units=m +no_defs"))
+        Assert.Equal(715573.987, x, 2)
+        Assert.Equal(332613.719, y, 2)
         Assert.Equal(10, MapWinGeoProc.SpatialReference.GetUTMZone(-123))
         Assert.Equal(1, MapWinGeoProc.SpatialReference.GetUTMZone(-180))
         Assert.Equal(60, MapWinGeoProc.SpatialReference.GetUTMZone(180))
