@@ -198,8 +198,6 @@ ErrorHandler:
         If UTMGridColor = 0 Then UTMGridColor = ColorTranslator.ToOle(SystemColors.ControlDark)
         If LatLonGridColor = 0 Then LatLonGridColor = ColorTranslator.ToOle(SystemColors.ControlDark)
         If UTMGridWidth = 0 Then UTMGridWidth = 1
-        ' The degree width is always reset to 0, whatever value was loaded.
-        LatLonGridWidthDeg = 0
         If LatLonGridWidthMin = 0 Then LatLonGridWidthMin = 5
 
         Dim mIDX As Short

@@ -183,6 +183,10 @@ Partial Public Class frmGPSControl
         cfg.SaveConfig()
     End Sub
 
+    Private Sub frmGPSControl_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        SaveSettings()
+    End Sub
+
     ''' <summary>Chooses the track points file: an existing one gets the chosen columns, a new one is created.</summary>
     Private Sub btnTrackPath_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTrackPath.Click
         Using dlg As New SaveFileDialog With {.Filter = "Shapefiles (*.shp)|*.shp", .OverwritePrompt = False}

@@ -58,6 +58,10 @@ Public Class frmLabelEdit
             cbxJustify.Text = llab.Justification
             cbxField.SelectedIndex = llab.LabelField
             PictureBox1.BackColor = Colors.IntegerToColor(llab.Color)
+            clr = llab.Color
+            fnt = llab.FontFamily
+            CType(Me.Controls.Find(llab.Position, True)(0), RadioButton).Checked = True
+            pos = llab.Position
 
         Else 'if there are no previous label peramaters set the combo boxes to the default 
             cboSize.Text = 8

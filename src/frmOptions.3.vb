@@ -94,9 +94,7 @@ Partial Friend Class frmOptions
         AppOptions.LatLonGridWidthDeg = latD
         AppOptions.LatLonGridWidthMin = latM
 
-        ' This reads ShowUTMGrid as it stood before this click, because ShowUTMGrid is reassigned
-        ' further down.
-        If AppOptions.ShowUTMGrid = True Then
+        If chkShowUTMGrid.Checked = True Then
             AppOptions.GridRounding = CInt(TextBox1.Text)
             AppOptions.GratRounding = CInt(TextBox1.Text)
         End If

@@ -614,15 +614,13 @@ WEXIT:
         Dim Item As Short
         Dim e As System.Exception
         Try
-            ' Positions 1 to 7 are the default symbols; a font symbol's position minus 7 is its
-            ' 1-based index, so position 9 gives Item 2.
-            Item = slPosition - 7
-            If slPosition > 7 Then
-                'NOTE: For the delete to actually work, Item must be <= FontSymbols.Count
+            ' Positions 1 to 4 are the default symbols; cell N shows FontSymbols(N).
+            Item = slPosition
+            If slPosition > 4 Then
                 If Item <= FontSymbols.Count Then
                     FontSymbols.Remove(slPosition)
                 End If
-            ElseIf slPosition >= 1 And slPosition <= 7 Then
+            ElseIf slPosition >= 1 And slPosition <= 4 Then
                 MsgBox("This is a default symbol and cannot be deleted", , "GIS Module")
             End If
             SymbolList.Refresh()

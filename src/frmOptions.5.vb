@@ -449,9 +449,7 @@ ErrHandler:
 
         AppOptions.LatLonGridWidthDeg = degrees
         AppOptions.LatLonGridWidthMin = minutes
-        ' This reads ShowUTMGrid as last saved, because it is updated only further down. Moving
-        ' the grid-visibility lines above this would change which rounding value gets written.
-        If AppOptions.ShowUTMGrid = True Then
+        If chkShowUTMGrid.Checked = True Then
             AppOptions.GridRounding = CInt(TextBox1.Text)
         Else
             AppOptions.GratRounding = CInt(TextBox1.Text)

@@ -169,6 +169,7 @@ Public Class frmSpotSetup
             updSpot.SpotCharSize = CInt(frmSettings.cboCharSize.Text)
             updSpot.UnitID = frmSettings.txtUnitId.Text
             updSpot.LogMessages = frmSettings.cbxLogMessages.Checked
+            updSpot.ShowCallSign = frmSettings.cbxCallSign.Checked
 
             pSpotBeaconsCol.Remove(rwIndex + 1)
             ' The edited item goes back at its old position. Once the last item is removed, Before

@@ -89,7 +89,9 @@ Public Class ScreenTests
         leave.Invoke(dlg, {dlg, EventArgs.Empty})
         Assert.Equal("13", dlg.txtTrackSensitivity.Text)
         Assert.Equal(13, AppInfo.TrackingTolerance)
+        dlg.chkbxLogDate.Checked = False
         dlg.Close()
+        Assert.False(g_Settings.LogDate)
         Dim health As New frmUnitHealth
         health.Show()
         Assert.Equal("No GPS connected", health.grdUnitHealth.Rows(0).Cells(0).Value)
@@ -166,10 +168,12 @@ Public Class ScreenJobTests
         TestSupport.Answering(Sub() dlg.mnuEditBeacon.PerformClick(), Click(Of frmAddSpot)(Sub(f)
                                                                                              shown = f.txtCallSign.Text
                                                                                              f.txtCallSign.Text = "Air 2"
+                                                                                             f.cbxCallSign.Checked = True
                                                                                              f.btnAdd.PerformClick()
                                                                                          End Sub))
         Assert.Equal("Team 2", shown)
         Assert.Equal("Air 2", CType(pSpotBeaconsCol(2), clsSpot).ICCallSign)
+        Assert.True(CType(pSpotBeaconsCol(2), clsSpot).ShowCallSign)
         Assert.Equal("Air 2", dlg.SpotGrid.Item(1, 1).Value)
         Assert.Contains("<ICCallSign>Air 2</ICCallSign>", IO.File.ReadAllText(IO.Path.Combine(XmlProjectFile.GetApplicationDataDir(), "config.xml")))
         dlg.SpotGrid.ClearSelection()
@@ -250,21 +254,24 @@ Public Class ScreenJobTests
             frmMain.Legend.SelectedIndex = 1
             pLayerLabelCol.Clear()
             For Each size In {"12", "14"}
-                Dim shown As String = Nothing
+                Dim shown As String = Nothing, ticked As Boolean
                 TestSupport.Answering(Sub() frmMain.mnuLabelLayer.PerformClick(), Click(Of frmLabelEdit)(Sub(f)
                                                                                                               shown = f.cboSize.Text
+                                                                                                              ticked = f.cm.Checked
                                                                                                               f.cbxField.SelectedIndex = 0
                                                                                                               f.cboSize.SelectedIndex = f.cboSize.Items.IndexOf(CInt(size))
-                                                                                                              f.cm.Checked = True
+                                                                                                              If size = "12" Then f.cm.Checked = True : f.clr = 255 : f.fnt = "DejaVu Serif"
                                                                                                               f.Button2.PerformClick()
                                                                                                           End Sub))
-                If size = "14" Then Assert.Equal("12", shown)
+                If size = "14" Then Assert.Equal("12", shown) : Assert.True(ticked)
             Next
             Assert.Equal(1, pLayerLabelCol.Count)
             Dim stored As clsLayerLabel = pLayerLabelCol(1)
             Assert.Equal("Routes_LN", stored.Name)
             Assert.Equal(14, stored.Size)
             Assert.Equal("cm", stored.Position)
+            Assert.Equal(255, stored.Color)
+            Assert.Equal("DejaVu Serif", stored.FontFamily)
             Assert.Equal(2, frmMain.MapMain.NumLabels(frmMain.RoutesLayer))
         Finally
             pLayerLabelCol.Clear()

@@ -116,10 +116,13 @@ Public Class SettingsTests
         seen = TestSupport.Answering(Sub() TestSupport.Raise(dlg, "btnDelete_Click"))
         Assert.Single(seen)
         Assert.Equal(count + 4, FontSymbols.Count)
-        listDown.Invoke(dlg, {dlg.SymbolList, New MouseEventArgs(MouseButtons.Left, 1, 7 * 34 + 10, 10, 0)})
-        TestSupport.Raise(dlg, "btnDelete_Click")
+        listDown.Invoke(dlg, {dlg.SymbolList, New MouseEventArgs(MouseButtons.Left, 1, 4 * 34 + 10, 10, 0)})
+        Assert.Empty(TestSupport.Answering(Sub() TestSupport.Raise(dlg, "btnDelete_Click")))
         Assert.Equal(count + 3, FontSymbols.Count)
-        Assert.Equal(CShort(35), CType(FontSymbols(FontSymbols.Count), clsFontSymbol).CharNumber)
+        Assert.Equal(CShort(34), CType(FontSymbols(5), clsFontSymbol).CharNumber)
+        listDown.Invoke(dlg, {dlg.SymbolList, New MouseEventArgs(MouseButtons.Left, 1, 3 * 34 + 10, 34 + 10, 0)})
+        Assert.Empty(TestSupport.Answering(Sub() TestSupport.Raise(dlg, "btnDelete_Click")))
+        Assert.Equal(count + 3, FontSymbols.Count)
         While FontSymbols.Count < 88
             FontSymbols.Add(New clsFontSymbol With {.FontName = "DejaVu Sans", .CharNumber = 40})
         End While
@@ -152,12 +155,15 @@ Public Class SettingsTests
     <Fact>
     Public Sub OptionsOkKeepsSettingsAfterRestart()
         TestSupport.Start()
+        AppOptions.ShowUTMGrid = False
         Dim dlg As New frmOptions
         dlg.Show()
         dlg.chkShading.Checked = True
         dlg._rbColorScheme_2.Checked = True
         dlg.txtUTMGridWidth.Text = "3"
         dlg.chkShowUTMGrid.Checked = True
+        dlg.TextBox1.Text = "250"
+        dlg.txtLatLonGridDegrees.Text = "1"
         dlg.cbxAutoSave.Checked = True
         dlg.txtAutoSaveFreq.Text = "5"
         dlg.txtSmtp.Text = "smtp.example.org"
@@ -169,6 +175,7 @@ Public Class SettingsTests
         Assert.True(frmMain.tmrAutoSave.Enabled)
         Assert.Equal(300000, frmMain.tmrAutoSave.Interval)
         AppOptions.ColorByte = 0 : AppOptions.ShowUTMGrid = False : AppOptions.UTMGridWidth = 0 : AppOptions.pAutoSave = False
+        AppOptions.GridRounding = 0 : AppOptions.LatLonGridWidthDeg = 0
         AppInfo.SmtpServer = "" : AppInfo.SMTPPort = ""
         pMessageEmailsCol.Clear()
         Options.Load()
@@ -177,6 +184,8 @@ Public Class SettingsTests
         Assert.Equal(3, AppOptions.ColorByte)
         Assert.True(AppOptions.ShowUTMGrid)
         Assert.Equal(3, AppOptions.UTMGridWidth)
+        Assert.Equal(250, AppOptions.GridRounding)
+        Assert.Equal(1, AppOptions.LatLonGridWidthDeg)
         Assert.True(AppOptions.pAutoSave)
         Assert.Equal("smtp.example.org", AppInfo.SmtpServer)
         Assert.Equal("587", AppInfo.SMTPPort)
