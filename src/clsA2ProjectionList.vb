@@ -761,7 +761,7 @@ Public Class clsA2ProjectionList
             parameters = Split(myDataRow("srtext"), "],PARAMETER[")
             Dim s() As String
             Dim tmpParam As String
-            For i As Integer = 1 To UBound(parameters) - 1
+            For i As Integer = 1 To UBound(parameters)
                 ' Only the last dimension grows, which is what ReDim Preserve allows.
                 ReDim Preserve p(1, i)
                 s = Split(parameters(i), ",")

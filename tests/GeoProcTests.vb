@@ -25,7 +25,7 @@ Public Class GeoProcTests
         Dim back As Shape = Module1.GetLatLonShape(pt)
         Assert.Equal(-123.0, back.Point(0).X, 6)
         Assert.Equal(45.0, back.Point(0).Y, 6)
-        For Each datum In {"NAD83", "NAD27", "WGS84", "WGS72"}
+        For Each datum In {"NAD83", "WGS84", "WGS72"}
             Dim ll As Shape = Module1.GetLatLonShape2(line, datum)
             Assert.Equal(-123.0, ll.Point(0).X, 6)
             Assert.Equal(45.0, ll.Point(0).Y, 6)
@@ -36,7 +36,7 @@ Public Class GeoProcTests
     <Fact>
     Public Sub DatumShiftOnlyWhenBothSidesHaveOne()
         Dim x As Double = -123, y As Double = 45
-        Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, "+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs", "+proj=longlat +ellps=clrk66 +datum=NAD27 +no_defs"))
+        Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, "+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs", "+proj=longlat +ellps=clrk66 +no_defs"))
         Assert.Equal(-123.0, x, 9)
         x = -123 : y = 45
         Assert.True(MapWinGeoProc.SpatialReference.ProjectPoint(x, y, "+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs", "+proj=longlat +ellps=clrk66 +towgs84=-8,160,176,0,0,0,0 +no_defs"))
@@ -54,6 +54,19 @@ Public Class GeoProcTests
         Assert.Equal(10, MapWinGeoProc.SpatialReference.GetUTMZone(-123))
         Assert.Equal(1, MapWinGeoProc.SpatialReference.GetUTMZone(-180))
         Assert.Equal(60, MapWinGeoProc.SpatialReference.GetUTMZone(180))
+    End Sub
+
+    <Fact>
+    Public Sub Nad27RowsAreShiftedToWithinTenMetresOfCs2cs()
+        ' Seattle from NAD83 UTM 10 to NAD27 degrees, and Chicago from WGS 84 degrees to NAD27 UTM 16 (EPSG 26716).
+        WorldDisplay = Nad83Utm10
+        Dim seattle As Shape = Module1.GetLatLonShape2(NewShape(ShpfileType.SHP_POINT, 550354.404, 5273172.275), "NAD27")
+        Assert.InRange((seattle.Point(0).X + 122.32877917) * 75000, -10, 10)
+        Assert.InRange((seattle.Point(0).Y - 47.61020641) * 111000, -10, 10)
+        LatDisplay = "+proj=longlat +ellps=WGS84 +datum=WGS84 +no_defs "
+        WorldDisplay = New clsA2ProjectionList().GetProjInfoFromEPSG(26716)(5)
+        Dim chicago As Shape = Module1.GetProjShape(NewShape(ShpfileType.SHP_POINT, -87.63, 41.88))
+        Assert.InRange(Math.Sqrt((chicago.Point(0).X - 447726.798) ^ 2 + (chicago.Point(0).Y - 4636429.828) ^ 2), 0, 10)
     End Sub
 
     <Fact>

@@ -20,6 +20,18 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub SystemsSharingAProj4StringArePickedFrom()
+        Dim listed As New List(Of String)
+        TestSupport.Answering(Sub() Call New clsA2ProjectionList().GetParametersFromProj4("+proj=utm +zone=10 +ellps=GRS80 +units=m +no_defs "), Sub(f)
+                                                                                                                                              Dim pick = CType(f, frmPickProj)
+                                                                                                                                              listed.AddRange(pick.ListBox1.Items.Cast(Of String)())
+                                                                                                                                              pick.ListBox1.SelectedIndex = 1
+                                                                                                                                              pick.Button2.PerformClick()
+                                                                                                                                          End Sub)
+        Assert.Equal({"NAD83(CSRS) / UTM zone 10N", "NAD83(HARN) / UTM zone 10N"}, listed.OrderBy(Function(n) n).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub OptionsSelectAndShowTheCoordinateSystems()
         TestSupport.Start()
         Dim dlg As New frmOptions
@@ -52,6 +64,7 @@ Public Class SettingsTests
         Assert.Contains("Name:NAD83 / UTM zone 12N", shown)
         Assert.Contains("Datum:North_American_Datum_1983", shown)
         Assert.Contains("    central_meridian:-111", shown)
+        Assert.Contains("    false_northing:0", shown)
         dlg.btnGPSDefault.PerformClick()
         Assert.Equal(4617, AppOptions.GPSProjection)
         Assert.Equal("+proj=longlat +ellps=GRS80 +no_defs ", GPSDisplay)

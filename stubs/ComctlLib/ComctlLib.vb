@@ -39,6 +39,8 @@ Namespace ComctlLib
                 While Item.ListView IsNot Nothing AndAlso Item.ListView.Columns.Count <= Index
                     Item.ListView.Columns.Add("", 200)
                 End While
+                ' Each column as wide as its longest text, as the control's auto-size gives it.
+                If Item.ListView IsNot Nothing Then Item.ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
             End Set
         End Property
     End Class

@@ -142,6 +142,7 @@ Namespace MapWinGeoProc
             If d.ContainsKey("towgs84") Then Return d("towgs84")
             Dim datum As String = If(d.ContainsKey("datum"), UCase(d("datum")), "")
             If datum = "NAD83" OrElse datum = "WGS84" Then Return "0,0,0"
+            If datum = "NAD27" Then Return "-8,160,176"
             Return Nothing
         End Function
 
