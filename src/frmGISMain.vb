@@ -15,12 +15,14 @@ Public Class frmGISMain
     Public AreasLayer As Integer = -1
     Public DrawingLayer As Integer = -1
     Private m_BeaconDrawing As Integer = -1
+    Private m_TextDrawing As Integer = -1
+    Private m_EnterText As Boolean
 
     Public Sub New()
         InitializeComponent()
-        tmrAutoSave.Interval = Math.Max(1, CInt(AppOptions.pAutoSaveFreq))
+        tmrAutoSave.Interval = If(AppOptions.pAutoSaveFreq < 1, 600000, CInt(AppOptions.pAutoSaveFreq))
         tmrAutoSave.Enabled = AppOptions.pAutoSave
-        tmrAutoBackup.Interval = Math.Max(1, CInt(AppOptions.pAutoBackupFreq))
+        tmrAutoBackup.Interval = If(AppOptions.pAutoBackupFreq < 1, 600000, CInt(AppOptions.pAutoBackupFreq))
         tmrAutoBackup.Enabled = AppOptions.pAutoBackup
         OpenDefaultMap()
     End Sub
@@ -63,6 +65,26 @@ Public Class frmGISMain
             pTrail.DescElevation = ToDouble(Cell(RoutesSF, "DescElev", i), 0)
             pTrail.AscElevation = ToDouble(Cell(RoutesSF, "AscElev", i), 0)
             pDefaultTrailsCol.Add(pTrail)
+        Next
+        ' Buffer Route's polygons: drawing rows Buffer1 to Buffer10 (column 1) of the route whose ID
+        ' is in column 2, colour "R|G|B" in column 17. The width follows from the polygon's area A
+        ' and the route's length L, A = 2wL + pi*w^2.
+        For i As Integer = 0 To DrawingSF.NumShapes - 1
+            Dim kind As String = CStr(If(DrawingSF.CellValue(1, i), ""))
+            If Not kind Like "Buffer*" Then Continue For
+            For Each pTrail As clsTrail In pDefaultTrailsCol
+                If pTrail.TrailId <> ToInteger(CStr(DrawingSF.CellValue(2, i))) Then Continue For
+                Dim L As Double = 0
+                For j As Integer = 1 To pTrail.TrailLine.numPoints - 1
+                    L += Math.Sqrt((pTrail.TrailLine.Point(j).X - pTrail.TrailLine.Point(j - 1).X) ^ 2 + (pTrail.TrailLine.Point(j).Y - pTrail.TrailLine.Point(j - 1).Y) ^ 2)
+                Next
+                Dim rgb() As String = Split(CStr(DrawingSF.CellValue(17, i)), "|")
+                CallByName(pTrail, kind, CallType.Let, DrawingSF.Shape(i))
+                CallByName(pTrail, kind & "Width", CallType.Let, Math.Round((Math.Sqrt(L * L + Math.PI * DrawingSF.Shape(i).Area) - L) / Math.PI))
+                CallByName(pTrail, kind & "Color", CallType.Let, MapWinUtility.Colors.ColorToInteger(Color.FromArgb(ToInteger(rgb(0)), ToInteger(rgb(1)), ToInteger(rgb(2)))))
+                pTrail.numBuffer = Math.Max(pTrail.numBuffer, ToInteger(Mid(kind, 7)))
+                pTrail.BufferVisible = True
+            Next
         Next
         For i As Integer = 0 To AreasSF.NumShapes - 1
             Dim pArea As New clsArea
@@ -148,15 +170,20 @@ Public Class frmGISMain
                 If pSpot.ShowCallSign Then MapMain.AddLabel(DrawingLayer, pSpot.ICCallSign, CUInt(pSpot.pColor And &HFFFFFF), pCaptured.MapPnt.X, pCaptured.MapPnt.Y, AxMapWinGIS.tkHJustification.hjLeft)
             Next
         Next
+        ' The texts placed with Enter Text.
+        If m_TextDrawing <> -1 Then MapMain.ClearDrawing(m_TextDrawing)
+        m_TextDrawing = MapMain.NewDrawing(tkDrawReferenceList.dlSpatiallyReferencedList)
+        For Each pText As clsText In pTextCol
+            MapMain.DrawText(pText.x, pText.y, pText.Text, pText.Font, pText.size, CUInt(pText.Color And &HFFFFFF))
+        Next
         MapMain.Refresh()
     End Sub
 
-    ''' <summary>Writes the map's layers and the configuration to disk.</summary>
+    ''' <summary>Writes the program's own layers (routes, areas, drawing) and the configuration to disk.</summary>
     Public Sub SaveMap()
         SaveRunning = True
         Try
-            For Each entry As MapLegend.LegendEntry In Legend.Items
-                Dim sf As MapWinGIS.Shapefile = MapMain.GetObject(entry.Handle)
+            For Each sf As MapWinGIS.Shapefile In {RoutesSF, AreasSF, DrawingSF}
                 sf.StartEditingShapes(True)
                 sf.StopEditingShapes(True, True)
             Next
@@ -177,12 +204,21 @@ Public Class frmGISMain
         End Try
     End Sub
 
+    ' Mono raises a timer's Tick outside Application.ThreadException; its errors are handed on there.
     Private Sub tmrAutoSave_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoSave.Tick
-        SaveMap()
+        Try
+            SaveMap()
+        Catch ex As Exception
+            Application.OnThreadException(ex)
+        End Try
     End Sub
 
     Private Sub tmrAutoBackup_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoBackup.Tick
-        BackupMap()
+        Try
+            BackupMap()
+        Catch ex As Exception
+            Application.OnThreadException(ex)
+        End Try
     End Sub
 
     ''' <summary>The forwarding lists can be edited (Options, Message Center) while either forwarding switch is on.</summary>
@@ -266,9 +302,22 @@ Public Class frmGISMain
     End Sub
 
     Private Sub mnuEnterText_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEnterText.Click
+        m_EnterText = True
+        lblStatus.Text = "Click the map where the text goes"
+    End Sub
+
+    ''' <summary>After Enter Text, a click on the map asks for the text and places it there.</summary>
+    Private Sub MapMain_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MapMain.MouseDown
+        If Not m_EnterText Then Exit Sub
+        m_EnterText = False
+        lblStatus.Text = ""
         Dim dlg As New frmTrailName
         dlg.ShowDialog()
-        If dlg.OkClicked Then lblStatus.Text = "Text: " & dlg.Text1.Text & " (" & dlg.cboFontList.Text & ", " & dlg.cboFontSizes.Text & ")"
+        If Not dlg.OkClicked Then Exit Sub
+        Dim pText As New clsText With {.Text = dlg.Text1.Text, .Font = dlg.cboFontList.Text, .size = CInt(dlg.cboFontSizes.Text), .Color = dlg.FontColor}
+        MapMain.PixelToProj(e.X, e.Y, pText.x, pText.y)
+        pTextCol.Add(pText)
+        UpdateMapStyle()
     End Sub
 
     Private Sub mnuKmlAction_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuKmlAction.Click
@@ -280,7 +329,12 @@ Public Class frmGISMain
     Private Sub mnuWait_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuWait.Click
         Dim dlg As New frmSynchronousWait(30000)
         dlg.lblCurrentTask.Text = "Current Task: none"
-        dlg.ShowDialog()
+        dlg.Show()
+        Dim t As New Timer With {.Interval = 30000, .Enabled = True}
+        AddHandler t.Tick, Sub()
+                               t.Dispose()
+                               dlg.Close()
+                           End Sub
     End Sub
 
     Private Sub mnuWmsUrl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuWmsUrl.Click
@@ -324,7 +378,7 @@ Public Class MapLegend
     End Class
 
     Public Sub AddLayer(ByVal Handle As Integer, ByVal Name As String)
-        Items.Add(New LegendEntry With {.Handle = Handle, .Name = Name})
+        SelectedIndex = Items.Add(New LegendEntry With {.Handle = Handle, .Name = Name})
     End Sub
 
     ''' <summary>The handle of the selected layer, or -1 when none is selected.</summary>

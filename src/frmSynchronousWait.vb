@@ -3,6 +3,8 @@
 ''' </summary>
 Public Class frmSynchronousWait
     Private m_TimeoutLength As Integer
+    ' Mono raises Move before Load; bounds are stored only once Load has read the stored ones.
+    Private m_Loaded As Boolean
 
     Public Sub New(ByVal TimeoutLength As Integer)
         InitializeComponent()
@@ -25,12 +27,14 @@ Public Class frmSynchronousWait
                 And regMapWin.GetValue(Me.Name & "_w").ToString <> "" _
                 And regMapWin.GetValue(Me.Name & "_h").ToString <> "" Then
                 ' Values are written as integers and parsed invariantly, so saved bounds read
-                ' back unchanged.
+                ' back unchanged. Manual keeps the centred start position from replacing them.
+                Me.StartPosition = FormStartPosition.Manual
                 Me.Location = New System.Drawing.Point(Double.Parse(regMapWin.GetValue(Me.Name & "_x").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_y").ToString, System.Globalization.CultureInfo.InvariantCulture()))
                 Me.Size = New System.Drawing.Size(Double.Parse(regMapWin.GetValue(Me.Name & "_w").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_h").ToString, System.Globalization.CultureInfo.InvariantCulture()))
             End If
         Catch
         End Try
+        m_Loaded = True
     End Sub
 
     Private Sub form_Move(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Move
@@ -38,7 +42,7 @@ Public Class frmSynchronousWait
         regMapWin = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
         ' Nothing is stored while hidden, as during designer setup, or while minimized, so
         ' only on-screen bounds persist.
-        If Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
+        If m_Loaded And Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
             regMapWin.SetValue(Me.Name & "_x", Me.Location.X)
             regMapWin.SetValue(Me.Name & "_y", Me.Location.Y)
             regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)
@@ -49,7 +53,7 @@ Public Class frmSynchronousWait
     Private Sub form_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         Dim regMapWin As Microsoft.Win32.RegistryKey
         regMapWin = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
-        If Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
+        If m_Loaded And Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
             regMapWin.SetValue(Me.Name & "_x", Me.Location.X)
             regMapWin.SetValue(Me.Name & "_y", Me.Location.Y)
             regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)

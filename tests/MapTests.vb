@@ -72,6 +72,43 @@ Public Class MapTests
     End Sub
 
     <Fact>
+    Public Sub RouteBuffersComeBackAfterTheMapIsOpenedAgain()
+        TestSupport.Start()
+        Dim saved As String = DefaultMapPath
+        DefaultMapPath = TestSupport.NewFolder()
+        Try
+            Dim sf As MapWinGIS.Shapefile = Module1.OpenShapefile(DefaultMapPath, "Routes_LN")
+            AddLine(sf, "Ridge", 0, 0, 1000, 0)
+            sf.EditCellValue(3, 0, 42)
+            sf.StopEditingShapes()
+            pDefaultTrailsCol.Clear()
+            Dim main As New frmGISMain
+            Dim dlg As New frmBufferTrails With {.sf = main.DrawingSF}
+            dlg.UpdateValues()
+            dlg.Show()
+            dlg.txtBuffer1.Text = "100"
+            dlg.bntBuffer.PerformClick()
+            pDefaultTrailsCol.Clear()
+            main = New frmGISMain
+            Dim trail As clsTrail = pDefaultTrailsCol(1)
+            Assert.Equal(1, trail.numBuffer)
+            Assert.Equal(100.0, trail.Buffer1Width)
+            Assert.Equal(MapWinUtility.Colors.ColorToInteger(dlg.PictureBox1.BackColor), trail.Buffer1Color)
+            dlg = New frmBufferTrails With {.sf = main.DrawingSF}
+            dlg.UpdateValues()
+            dlg.Show()
+            Assert.False(dlg.txtBuffer1.Enabled)
+            dlg.txtBuffer2.Text = "200"
+            dlg.bntBuffer.PerformClick()
+            Assert.Equal("Buffer2", main.DrawingSF.CellValue(1, 1))
+            dlg.Close()
+        Finally
+            pDefaultTrailsCol.Clear()
+            DefaultMapPath = saved
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HandMadeRoutesFileShowsAsRoutesAndLayers()
         TestSupport.Start()
         Dim saved As String = DefaultMapPath
@@ -83,7 +120,10 @@ Public Class MapTests
             sf.StopEditingShapes()
             pDefaultTrailsCol.Clear()
             pDefaultAreasCol.Clear()
+            AppOptions.pAutoSaveFreq = 0
             Dim main As New frmGISMain
+            Assert.Equal(600000, main.tmrAutoSave.Interval)
+            Assert.Equal(main.DrawingLayer, main.Legend.SelectedLayer)
             Assert.Equal(2, GetAllTrails().Count)
             Assert.Equal("Creek trail", CType(GetAllTrails()(2), clsTrail).TrailName)
             main.Legend.SelectedIndex = 1
@@ -93,7 +133,19 @@ Public Class MapTests
             Assert.Equal(28, main.DrawingSF.NumFields)
             main.BackupMap()
             Assert.True(IO.File.Exists(DefaultMapPath & "_Backup/Routes_LN.shp"))
+            ' A layer added with File > Add Layer, with a date the map stand-in would write as text: auto-save leaves it alone.
+            Dim extra As String = TestSupport.NewFolder() & "/extra.shp"
+            Using w = NetTopologySuite.IO.Esri.Shapefile.OpenWrite(extra, New NetTopologySuite.IO.Esri.Shapefiles.Writers.ShapefileWriterOptions(NetTopologySuite.IO.Esri.ShapeType.Point, New NetTopologySuite.IO.Esri.Dbf.Fields.DbfDateField("When")))
+                w.Geometry = New NetTopologySuite.Geometries.Point(5, 5)
+                w.Fields(0).Value = New Date(2020, 5, 17)
+                w.Write()
+            End Using
+            Dim before() As Byte = IO.File.ReadAllBytes(IO.Path.ChangeExtension(extra, ".dbf"))
+            Dim extraSF As New MapWinGIS.Shapefile
+            extraSF.Open(extra)
+            main.AddMapLayer(extraSF)
             main.SaveMap()
+            Assert.Equal(before, IO.File.ReadAllBytes(IO.Path.ChangeExtension(extra, ".dbf")))
             Assert.False(SaveRunning)
         Finally
             pDefaultTrailsCol.Clear()

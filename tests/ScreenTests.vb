@@ -284,19 +284,33 @@ Public Class ScreenJobTests
     <Fact>
     Public Sub SmallScreensReturnTheirValues()
         TestSupport.Start()
-        TestSupport.Answering(Sub() frmMain.mnuEnterText.PerformClick(), Click(Of frmTrailName)(Sub(f)
-                                                                                                     f.Text1.Text = "Command post"
-                                                                                                     f.Command1.PerformClick()
-                                                                                                 End Sub))
-        Assert.StartsWith("Text: Command post", frmMain.lblStatus.Text)
+        Dim clickMap As Action = Sub() frmMain.GetType().GetMethod("MapMain_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMain, {frmMain.MapMain, New MouseEventArgs(MouseButtons.Left, 1, 40, 30, 0)})
+        TestSupport.Answering(AddressOf frmMain.mnuEnterText.PerformClick)
+        TestSupport.Answering(clickMap, Click(Of frmTrailName)(Sub(f)
+                                                                    f.Text1.Text = "Command post"
+                                                                    f.Command1.PerformClick()
+                                                                End Sub))
+        Dim x, y As Double
+        frmMain.MapMain.PixelToProj(40, 30, x, y)
+        Dim placed As clsText = pTextCol(pTextCol.Count)
+        Assert.Equal("Command post", placed.Text)
+        Assert.Equal(x, placed.x)
+        Assert.Equal(y, placed.y)
+        TestSupport.Answering(AddressOf frmMain.mnuEnterText.PerformClick)
+        TestSupport.Answering(clickMap)
+        Assert.Equal(1, pTextCol.Count)
+        pTextCol.Clear()
         TestSupport.Answering(Sub() frmMain.mnuKmlAction.PerformClick(), Click(Of frmKmlAction)(Sub(f) f.btnKmlEmail.PerformClick()))
         Assert.Equal("KML: e-mail", frmMain.lblStatus.Text)
         TestSupport.Answering(Sub() frmMain.mnuWmsUrl.PerformClick(), Click(Of frmTrapWMSURL)(Sub(f) f.TextBox1.Text = "http://127.0.0.1/wms"))
         Assert.Equal("WMS URL: http://127.0.0.1/wms", frmMain.lblStatus.Text)
+        TestSupport.Answering(AddressOf frmMain.mnuWait.PerformClick)
+        Dim wait As frmSynchronousWait = Application.OpenForms.OfType(Of frmSynchronousWait)().Last()
+        Assert.False(wait.Modal)
+        wait.Close()
         Dim opened As New List(Of String)
-        TestSupport.Answering(Sub() frmMain.mnuWait.PerformClick(), Sub(f) opened.Add(f.Name))
         TestSupport.Answering(Sub() frmMain.mnuImage.PerformClick(), Sub(f) opened.Add(f.Name))
-        Assert.Equal({"frmSynchronousWait", "frmImageTest"}, opened.ToArray())
+        Assert.Equal({"frmImageTest"}, opened.ToArray())
     End Sub
 
     <Fact>

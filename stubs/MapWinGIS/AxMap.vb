@@ -26,10 +26,13 @@ Namespace AxMapWinGIS
             Public FontSize As Integer = 8
         End Class
 
+        ''' <summary>A circle, or a text when Text is set.</summary>
         Private Class Circle
             Public X, Y, Radius As Double
             Public Color As UInteger
             Public Fill As Boolean
+            Public Text, FontName As String
+            Public FontSize As Integer
         End Class
 
         Private ReadOnly m_layers As New List(Of Layer)
@@ -57,24 +60,25 @@ Namespace AxMapWinGIS
             Return m_layers.Find(Function(l) l.Handle = LayerHandle)
         End Function
 
-        ''' <summary>Adds a layer (a Shapefile); the first layer with shapes sets the map's extents.</summary>
+        ''' <summary>Adds a layer (a Shapefile); the map's extents then cover the shapes of all its layers.</summary>
         Public Function AddLayer(ByVal Obj As Object, ByVal Visible As Boolean) As Integer
             Dim lyr As New Layer With {.Handle = m_nextHandle, .Item = Obj, .Visible = Visible}
             m_nextHandle += 1
             If TypeOf Obj Is ShapefileClass Then lyr.Name = IO.Path.GetFileNameWithoutExtension(CType(Obj, ShapefileClass).Filename)
-            Dim first As Boolean = Not m_layers.Exists(Function(l) l.Item IsNot Nothing AndAlso CType(l.Item, ShapefileClass).NumShapes > 0)
             m_layers.Add(lyr)
-            If first AndAlso TypeOf Obj Is ShapefileClass AndAlso CType(Obj, ShapefileClass).NumShapes > 0 Then ZoomTo(CType(Obj, ShapefileClass))
+            ZoomToLayers()
             Invalidate()
             Return lyr.Handle
         End Function
 
-        Private Sub ZoomTo(ByVal sf As ShapefileClass)
+        Private Sub ZoomToLayers()
             Dim x0 = Double.MaxValue, y0 = Double.MaxValue, x1 = Double.MinValue, y1 = Double.MinValue
-            For i As Integer = 0 To sf.NumShapes - 1
-                Dim e As Extents = sf.Shape(i).Extents
-                If sf.Shape(i).numPoints = 0 Then Continue For
-                x0 = Math.Min(x0, e.xMin) : y0 = Math.Min(y0, e.yMin) : x1 = Math.Max(x1, e.xMax) : y1 = Math.Max(y1, e.yMax)
+            For Each sf In m_layers.Select(Function(l) TryCast(l.Item, ShapefileClass)).Where(Function(s) s IsNot Nothing)
+                For i As Integer = 0 To sf.NumShapes - 1
+                    Dim e As Extents = sf.Shape(i).Extents
+                    If sf.Shape(i).numPoints = 0 Then Continue For
+                    x0 = Math.Min(x0, e.xMin) : y0 = Math.Min(y0, e.yMin) : x1 = Math.Max(x1, e.xMax) : y1 = Math.Max(y1, e.yMax)
+                Next
             Next
             If x0 > x1 Then Exit Sub
             Dim pad As Double = Math.Max(Math.Max(x1 - x0, y1 - y0) * 0.05, 1)
@@ -186,6 +190,13 @@ Namespace AxMapWinGIS
             Invalidate()
         End Sub
 
+        ''' <summary>Writes Text with its left top at map position x, y in the given font on the newest drawing.</summary>
+        Public Sub DrawText(ByVal x As Double, ByVal y As Double, ByVal Text As String, ByVal FontName As String, ByVal FontSize As Integer, ByVal Color As UInteger)
+            If m_drawings.Count = 0 Then NewDrawing(tkDrawReferenceList.dlSpatiallyReferencedList)
+            m_drawings(m_nextDrawing).Add(New Circle With {.X = x, .Y = y, .Text = Text, .FontName = FontName, .FontSize = FontSize, .Color = Color})
+            Invalidate()
+        End Sub
+
         Private Function ToScreen(ByVal p As MapWinGIS.Point) As PointF
             Dim px, py As Double
             ProjToPixel(p.X, p.Y, px, py)
@@ -233,7 +244,11 @@ Namespace AxMapWinGIS
                     Dim p As PointF = ToScreen(New MapWinGIS.Point With {.X = c.X, .Y = c.Y})
                     Dim r As Single = CSng(c.Radius)
                     Dim col As Color = ColorTranslator.FromWin32(CInt(c.Color And &HFFFFFFUI))
-                    If c.Fill Then
+                    If c.Text IsNot Nothing Then
+                        Using f As New Font(c.FontName, Math.Max(c.FontSize, 1)), b As New SolidBrush(col)
+                            g.DrawString(c.Text, f, b, p)
+                        End Using
+                    ElseIf c.Fill Then
                         Using b As New SolidBrush(col)
                             g.FillEllipse(b, p.X - r, p.Y - r, 2 * r, 2 * r)
                         End Using

@@ -217,7 +217,8 @@ Namespace MapWinGIS
 
         Public Function Open(ByVal ShapefileName As String, Optional ByVal cBack As Object = Nothing) As Boolean
             Dim path As String = IO.Path.GetFullPath(ShapefileName)
-            Reset(path, ShpfileType.SHP_NULLSHAPE)
+            ' The file name is kept only once the file is read, so a failed Open is never saved over.
+            Reset("", ShpfileType.SHP_NULLSHAPE)
             m_editingShapes = False
             m_editingTable = False
             If Not IO.File.Exists(path) Then Return Fail(2, "File not found: " & ShapefileName)
@@ -236,9 +237,10 @@ Namespace MapWinGIS
                         m_rows.Add(New List(Of Object)(reader.Fields.GetValues()))
                     End While
                 End Using
+                m_filename = path
                 Return True
             Catch ex As Exception
-                Reset(path, ShpfileType.SHP_NULLSHAPE)
+                Reset("", ShpfileType.SHP_NULLSHAPE)
                 Return Fail(3, ex.Message)
             End Try
         End Function
