@@ -72,8 +72,9 @@ Public Class frmGISMain
         For i As Integer = 0 To DrawingSF.NumShapes - 1
             Dim kind As String = CStr(If(DrawingSF.CellValue(1, i), ""))
             If Not kind Like "Buffer*" Then Continue For
+            Dim routeId As Integer = ToInteger(CStr(DrawingSF.CellValue(2, i)))
             For Each pTrail As clsTrail In pDefaultTrailsCol
-                If pTrail.TrailId <> ToInteger(CStr(DrawingSF.CellValue(2, i))) Then Continue For
+                If pTrail.TrailId <> routeId Then Continue For
                 Dim L As Double = 0
                 For j As Integer = 1 To pTrail.TrailLine.numPoints - 1
                     L += Math.Sqrt((pTrail.TrailLine.Point(j).X - pTrail.TrailLine.Point(j - 1).X) ^ 2 + (pTrail.TrailLine.Point(j).Y - pTrail.TrailLine.Point(j - 1).Y) ^ 2)
@@ -205,17 +206,9 @@ Public Class frmGISMain
     End Sub
 
     ' Mono raises a timer's Tick outside Application.ThreadException; its errors are handed on there.
-    Private Sub tmrAutoSave_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoSave.Tick
+    Private Sub tmrAuto_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoSave.Tick, tmrAutoBackup.Tick
         Try
-            SaveMap()
-        Catch ex As Exception
-            Application.OnThreadException(ex)
-        End Try
-    End Sub
-
-    Private Sub tmrAutoBackup_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAutoBackup.Tick
-        Try
-            BackupMap()
+            If sender Is tmrAutoSave Then SaveMap() Else BackupMap()
         Catch ex As Exception
             Application.OnThreadException(ex)
         End Try
