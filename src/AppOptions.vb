@@ -171,6 +171,8 @@ ErrorHandler:
         ShowUTMGrid = ToBoolean(GetValue("Options", "ShowUTMGrid"), False)
         UseMetric = ToBoolean(GetValue("Options", "UseMetric"), True)
         MakeGridVertical = ToBoolean(GetValue("Options", "MakeGridVertical"), True)
+        MakeGridHorizontal = ToBoolean(GetValue("Options", "MakeGridHorizontal"), False)
+        MakeGridUserDefined = ToBoolean(GetValue("Options", "MakeGridUserDefined"), False)
         ShowDecimalDegrees = ToBoolean(GetValue("Options", "ShowDecimalDegrees"), True)
         ' If the interval cannot be read, it defaults to 2.
         CallSignUpdateInterval = ToDouble(GetValue("Options", "CallSignUpdateInterval"), 2)
@@ -255,6 +257,7 @@ SymbolNumError:
 ' Any other error shows a message and ends Load. Settings and symbols not read by then keep their
 ' earlier values.
 ErrorHandler:
+        FileClose(1)
         MsgBox("AppOptions.Load: " & Err.Description, _
                 MsgBoxStyle.OkOnly, _
                 "GIS Module")

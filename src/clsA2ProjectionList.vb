@@ -650,8 +650,7 @@ Public Class clsA2ProjectionList
             parameters = Split(myDataRow("srtext"), "],PARAMETER[")
             Dim s() As String
             Dim tmpParam As String
-            ' The loop stops before the last piece, so that piece is not read.
-            For i As Integer = 1 To UBound(parameters) - 1
+            For i As Integer = 1 To UBound(parameters)
                 ' ReDim Preserve cannot resize the first dimension, so the array is grown by
                 ' copying into a new one.
                 Dim grownP(i, 1) As String
@@ -751,6 +750,7 @@ Public Class clsA2ProjectionList
                 ' Cancelling the dialog falls back to the first row.
                 j = 0
             End If
+            frmPick.Dispose()
         End If
         ' With no matching row, Rows(0) throws.
         myDataRow = myDataSet.Tables(0).Rows(j)

@@ -269,6 +269,9 @@ Public Class clsGeometry
             Else
                 extents = extents
             End If
+            ' The lines start and are counted across the grown width.
+            cx = extents.xMin + offset
+            xc = CInt(Math.Floor((extents.xMax - extents.xMin) / offset))
 
             sfile.StartEditingShapes(True)
             sfile.StartEditingTable()
@@ -581,7 +584,7 @@ Public Class clsGeometry
                     Case "meters"
                         ConvertUnits = value
                     Case "feet"
-                        ConvertUnits = value * 3.28
+                        ConvertUnits = value * 3.280839895
                     Case "kilometers"
                         ConvertUnits = value / 1000
                     Case "miles"
@@ -592,7 +595,7 @@ Public Class clsGeometry
             Case "feet"
                 Select Case LCase(tounits)
                     Case "meters"
-                        ConvertUnits = value / 3.28
+                        ConvertUnits = value / 3.280839895
                     Case "feet"
                         ConvertUnits = value
                     Case "kilometers"

@@ -9,26 +9,26 @@ Public Class clsTarget
 #Region "Enumerations"
 
     ''' <summary>
-    ''' The values act as scale factors: PixelRadius multiplies the radius by its unit value and
-    ''' divides by the MapUnits value. For example, a radius of 2 in Kilometer on a Meter map gives
-    ''' 2 * 1000 / 1 = 2000 map units. Members that share a value are equal, so every member valued
-    ''' 0 counts as Milimeter and Yard counts as Meter.
+    ''' The values are tenths of a millimetre and act as scale factors: PixelRadius multiplies the
+    ''' radius by its unit value and divides by the MapUnits value. For example, a radius of 2 in
+    ''' Kilometer on a Meter map gives 2 * 10000000 / 10000 = 2000 map units. A Degree is taken at
+    ''' the equator.
     ''' </summary>
     Public Enum DistanceUnits
-        Milimeter = 0
-        Centimeter = 0
-        Decimeter = 0
-        Meter = 1
-        Decometer = 10
-        Hectometer = 100
-        Kilometer = 1000
-        Inch = 0
-        Foot = 0
-        Yard = 1
-        Chain = 24
-        Furlong = 241
-        Mile = 1925
-        Degree = 133139
+        Milimeter = 10
+        Centimeter = 100
+        Decimeter = 1000
+        Meter = 10000
+        Decometer = 100000
+        Hectometer = 1000000
+        Kilometer = 10000000
+        Inch = 254
+        Foot = 3048
+        Yard = 9144
+        Chain = 201168
+        Furlong = 2011680
+        Mile = 16093440
+        Degree = 1113194908
     End Enum
 #End Region
 
@@ -72,8 +72,7 @@ Public Class clsTarget
     Private m_Visible As Boolean
 
     ''' <summary>
-    ''' Used when an Add overload takes no units, and in PixelRadius for circles whose unit is
-    ''' valued 0.
+    ''' Used when an Add overload takes no units, and in PixelRadius for circles with no unit (0).
     ''' </summary>
     Private m_DefaultRadiusUnits As DistanceUnits = DistanceUnits.Mile
     Private m_MapUnits As DistanceUnits
@@ -124,6 +123,7 @@ Public Class clsTarget
 
         'Plot new target
         DrawTargets()
+        Add = True
 
     End Function
 
@@ -288,8 +288,8 @@ Public Class clsTarget
 
         With m_circles(CircleIndex)
             'Convert not specified
-            If .RadiusUnits = DistanceUnits.Milimeter Then
-                ' This writes back into the array, so a circle with a zero-valued unit keeps
+            If .RadiusUnits = 0 Then
+                ' This writes back into the array, so a circle with no unit keeps
                 ' DefaultRadiusUnits from its first draw onward.
                 .RadiusUnits = Me.m_DefaultRadiusUnits
             End If
@@ -298,7 +298,7 @@ Public Class clsTarget
             Dim ProjRadiusY As Double
             ' Offsets the centre vertically by the radius in map units. MapUnits is the divisor,
             ' so it needs a nonzero unit. For example, a radius of 1 Mile on a Meter map puts this
-            ' point 1 * 1925 / 1 = 1925 map units above the centre.
+            ' point 1 * 16093440 / 10000 = 1609.344 map units above the centre.
             ProjRadiusY = .Center.y + (.Radius * CInt(.RadiusUnits) / CInt(m_MapUnits))
 
             'Convert both projected points to pixel coords

@@ -207,12 +207,13 @@ Module kml_circle
         ' segments give outer points every 36° and inner ones shifted by 18°.
         inner_cd = circle_points(centre, inner, segments, offset + (180 / segments))
 
-        ' Alternates outer and inner points, starting with an outer tip.
-        Dim cd(outer_cd.Length * 2 - 1) As coord
-        For i = 0 To outer_cd.Length - 1
+        ' Alternates outer and inner points, starting with an outer tip and closing on it.
+        Dim cd(segments * 2) As coord
+        For i = 0 To segments - 1
             cd(i * 2) = outer_cd(i)
             cd((i * 2) + 1) = inner_cd(i)
         Next
+        cd(segments * 2) = outer_cd(0)
 
         Dim kml As String = "<Polygon>" & CRLF
         kml = kml & "  <outerBoundaryIs><LinearRing><coordinates>" & CRLF

@@ -120,6 +120,19 @@ Public Class GeoProcTests
         Next
         Assert.Equal(sf.NumShapes, geo.Area.GetGridCount())
         Assert.False(IO.File.Exists(dir & "\grid_temp.shp"))
+        ' A rotated grid on an area taller than wide covers the whole area: lines 100 apart over
+        ' 500 x 1000 make about 5000 in all.
+        Dim shapesBefore As Integer = sf.NumShapes
+        Dim tall As New Extents
+        tall.SetBounds(0, 0, 0, 500, 1000, 0)
+        geo.CreateGridLines(area, tall, 100, 1, "ud", 45, sf, 3, New AxMapWinGIS.AxMap)
+        Dim total As Double = 0
+        For i As Integer = shapesBefore To sf.NumShapes - 1
+            For j As Integer = 1 To sf.Shape(i).numPoints - 1
+                total += Math.Sqrt((sf.Shape(i).Point(j).X - sf.Shape(i).Point(j - 1).X) ^ 2 + (sf.Shape(i).Point(j).Y - sf.Shape(i).Point(j - 1).Y) ^ 2)
+            Next
+        Next
+        Assert.InRange(total, 4800, 5200)
     End Sub
 
     <Fact>

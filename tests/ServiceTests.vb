@@ -28,7 +28,9 @@ Public Class ServiceTests
         Dim kml As String = kml_circle.kml_regular_polygon(centre, 500, 20, 1, "relativeToGround", 8)
         Assert.Contains("<altitudeMode>relativeToGround</altitudeMode>", kml)
         Assert.Equal(10, kml.Split({vbCrLf}, StringSplitOptions.None).Count(Function(l) l.EndsWith(",20")))
-        Assert.Equal(24, CStr(kml_circle.kml_star(centre, 1000, 400, 10)).Split({vbCrLf}, StringSplitOptions.None).Count(Function(l) l.StartsWith("    -12")))
+        Dim star() As String = CStr(kml_circle.kml_star(centre, 1000, 400, 10)).Split({vbCrLf}, StringSplitOptions.None).Where(Function(l) l.StartsWith("    -12")).ToArray()
+        Assert.Equal(21, star.Length)
+        Assert.Equal(star(0), star(20))
     End Sub
 
     <Fact>

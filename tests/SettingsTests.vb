@@ -17,6 +17,8 @@ Public Class SettingsTests
         p.CreateProjFileFromWKT(prj, info(5))
         Assert.True(IO.File.Exists(IO.Path.ChangeExtension(prj, ".prj")))
         Assert.Null(p.GetProjInfoFromEPSG(1)(0))
+        Dim params(,) As String = p.GetParameters(26910)
+        Assert.Equal("false_northing", params(UBound(params, 1), 0))
     End Sub
 
     <Fact>
@@ -183,12 +185,13 @@ Public Class SettingsTests
         dlg.txtPop3.Text = "pop.example.org" : dlg.txtUsername.Text = "u" : dlg.txtPassword.Text = "p" : dlg.txtEmail.Text = "u@example.org"
         dlg.txtSMTPPort.Text = "587"
         dlg.lstMessageForward.Items.Add("team@example.org")
+        AppOptions.MakeGridHorizontal = True
         dlg.btnOK.PerformClick()
         Assert.True(dlg.OkPressed)
         Assert.True(frmMain.tmrAutoSave.Enabled)
         Assert.Equal(300000, frmMain.tmrAutoSave.Interval)
         AppOptions.ColorByte = 0 : AppOptions.ShowUTMGrid = False : AppOptions.UTMGridWidth = 0 : AppOptions.pAutoSave = False
-        AppOptions.GridRounding = 0 : AppOptions.LatLonGridWidthDeg = 0
+        AppOptions.GridRounding = 0 : AppOptions.LatLonGridWidthDeg = 0 : AppOptions.MakeGridHorizontal = False
         AppInfo.SmtpServer = "" : AppInfo.SMTPPort = ""
         pMessageEmailsCol.Clear()
         Options.Load()
@@ -199,6 +202,8 @@ Public Class SettingsTests
         Assert.Equal(3, AppOptions.UTMGridWidth)
         Assert.Equal(250, AppOptions.GridRounding)
         Assert.Equal(1, AppOptions.LatLonGridWidthDeg)
+        Assert.True(AppOptions.MakeGridHorizontal)
+        AppOptions.MakeGridHorizontal = False
         Assert.True(AppOptions.pAutoSave)
         Assert.Equal("smtp.example.org", AppInfo.SmtpServer)
         Assert.Equal("587", AppInfo.SMTPPort)
