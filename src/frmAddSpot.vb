@@ -58,7 +58,7 @@ Public Class frmAddSpot
             txtSpotId.Text = Spot.SpotID
             txtUnitId.Text = Spot.UnitID
             PictureBox1.BackColor = MapWinUtility.Colors.IntegerToColor(Spot.pColor)
-            cboParseRule.Text = System.IO.Path.GetFileNameWithoutExtension(Spot.ParsingRule)
+            cboParseRule.Text = System.IO.Path.GetFileName(Spot.ParsingRule)
             cbxShowSpot.Checked = Spot.Visible
             cbxCallSign.Checked = Spot.ShowCallSign
             cbxLogMessages.Checked = Spot.LogMessages
@@ -103,15 +103,15 @@ Public Class frmAddSpot
             cboParseRule.Items.Add(f.Name)
         Next
 
-        ' This needs at least one .xml file in GIS\Parsing under the startup folder, or Items(0)
-        ' throws. The folder itself must also exist for GetFiles to succeed.
-        cboParseRule.Text = CType(cboParseRule.Items(0), String)
+        ' A beacon with no rule takes the first, which needs at least one .xml file in GIS\Parsing
+        ' under the startup folder, or Items(0) throws. The folder itself must also exist for
+        ' GetFiles to succeed.
+        If cboParseRule.Text = "" Then cboParseRule.Text = CType(cboParseRule.Items(0), String)
 
     End Sub
 
     Private Sub btnColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor.Click
-        ColorDialog1.ShowDialog()
-        PictureBox1.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox1.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
@@ -125,8 +125,9 @@ Public Class frmAddSpot
             ' e.Index is -1 when there is no item to draw, and the +1 shifts the zero-based combo
             ' index onto the one-based FontSymbols collection.
             symb = FontSymbols.Item(e.Index + 1)
-            Dim sFont As New Font(symb.FontName, 10)
-            e.Graphics.DrawString(Chr(CInt(symb.CharNumber)), sFont, Brushes.Black, e.Bounds.Left, e.Bounds.Top)
+            Using sFont As New Font(symb.FontName, 10)
+                e.Graphics.DrawString(Chr(CInt(symb.CharNumber)), sFont, Brushes.Black, e.Bounds.Left, e.Bounds.Top)
+            End Using
         End If
     End Sub
 

@@ -63,6 +63,9 @@ Partial Public Class frmGPSControl
         Me.GpsGrid.Columns.Add("colType", "Type")
         Me.GpsGrid.Columns.Add("colUnit", "Unit ID")
         Me.GpsGrid.Columns.Add("colGroup", "Group")
+        Me.GpsGrid.Columns("colType").SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.GpsGrid.Columns("colUnit").SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.GpsGrid.Columns("colGroup").SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.GpsGrid.ContextMenuStrip = Me.mnuGps
         Me.GpsGrid.Location = New System.Drawing.Point(12, 12)
         Me.GpsGrid.Name = "GpsGrid"

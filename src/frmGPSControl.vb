@@ -348,7 +348,7 @@ Partial Public Class frmGPSControl
             End If
             Dim i As Integer
             If frmSettings.UpdateRow <> -1 Then
-                i = CInt(frmSettings.UpdateRow = (GpsGrid.RowCount - 1))
+                i = frmSettings.UpdateRow
             Else
                 i = (GpsGrid.Rows.Count - 1)
                 GpsGrid.Rows.Add(1)
@@ -426,7 +426,7 @@ Partial Public Class frmGPSControl
             pGpsUnitsCol.Remove(rw + 1) 'Collections are 1 based 
             GpsGrid.Rows.RemoveAt(rw)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "GIS Module", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     Private Sub mnuEditBeacon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditBeacon.Click

@@ -123,8 +123,7 @@ Public Class frmGpsMic
     End Sub
 
     Private Sub btnColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor.Click
-        ColorDialog1.ShowDialog()
-        PictureBox1.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox1.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -143,9 +142,10 @@ Public Class frmGpsMic
             ' FontSymbols is 1-based while combo indexes are 0-based, so row 0 draws
             ' FontSymbols(1).
             currFontSymbol = FontSymbols(e.Index + 1)
-            Dim myFont As New Font(currFontSymbol.FontName, 10)
-            currText = Chr(currFontSymbol.CharNumber)
-            e.Graphics.DrawString(currText, myFont, Brushes.Black, e.Bounds.Left, e.Bounds.Top)
+            Using myFont As New Font(currFontSymbol.FontName, 10)
+                currText = Chr(currFontSymbol.CharNumber)
+                e.Graphics.DrawString(currText, myFont, Brushes.Black, e.Bounds.Left, e.Bounds.Top)
+            End Using
         Catch
         End Try
     End Sub

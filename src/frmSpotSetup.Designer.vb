@@ -95,18 +95,20 @@ Partial Class frmSpotSetup
         Me.clmVisible.Name = "clmVisible"
         Me.clmVisible.ReadOnly = True
         Me.clmVisible.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.clmVisible.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.clmVisible.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.clmVisible.Width = 45
         '
         'clmCallSign
         '
         Me.clmCallSign.HeaderText = "Display Name"
         Me.clmCallSign.Name = "clmCallSign"
+        Me.clmCallSign.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
         'clmDesc
         '
         Me.clmDesc.HeaderText = "Beacon Name"
         Me.clmDesc.Name = "clmDesc"
+        Me.clmDesc.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.clmDesc.Width = 165
         '
         'Label1

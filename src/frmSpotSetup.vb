@@ -39,11 +39,7 @@ Public Class frmSpotSetup
             Dim currentRow As Integer
 
             If frmSettings.UpdateRow <> -1 Then
-                If frmSettings.UpdateRow = SpotGrid.RowCount - 1 Then
-                    currentRow = -1
-                Else
-                    currentRow = 0
-                End If
+                currentRow = frmSettings.UpdateRow
             Else
                 ' The grid keeps its new-row placeholder last and Rows.Add inserts before it. With
                 ' 3 beacons Count is 4, so the added row lands at index 3.
@@ -124,6 +120,8 @@ Public Class frmSpotSetup
     Private Sub mnuRemoveBeacon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRemoveBeacon.Click
 
         Dim rwIndex As Integer
+        ' The empty new row holds no beacon.
+        If SpotGrid.SelectedRows.Count = 0 OrElse SpotGrid.SelectedRows(0).IsNewRow Then Exit Sub
         rwIndex = SpotGrid.SelectedRows(0).Index
         ' Grid row n must match collection item n + 1 for this removal to hit the same beacon.
         pSpotBeaconsCol.Remove(rwIndex + 1)
@@ -135,7 +133,7 @@ Public Class frmSpotSetup
         ' rw is the row last right-clicked, set in SpotGrid_MouseDown.
         Dim rwIndex As Integer = rw
 
-        If SpotGrid.SelectedRows.Count = 0 Then
+        If SpotGrid.SelectedRows.Count = 0 OrElse SpotGrid.Rows(rwIndex).IsNewRow Then
             MessageBox.Show("You must select a row to edit.", "GIS Module", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Exit Sub
@@ -186,6 +184,9 @@ Public Class frmSpotSetup
             UpdateConfig.SaveConfig()
             frmMain.UpdateMapStyle()
         End If
+        ' A new dialog instance makes the next add or edit start from its own values.
+        frmSettings.Close()
+        frmSettings = New frmAddSpot()
     End Sub
 
     Private Sub SpotGrid_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles SpotGrid.CellContentClick
@@ -213,6 +214,7 @@ Public Class frmSpotSetup
     End Sub
 
     Private Sub mnuSpot_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles mnuSpot.Opening
-
+        ' No remove or edit while beacon messages are being received.
+        e.Cancel = frmMain.tbbReceiveSpot.Checked
     End Sub
 End Class

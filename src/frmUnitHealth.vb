@@ -4,14 +4,14 @@ Public Class frmUnitHealth
         grdUnitHealth.Rows.Add(pTrackingUnitsCol.Count + 1)
         If g_GPS.IsConnected = True Then
             Dim GPSAttached As New clsGpsMic
-            ' If no unit's type is "attached", the loop ends on the last unit in the collection
-            ' and that unit fills row 0.
+            ' If no unit's type is "attached", row 0 shows no unit ID.
             For I = 1 To pGpsUnitsCol.Count
                 GPSAttached = pGpsUnitsCol(I)
                 If LCase(GPSAttached.Type) = "attached" Then
                     Exit For
                 End If
             Next
+            If LCase(GPSAttached.Type) <> "attached" Then GPSAttached = New clsGpsMic
             grdUnitHealth.Rows(0).Cells(0).Value = GPSAttached.UnitID
             grdUnitHealth.Rows(0).Cells(1).Value = "Attached"
             grdUnitHealth.Rows(0).Cells(2).Value = "N/A"

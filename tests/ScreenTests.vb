@@ -159,9 +159,14 @@ Public Class ScreenJobTests
         TestSupport.Start()
         pSpotBeaconsCol.Clear()
         pSpotBeaconsCol.Add(New clsSpot With {.ICCallSign = "Team 1", .SpotID = "0-1", .Visible = True, .SpotChar = 110, .SpotCharSize = 10})
-        pSpotBeaconsCol.Add(New clsSpot With {.ICCallSign = "Team 2", .SpotID = "0-2", .Visible = True, .SpotChar = 110, .SpotCharSize = 10})
+        ' Team 2 keeps a rule that is not the first in GIS\Parsing.
+        Dim parsing As String = Application.StartupPath & "\GIS\Parsing\"
+        IO.File.Copy(parsing & "SPOT.xml", parsing & "Other.xml", True)
+        Dim rule As String = parsing & If(New IO.DirectoryInfo(parsing).GetFiles("*.xml")(0).Name = "SPOT.xml", "Other.xml", "SPOT.xml")
+        pSpotBeaconsCol.Add(New clsSpot With {.ICCallSign = "Team 2", .SpotID = "0-2", .Visible = True, .SpotChar = 110, .SpotCharSize = 10, .ParsingRule = rule})
         Dim dlg As New frmSpotSetup
         dlg.Show()
+        Assert.All(dlg.SpotGrid.Columns.Cast(Of DataGridViewColumn)(), Sub(c) Assert.Equal(DataGridViewColumnSortMode.NotSortable, c.SortMode))
         dlg.SpotGrid.Rows(1).Selected = True
         dlg.GetType().GetField("rw", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(dlg, 1)
         Dim shown As String = Nothing
@@ -174,6 +179,8 @@ Public Class ScreenJobTests
         Assert.Equal("Team 2", shown)
         Assert.Equal("Air 2", CType(pSpotBeaconsCol(2), clsSpot).ICCallSign)
         Assert.True(CType(pSpotBeaconsCol(2), clsSpot).ShowCallSign)
+        Assert.Equal(rule, CType(pSpotBeaconsCol(2), clsSpot).ParsingRule)
+        IO.File.Delete(parsing & "Other.xml")
         Assert.Equal("Air 2", dlg.SpotGrid.Item(1, 1).Value)
         Assert.Contains("<ICCallSign>Air 2</ICCallSign>", IO.File.ReadAllText(IO.Path.Combine(XmlProjectFile.GetApplicationDataDir(), "config.xml")))
         dlg.SpotGrid.ClearSelection()
@@ -181,6 +188,12 @@ Public Class ScreenJobTests
         dlg.mnuRemoveBeacon.PerformClick()
         Assert.Equal(1, pSpotBeaconsCol.Count)
         Assert.Equal("Air 2", dlg.SpotGrid.Item(1, 0).Value)
+        ' The empty new row can be neither removed nor edited.
+        Dim newRow As Rectangle = dlg.SpotGrid.GetCellDisplayRectangle(1, 1, False)
+        GetType(DataGridView).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg.SpotGrid, {New MouseEventArgs(MouseButtons.Right, 1, newRow.X + 5, newRow.Y + 5, 0)})
+        dlg.mnuRemoveBeacon.PerformClick()
+        Assert.Equal(1, pSpotBeaconsCol.Count)
+        Assert.Contains(TestSupport.Answering(Sub() dlg.mnuEditBeacon.PerformClick()), Function(t) t.StartsWith("GIS Module"))
         dlg.Close()
         frmMain.tbbReceiveSpot.Checked = True
         Dim seen As List(Of String) = TestSupport.Answering(Sub() dlg.GetType().GetMethod("SpotGrid_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {dlg.SpotGrid, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)}))
@@ -193,16 +206,19 @@ Public Class ScreenJobTests
     Public Sub GpsUnitEditAndRemove()
         TestSupport.Start()
         pGpsUnitsCol.Clear()
-        pGpsUnitsCol.Add(New clsGpsMic With {.UnitID = "GPS-7", .GroupID = "Ground", .Type = "Attached", .CharNum = 108, .CharSize = 12})
+        pGpsUnitsCol.Add(New clsGpsMic With {.UnitID = "GPS-7", .GroupID = "Ground", .Type = "Attached", .CharNum = 108, .CharSize = 12, .pColor = MapWinUtility.Colors.ColorToInteger(Color.Red)})
         Dim dlg As New frmGPSControl
         dlg.Show()
         Assert.Equal("GPS-7", dlg.GpsGrid.Item(2, 0).Value)
         dlg.GpsGrid.Rows(0).Selected = True
+        ' The colour dialog is cancelled: the unit keeps its colour.
         TestSupport.Answering(Sub() dlg.mnuEditBeacon.PerformClick(), Click(Of frmGpsMic)(Sub(f)
                                                                                            f.txtGroup.Text = "Air"
+                                                                                           f.btnColor.PerformClick()
                                                                                            f.btnAdd.PerformClick()
                                                                                        End Sub))
         Assert.Equal("Air", CType(pGpsUnitsCol(1), clsGpsMic).GroupID)
+        Assert.Equal(MapWinUtility.Colors.ColorToInteger(Color.Red), CType(pGpsUnitsCol(1), clsGpsMic).pColor)
         Assert.Equal("Air", dlg.GpsGrid.Item(3, 0).Value)
         dlg.mnuRemoveBeacon.PerformClick()
         Assert.Equal(0, pGpsUnitsCol.Count)
