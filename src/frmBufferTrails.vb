@@ -40,6 +40,8 @@ Friend Class frmBufferTrails
     ''' </summary>
     Private Sub bntBuffer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bntBuffer.Click
         Dim uomMeters As UnitOfMeasure = MapWinGeoProc.UnitConverter.StringToUOM(frmMain.Project.MapUnits)
+        ' Widths are typed in the unit the labels show: meters, or feet when UseMetric is off.
+        Dim toMeters As Double = If(AppOptions.UseMetric, 1, 0.3048)
         Dim DD As Double
         Dim pPoly As MapWinGIS.Shape = Nothing
         Dim u As New clsUtilities
@@ -60,9 +62,9 @@ Friend Class frmBufferTrails
                     ' And does not short-circuit, so both sides run. The text is compared as a
                     ' number: "0" and "-5" are rejected, "0.5" is accepted.
                     If ((Me.txtBuffer1.Text <> "") And (txtBuffer1.Text > 0)) Then
-                        ' BufferLine receives the value returned by Meters2DD, not the typed
-                        ' width.
-                        DD = u.Meters2DD(CDbl(txtBuffer1.Text))
+                        ' BufferLine receives the typed width in meters, turned into map units by
+                        ' Meters2DD.
+                        DD = u.Meters2DD(CDbl(txtBuffer1.Text) * toMeters)
                         ' This only reports the problem. Execution carries on into BufferLine.
                         If (Trail.TrailLine Is Nothing) Then
                             MsgBox("Could not find line")
@@ -153,9 +155,8 @@ Friend Class frmBufferTrails
                 ' run.
                 If ((IsNumeric(Me.txtBuffer2.Text)) And (txtBuffer2.Enabled = True)) Then
                     If ((Me.txtBuffer2.Text <> "") And (txtBuffer2.Text > 0)) Then
-                        ' The text is converted to Double implicitly. The outer tests already
-                        ' required a positive number.
-                        DD = u.Meters2DD(txtBuffer2.Text)
+                        ' The outer tests already required a positive number.
+                        DD = u.Meters2DD(CDbl(txtBuffer2.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -210,7 +211,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer3.Text)) And (txtBuffer3.Enabled = True)) Then
                     If ((Me.txtBuffer3.Text <> "") And (txtBuffer3.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer3.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer3.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -265,7 +266,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer4.Text)) And (txtBuffer4.Enabled = True)) Then
                     If ((Me.txtBuffer4.Text <> "") And (txtBuffer4.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer4.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer4.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -320,7 +321,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer5.Text)) And (txtBuffer5.Enabled = True)) Then
                     If ((Me.txtBuffer5.Text <> "") And (txtBuffer5.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer5.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer5.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -375,7 +376,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer6.Text)) And (txtBuffer6.Enabled = True)) Then
                     If ((Me.txtBuffer6.Text <> "") And (txtBuffer6.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer6.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer6.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -430,7 +431,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer7.Text)) And (txtBuffer7.Enabled = True)) Then
                     If ((Me.txtBuffer7.Text <> "") And (txtBuffer7.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer7.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer7.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -485,7 +486,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer8.Text)) And (txtBuffer8.Enabled = True)) Then
                     If ((Me.txtBuffer8.Text <> "") And (txtBuffer8.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer8.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer8.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -540,7 +541,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer9.Text)) And (txtBuffer9.Enabled = True)) Then
                     If ((Me.txtBuffer9.Text <> "") And (txtBuffer9.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer9.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer9.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -595,7 +596,7 @@ Friend Class frmBufferTrails
                 End If
                 If ((IsNumeric(Me.txtBuffer10.Text)) And (txtBuffer10.Enabled = True)) Then
                     If ((Me.txtBuffer10.Text <> "") And (txtBuffer10.Text > 0)) Then
-                        DD = u.Meters2DD(txtBuffer10.Text)
+                        DD = u.Meters2DD(CDbl(txtBuffer10.Text) * toMeters)
                         SpatialOperations.BufferLine(Trail.TrailLine, DD, _
                         Enumerations.Buffer_LineSide.Buffer_Both, _
                         Enumerations.Buffer_CapStyle.Buffer_Rounded, pPoly)
@@ -695,16 +696,23 @@ Friend Class frmBufferTrails
             ' collection.
             If Mission > 0 Then
                 If Not Trail Is Nothing Then
-                    ' Collection is 1-based, so combo index 0 is item 1. Add appends, so the
-                    ' edited trail moves to the end of the collection. The combo list is not
-                    ' reordered here.
+                    ' Collection is 1-based, so combo index 0 is item 1. The edited trail goes
+                    ' back at its old position, so the combo list keeps matching.
                     pTrailsCol.Remove(Combo1.SelectedIndex + 1)
-                    pTrailsCol.Add(Trail)
+                    If Combo1.SelectedIndex + 1 > pTrailsCol.Count Then
+                        pTrailsCol.Add(Trail)
+                    Else
+                        pTrailsCol.Add(Trail, , Combo1.SelectedIndex + 1)
+                    End If
                 End If
             Else
                 If Not Trail Is Nothing Then
                     pDefaultTrailsCol.Remove(Combo1.SelectedIndex + 1)
-                    pDefaultTrailsCol.Add(Trail)
+                    If Combo1.SelectedIndex + 1 > pDefaultTrailsCol.Count Then
+                        pDefaultTrailsCol.Add(Trail)
+                    Else
+                        pDefaultTrailsCol.Add(Trail, , Combo1.SelectedIndex + 1)
+                    End If
                 End If
             End If
             okclicked = True
@@ -722,9 +730,8 @@ Friend Class frmBufferTrails
 
     ''' <summary>
     ''' Loads the selected route and shows its stored widths. If Buffer1 exists, all ten boxes are
-    ''' disabled first. Each box without a stored buffer is then re-enabled, so only slots that
-    ''' already have buffers stay locked. A slot with no stored buffer keeps the text it had for the
-    ''' previous route.
+    ''' disabled first. Each box without a stored buffer is then re-enabled and emptied, so only
+    ''' slots that already have buffers stay locked.
     ''' </summary>
     Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.SelectedIndexChanged
         Dim Reset As Boolean = False
@@ -759,60 +766,70 @@ Friend Class frmBufferTrails
             Else
                 NewBuffer = True
                 txtBuffer1.Enabled = True
+                txtBuffer1.Text = ""
             End If
             If Not Trail.Buffer2 Is Nothing Then
                 txtBuffer2.Text = CStr(Trail.Buffer2Width)
                 Reset = True
             Else
                 txtBuffer2.Enabled = True
+                txtBuffer2.Text = ""
             End If
             If Not Trail.Buffer3 Is Nothing Then
                 txtBuffer3.Text = CStr(Trail.Buffer3Width)
                 Reset = True
             Else
                 txtBuffer3.Enabled = True
+                txtBuffer3.Text = ""
             End If
             If Not Trail.Buffer4 Is Nothing Then
                 txtBuffer4.Text = CStr(Trail.Buffer4Width)
                 Reset = True
             Else
                 txtBuffer4.Enabled = True
+                txtBuffer4.Text = ""
             End If
             If Not Trail.Buffer5 Is Nothing Then
                 txtBuffer5.Text = CStr(Trail.Buffer5Width)
                 Reset = True
             Else
                 txtBuffer5.Enabled = True
+                txtBuffer5.Text = ""
             End If
             If Not Trail.Buffer6 Is Nothing Then
                 txtBuffer6.Text = CStr(Trail.Buffer6Width)
                 Reset = True
             Else
                 txtBuffer6.Enabled = True
+                txtBuffer6.Text = ""
             End If
             If Not Trail.Buffer7 Is Nothing Then
                 txtBuffer7.Text = CStr(Trail.Buffer7Width)
                 Reset = True
             Else
                 txtBuffer7.Enabled = True
+                txtBuffer7.Text = ""
             End If
             If Not Trail.Buffer8 Is Nothing Then
                 txtBuffer8.Text = CStr(Trail.Buffer8Width)
                 Reset = True
             Else
                 txtBuffer8.Enabled = True
+                txtBuffer8.Text = ""
             End If
             If Not Trail.Buffer9 Is Nothing Then
                 txtBuffer9.Text = CStr(Trail.Buffer9Width)
                 Reset = True
             Else
                 txtBuffer9.Enabled = True
+                txtBuffer9.Text = ""
             End If
             If Not Trail.Buffer10 Is Nothing Then
                 txtBuffer10.Text = CStr(Trail.Buffer10Width)
                 Reset = True
             Else
                 txtBuffer10.Enabled = True
+                txtBuffer10.Text = ""
             End If
             bntBuffer.Enabled = True
             ' Overridden right below. The final state follows Trail.BufferVisible.
@@ -856,7 +873,7 @@ Friend Class frmBufferTrails
     End Sub
 
     ''' <summary>
-    ''' Only the label text changes here. The width text is passed on to Meters2DD as typed.
+    ''' Only the label text changes here. bntBuffer_Click turns feet into meters.
     ''' </summary>
     Private Sub frmBufferTrails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If AppOptions.UseMetric = True Then
@@ -885,55 +902,43 @@ Friend Class frmBufferTrails
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' The dialog result is not checked. On Cancel the swatch takes the dialog's current Color.
-        ' The dialog is shared by all ten buttons, so that can be the color last picked for
-        ' another row.
-        ColorDialog1.ShowDialog()
-        PictureBox1.BackColor = ColorDialog1.Color
+        ' The dialog is shared by all ten buttons. On Cancel the swatch keeps its color.
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox1.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ColorDialog1.ShowDialog()
-        PictureBox2.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox2.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ColorDialog1.ShowDialog()
-        PictureBox3.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox3.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ColorDialog1.ShowDialog()
-        PictureBox4.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox4.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        ColorDialog1.ShowDialog()
-        PictureBox5.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox5.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        ColorDialog1.ShowDialog()
-        PictureBox6.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox6.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        ColorDialog1.ShowDialog()
-        PictureBox7.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox7.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        ColorDialog1.ShowDialog()
-        PictureBox8.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox8.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        ColorDialog1.ShowDialog()
-        PictureBox9.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox9.BackColor = ColorDialog1.Color
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        ColorDialog1.ShowDialog()
-        PictureBox10.BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then PictureBox10.BackColor = ColorDialog1.Color
     End Sub
 End Class

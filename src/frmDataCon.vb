@@ -122,9 +122,9 @@ ErrHandler:
         Next count1
 
         NumPerPage = 6
-		' Example: 7 call signs give Int(7 / 6) + 1 = 2 pages; none gives 1 page and hides the
-		' paging buttons.
-		NumPages = VB.Int(CallCol.Count / NumPerPage) + 1
+		' Example: 7 call signs give Fix(6 / 6) + 1 = 2 pages, 6 give 1; none gives 1 page and hides
+		' the paging buttons.
+		NumPages = VB.Fix((CallCol.Count - 1) / NumPerPage) + 1
         ' Row height in twips. Example: 227 px at 96 DPI is 3405 twips, / 6 = 567.
         ItemHeight = VB.Int(PixelsToTwipsY(FontDisplay.Height) / NumPerPage)
 		CurrentPage = 0
@@ -231,9 +231,9 @@ ErrHandler:
         Dim e As System.Drawing.Rectangle
 		On Error GoTo ErrHandler
 		If CurrentPage > 0 Then CurrentPage = CurrentPage - 1
-		' The Graphics argument is Nothing because FontDisplay_Paint draws through
-		' FontDisplay.CreateGraphics and never reads eventArgs.
-		Call FontDisplay_Paint(FontDisplay, New System.Windows.Forms.PaintEventArgs(Nothing, e))
+		' FontDisplay_Paint draws through FontDisplay.CreateGraphics and never reads eventArgs,
+		' but PaintEventArgs does not take Nothing for its Graphics.
+		Call FontDisplay_Paint(FontDisplay, New System.Windows.Forms.PaintEventArgs(FontDisplay.CreateGraphics, e))
 		Exit Sub
 ErrHandler: 
 		MsgBox("Error in btnPrevious_Click: " & Err.Description, MsgBoxStyle.OkOnly, "GIS Module")
@@ -243,7 +243,7 @@ ErrHandler:
         Dim e As System.Drawing.Rectangle
 		On Error GoTo ErrHandler
 		If CurrentPage < NumPages - 1 Then CurrentPage = CurrentPage + 1
-		Call FontDisplay_Paint(FontDisplay, New System.Windows.Forms.PaintEventArgs(Nothing, e))
+		Call FontDisplay_Paint(FontDisplay, New System.Windows.Forms.PaintEventArgs(FontDisplay.CreateGraphics, e))
 		Exit Sub
 ErrHandler: 
 		MsgBox("Error in btnNext_Click: " & Err.Description, MsgBoxStyle.OkOnly, "GIS Module")
@@ -272,6 +272,7 @@ ErrHandler:
                     pCallAss.CharNumber = frmPointSetup.CharNumber
                     pCallAss.FontSize = frmPointSetup.SizeOfFont
                 End If
+                frmPointSetup.Dispose()
                 frmPointSetup = Nothing
             End If
 		End If
@@ -303,7 +304,7 @@ ErrHandler:
                 pCallAss.Visible = Not pCallAss.Visible
             End If
         End If
-        Call FontDisplay_Paint(FontDisplay, New System.Windows.Forms.PaintEventArgs(Nothing, e))
+        Call FontDisplay_Paint(FontDisplay, New System.Windows.Forms.PaintEventArgs(FontDisplay.CreateGraphics, e))
 		Exit Sub
 ErrHandler: 
 		MsgBox("Error in FontDisplay_MouseDown: " & Err.Description, MsgBoxStyle.OkOnly, "GIS Module")
@@ -342,11 +343,11 @@ ErrHandler:
             If pCallAss.Visible = True Then
                 Dim TestImage As System.Drawing.Image
                 TestImage = ImageList1.ListImages(1)
-                FontDisplay.CreateGraphics.DrawImage(TestImage, HorigOffset, VorigOffset + 90)
+                FontDisplay.CreateGraphics.DrawImage(TestImage, TwipsToPixels(New System.Drawing.PointF(HorigOffset, VorigOffset + 90)))
             Else
                 Dim TestImage As System.Drawing.Image
                 TestImage = ImageList1.ListImages(2)
-                FontDisplay.CreateGraphics.DrawImage(TestImage, HorigOffset, VorigOffset + 90)
+                FontDisplay.CreateGraphics.DrawImage(TestImage, TwipsToPixels(New System.Drawing.PointF(HorigOffset, VorigOffset + 90)))
             End If
             Dim MyFont As String = "Arial"
             Dim MySize As Single = 11
@@ -354,7 +355,7 @@ ErrHandler:
             ' FromArgb reads the top byte of CallColor as alpha.
             Dim MyC As System.Drawing.Color = System.Drawing.Color.FromArgb(pCallAss.CallColor)
             Dim SolidBrush As New System.Drawing.SolidBrush(MyC)
-            FontDisplay.CreateGraphics.DrawString(pCallAss.CallName, DrawFont, SolidBrush, 500, VorigOffset + 80)
+            FontDisplay.CreateGraphics.DrawString(pCallAss.CallName, DrawFont, SolidBrush, TwipsToPixels(New System.Drawing.PointF(500, VorigOffset + 80)))
 
             If pCallAss.FontName = "" Then
                 ' If the brush or font cannot be built, JustDoIt switches NormalFont to WingDings
@@ -365,7 +366,7 @@ ErrHandler:
                 Dim SolidBrush2 As New System.Drawing.SolidBrush(MyC2)
                 Dim DrawFont2 As New System.Drawing.Font(NormalFont, MySize2, System.Drawing.FontStyle.Regular)
                 On Error GoTo ErrHandler
-                FontDisplay.CreateGraphics.DrawString(Chr(199), DrawFont2, SolidBrush2, 2000, VorigOffset + 50)
+                FontDisplay.CreateGraphics.DrawString(Chr(199), DrawFont2, SolidBrush2, TwipsToPixels(New System.Drawing.PointF(2000, VorigOffset + 50)))
             Else
                 ' Same fallback for a named font: Interesting switches CallFont to WingDings.
                 On Error GoTo Interesting
@@ -374,7 +375,7 @@ ErrHandler:
                 Dim SolidBrush2 As New System.Drawing.SolidBrush(MyC2)
                 Dim DrawFont2 As New System.Drawing.Font(CallFont, MySize2, System.Drawing.FontStyle.Regular)
                 On Error GoTo ErrHandler
-                FontDisplay.CreateGraphics.DrawString(Chr(199), DrawFont2, SolidBrush2, 2000, VorigOffset + 50)
+                FontDisplay.CreateGraphics.DrawString(Chr(199), DrawFont2, SolidBrush2, TwipsToPixels(New System.Drawing.PointF(2000, VorigOffset + 50)))
             End If
 
             VorigOffset = VorigOffset + ItemHeight

@@ -119,6 +119,7 @@ Public Class frmErrorLog
 				Me.Location = New System.Drawing.Point(Double.Parse(regKey.GetValue(Me.Name & "_x").ToString, System.Globalization.CultureInfo.InvariantCulture), Double.Parse(regKey.GetValue(Me.Name & "_y").ToString, System.Globalization.CultureInfo.InvariantCulture))
 				Me.Size = New System.Drawing.Size(Double.Parse(regKey.GetValue(Me.Name & "_w").ToString, System.Globalization.CultureInfo.InvariantCulture), Double.Parse(regKey.GetValue(Me.Name & "_h").ToString, System.Globalization.CultureInfo.InvariantCulture))
 			End If
+			regKey.Close()
 		Catch ex As Exception
 		End Try
 	End Sub
@@ -133,6 +134,7 @@ Public Class frmErrorLog
 			regKey.SetValue(Me.Name & "_w", Me.Size.Width)
 			regKey.SetValue(Me.Name & "_h", Me.Size.Height)
 		End If
+		regKey.Close()
 	End Sub
 	Private Sub form_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 		Dim regKey As Microsoft.Win32.RegistryKey
@@ -143,6 +145,7 @@ Public Class frmErrorLog
 			regKey.SetValue(Me.Name & "_w", Me.Size.Width)
 			regKey.SetValue(Me.Name & "_h", Me.Size.Height)
 		End If
+		regKey.Close()
 	End Sub
 #End Region
 

@@ -81,7 +81,7 @@ Public Class frmGISMain
                 Next
                 Dim rgb() As String = Split(CStr(DrawingSF.CellValue(17, i)), "|")
                 CallByName(pTrail, kind, CallType.Let, DrawingSF.Shape(i))
-                CallByName(pTrail, kind & "Width", CallType.Let, Math.Round((Math.Sqrt(L * L + Math.PI * DrawingSF.Shape(i).Area) - L) / Math.PI))
+                CallByName(pTrail, kind & "Width", CallType.Let, Math.Round((Math.Sqrt(L * L + Math.PI * DrawingSF.Shape(i).Area) - L) / Math.PI / If(AppOptions.UseMetric, 1, 0.3048)))
                 CallByName(pTrail, kind & "Color", CallType.Let, MapWinUtility.Colors.ColorToInteger(Color.FromArgb(ToInteger(rgb(0)), ToInteger(rgb(1)), ToInteger(rgb(2)))))
                 pTrail.numBuffer = Math.Max(pTrail.numBuffer, ToInteger(Mid(kind, 7)))
                 pTrail.BufferVisible = True

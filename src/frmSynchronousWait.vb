@@ -32,6 +32,7 @@ Public Class frmSynchronousWait
                 Me.Location = New System.Drawing.Point(Double.Parse(regMapWin.GetValue(Me.Name & "_x").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_y").ToString, System.Globalization.CultureInfo.InvariantCulture()))
                 Me.Size = New System.Drawing.Size(Double.Parse(regMapWin.GetValue(Me.Name & "_w").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_h").ToString, System.Globalization.CultureInfo.InvariantCulture()))
             End If
+            regMapWin.Close()
         Catch
         End Try
         m_Loaded = True
@@ -48,6 +49,7 @@ Public Class frmSynchronousWait
             regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)
             regMapWin.SetValue(Me.Name & "_h", Me.Size.Height)
         End If
+        regMapWin.Close()
     End Sub
 
     Private Sub form_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
@@ -59,5 +61,6 @@ Public Class frmSynchronousWait
             regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)
             regMapWin.SetValue(Me.Name & "_h", Me.Size.Height)
         End If
+        regMapWin.Close()
     End Sub
 End Class

@@ -29,6 +29,7 @@ Friend Class frmTrailName
 		For i = 0 To oFamilies.Length - 1
 			cboFontList.Items.Add((oFamilies(i)).Name)
 		Next
+		oFonts.Dispose()
 
 		Dim Cnt As Short = -1
 

@@ -73,8 +73,10 @@ Public Class GeoProcTests
     Public Sub BufferRouteAddsPolygonsAroundTheRoute()
         TestSupport.Start()
         Dim trail As New clsTrail With {.TrailName = "Ridge", .TrailId = 42, .TrailLine = NewShape(ShpfileType.SHP_POLYLINE, 0, 0, 1000, 0)}
+        Dim creek As New clsTrail With {.TrailName = "Creek", .TrailId = 43, .TrailLine = NewShape(ShpfileType.SHP_POLYLINE, 0, 0, 1000, 0)}
         pDefaultTrailsCol.Clear()
         pDefaultTrailsCol.Add(trail)
+        pDefaultTrailsCol.Add(creek)
         Dim before As Integer = frmMain.DrawingSF.NumShapes
         Dim dlg As New frmBufferTrails
         dlg.sf = frmMain.DrawingSF
@@ -89,10 +91,24 @@ Public Class GeoProcTests
         Assert.True(dlg.okclicked)
         Assert.Equal(before + 2, frmMain.DrawingSF.NumShapes)
         Dim stored As clsTrail = pDefaultTrailsCol(1)
+        Assert.Same(trail, stored)
         Assert.True(stored.Buffer2.Area > stored.Buffer1.Area)
         Assert.Equal(100.0, stored.Buffer1Width)
         Assert.Equal(42, CInt(frmMain.DrawingSF.CellValue(2, before)))
         Assert.Equal(dlg.PictureBox1.BackColor.R & "|" & dlg.PictureBox1.BackColor.G & "|" & dlg.PictureBox1.BackColor.B, frmMain.DrawingSF.CellValue(17, before))
+        ' The next route starts with empty boxes, and with UseMetric off its width is in feet.
+        dlg.Show()
+        dlg.Combo1.SelectedIndex = 1
+        Assert.Equal("", dlg.txtBuffer2.Text)
+        Dim metric As Boolean = AppOptions.UseMetric
+        AppOptions.UseMetric = False
+        Try
+            dlg.txtBuffer1.Text = "100"
+            dlg.bntBuffer.PerformClick()
+        Finally
+            AppOptions.UseMetric = metric
+        End Try
+        Assert.InRange(creek.Buffer1.Area, 2 * 30.48 * 1000 + Math.PI * 30.48 ^ 2 - 100, 2 * 30.48 * 1000 + Math.PI * 30.48 ^ 2 + 100)
         pDefaultTrailsCol.Clear()
         dlg.Close()
     End Sub

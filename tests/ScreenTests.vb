@@ -251,6 +251,39 @@ Public Class ScreenJobTests
     End Sub
 
     <Fact>
+    Public Sub DataDisplayPagesCallSignsInsideTheList()
+        TestSupport.Start()
+        pCallAssCol.Clear()
+        For i As Integer = 1 To 7
+            pCallAssCol.Add(New clsCallAss With {.CallName = "Team " & i, .CallColor = Color.Black.ToArgb()})
+        Next
+        Module1.MapType = "MISSION"
+        Dim dlg As New frmDataCon With {.MainMap = frmMain.MapMain, .CallCol = pCallAssCol, .Trails = New Collection, .Areas = New Collection}
+        dlg.Setup()
+        dlg.Show()
+        Try
+            ' Paging and a click on the first row's eye redraw without an error box.
+            Dim seen As List(Of String) = TestSupport.Answering(Sub()
+                                                                     dlg.btnNext.PerformClick()
+                                                                     dlg.GetType().GetMethod("FontDisplay_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {dlg.FontDisplay, New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)})
+                                                                     dlg.btnPrevious.PerformClick()
+                                                                 End Sub)
+            Assert.Empty(seen)
+            Assert.False(CType(pCallAssCol(7), clsCallAss).Visible)
+            ' The sixth call sign's name lies in the list's last sixth, drawn from twips.
+            Dim shot As New Bitmap(dlg.FontDisplay.Width, dlg.FontDisplay.Height)
+            Using g As Graphics = Graphics.FromImage(shot)
+                g.CopyFromScreen(dlg.FontDisplay.PointToScreen(Point.Empty), Point.Empty, shot.Size)
+            End Using
+            Assert.Contains(Enumerable.Range(0, 120), Function(x) Enumerable.Range(190, 20).Any(Function(y) shot.GetPixel(x, y).GetBrightness() < 0.5))
+        Finally
+            Module1.MapType = "DEFAULT"
+            pCallAssCol.Clear()
+            dlg.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LabelLayerShowsLabelsAndReplacesTheStoredChoice()
         TestSupport.Start()
         Dim saved As frmGISMain = frmMain, savedPath As String = DefaultMapPath
