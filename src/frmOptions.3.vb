@@ -6,6 +6,11 @@ Partial Friend Class frmOptions
     'before sending/retrieving messages
 
     Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
+        ' Nothing is changed while a box that must hold a number does not.
+        If Not (IsNumeric(txtSelBuff.Text) And IsNumeric(txtUTMGridWidth.Text) And IsNumeric(txtLatLonGridDegrees.Text) And IsNumeric(txtLatLonGridMinutes.Text) And IsNumeric(cbxFontSize.Text)) Then
+            MsgBox("The selection buffer, grid widths and font size must be numbers.", MsgBoxStyle.OkOnly, "GIS Module")
+            Exit Sub
+        End If
         If chkShading.Checked = True Then
             'use the selected options for value and color
             If rbDataDisplay(0).Checked = True Then AppOptions.ValueByte = 1
@@ -27,7 +32,7 @@ Partial Friend Class frmOptions
 
 
         If cbxAutoSave.Checked = True Then
-            If IsNumeric(txtAutoSaveFreq.Text) Then
+            If IsNumeric(txtAutoSaveFreq.Text) AndAlso CDbl(txtAutoSaveFreq.Text) > 0 Then
                 frmMain.tmrAutoSave.Enabled = True
                 ' The text is taken as minutes, for example 2.5 becomes 150000 ms.
                 frmMain.tmrAutoSave.Interval = CDbl(txtAutoSaveFreq.Text) * 60000
@@ -40,7 +45,7 @@ Partial Friend Class frmOptions
 
 
         If cbxAutoBackup.Checked = True Then
-            If IsNumeric(txtAutoBackupFreq.Text) Then
+            If IsNumeric(txtAutoBackupFreq.Text) AndAlso CDbl(txtAutoBackupFreq.Text) > 0 Then
                 frmMain.tmrAutoBackup.Enabled = True
                 frmMain.tmrAutoBackup.Interval = CDbl(txtAutoBackupFreq.Text) * 60000
             Else
@@ -67,8 +72,7 @@ Partial Friend Class frmOptions
 
         'Map Display
         AppOptions.ShadeAreas = chkShading.CheckState
-        ' These text boxes must hold numbers. A non-numeric value throws here, before SaveConfig
-        ' runs, and the dialog stays open.
+        ' These text boxes hold numbers, as checked at the start.
         AppOptions.pSelectionBuffer = CInt(txtSelBuff.Text)
 
         'Scale Bar Stuff

@@ -212,12 +212,12 @@ Partial Friend Class frmOptions
             Columns = 8
             Columns2 = 8
 
-            fntFSymbol = New System.Drawing.Font(FontDisplay.Font, CType(18, System.Drawing.FontStyle))
+            fntFSymbol = New System.Drawing.Font(FontDisplay.Font.FontFamily, 18)
             FontDisplay.Font = fntFSymbol
-            fntLBox = New System.Drawing.Font(SymbolList.Font, CType(18, System.Drawing.FontStyle))
+            fntLBox = New System.Drawing.Font(SymbolList.Font.FontFamily, 18)
             SymbolList.Font = fntLBox
 
-            fntRBox = New System.Drawing.Font(Preview.Font, CType(32, System.Drawing.FontStyle))
+            fntRBox = New System.Drawing.Font(Preview.Font.FontFamily, 32)
             Preview.Font = fntRBox
 
 
@@ -593,6 +593,8 @@ Partial Friend Class frmOptions
             End If
 
             sList = sList & fntsym.CharNumber & ", " & fntsym.FontName & ", " & vbCrLf
+            font2.Dispose()
+            drawBrush.Dispose()
 
             '
             ' COLUMN ADJUSTMENT

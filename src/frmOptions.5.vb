@@ -314,6 +314,7 @@ ErrHandler:
             Me.TextBox1.Enabled = False
 
         Else
+            Me.TextBox1.Enabled = True
 
         End If
     End Sub
@@ -338,6 +339,11 @@ ErrHandler:
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        ' Nothing is changed while a box that must hold a number does not.
+        If Not (IsNumeric(txtSelBuff.Text) And IsNumeric(txtUTMGridWidth.Text) And IsNumeric(txtLatLonGridDegrees.Text) And IsNumeric(txtLatLonGridMinutes.Text) And IsNumeric(cbxFontSize.Text)) Then
+            MsgBox("The selection buffer, grid widths and font size must be numbers.", MsgBoxStyle.OkOnly, "GIS Module")
+            Exit Sub
+        End If
         ' General
         If chkShading.Checked = True Then
             ' ValueByte is 1 or 2 and ColorByte is 1 to 3, following the radio index plus one. If
@@ -388,10 +394,11 @@ ErrHandler:
         End If
 
         ' The frequency is entered in minutes; Timer.Interval is in milliseconds. For example, 10
-        ' minutes * 60000 = 600000 ms. A Windows Forms Timer throws if Interval is below 1, so the
-        ' frequency must be positive. Values above about 35791 minutes overflow CInt.
+        ' minutes * 60000 = 600000 ms. A Windows Forms Timer throws if Interval is below 1, so a
+        ' frequency that is not positive turns the timer off. Values above about 35791 minutes
+        ' overflow CInt.
         If Me.cbxAutoSave.Checked = True Then
-            If IsNumeric(Me.txtAutoSaveFreq.Text) = True Then
+            If IsNumeric(Me.txtAutoSaveFreq.Text) = True AndAlso CDbl(Me.txtAutoSaveFreq.Text) > 0 Then
                 frmMain.tmrAutoSave.Enabled = True
                 frmMain.tmrAutoSave.Interval = CInt((CDbl(Me.txtAutoSaveFreq.Text) * 60000))
             Else
@@ -402,7 +409,7 @@ ErrHandler:
         End If
 
         If Me.cbxAutoBackup.Checked = True Then
-            If IsNumeric(Me.txtAutoBackupFreq.Text) = True Then
+            If IsNumeric(Me.txtAutoBackupFreq.Text) = True AndAlso CDbl(Me.txtAutoBackupFreq.Text) > 0 Then
                 frmMain.tmrAutoBackup.Enabled = True
                 frmMain.tmrAutoBackup.Interval = CInt((CDbl(Me.txtAutoBackupFreq.Text) * 60000))
             Else
@@ -427,7 +434,7 @@ ErrHandler:
         End If
 
         AppOptions.ShadeAreas = (chkShading.CheckState)
-        ' This line throws if the selection buffer is not numeric.
+        ' The selection buffer holds a number, as checked at the start.
         AppOptions.pSelectionBuffer = CInt(Me.txtSelBuff.Text)
 
         ' If no unit is selected, the previous scale bar unit is kept.

@@ -12,10 +12,10 @@ Public Class frmPickProj
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        OkSelected = True
         If ListBox1.SelectedItems.Count = 0 Or ListBox1.SelectedItems.Count > 1 Then
             MessageBox.Show("You must select a single projection.", "Selection Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Else
+            OkSelected = True
             Idx = ListBox1.SelectedIndex
             Me.Hide()
         End If

@@ -31,6 +31,11 @@ Public Class SettingsTests
                                                                                                                                               pick.Button2.PerformClick()
                                                                                                                                           End Sub)
         Assert.Equal({"NAD83(CSRS) / UTM zone 10N", "NAD83(HARN) / UTM zone 10N"}, listed.OrderBy(Function(n) n).ToArray())
+        ' OK with nothing selected, then the close box: no choice was made.
+        Dim picker As New frmPickProj
+        picker.ListBox1.Items.Add("NAD83(CSRS) / UTM zone 10N")
+        TestSupport.Answering(Sub() picker.ShowDialog(), Sub(f) If TypeOf f Is frmPickProj Then picker.Button2.PerformClick())
+        Assert.False(picker.OkSelected)
     End Sub
 
     <Fact>
@@ -173,6 +178,20 @@ Public Class SettingsTests
         AppOptions.ShowUTMGrid = False
         Dim dlg As New frmOptions
         dlg.Show()
+        Assert.Equal({18.0F, 18.0F, 32.0F}, {dlg.FontDisplay.Font.Size, dlg.SymbolList.Font.Size, dlg.Preview.Font.Size})
+        ' Save with auto-save at 0 minutes turns the timer off; a selection buffer that is no
+        ' number changes nothing.
+        dlg.cbxAutoSave.Checked = True
+        dlg.txtAutoSaveFreq.Text = "0"
+        dlg.btnSave.PerformClick()
+        Assert.False(frmMain.tmrAutoSave.Enabled)
+        Dim buffer As String = dlg.txtSelBuff.Text
+        dlg.txtSelBuff.Text = "abc"
+        dlg.chkShading.Checked = False
+        Assert.Contains(TestSupport.Answering(Sub() dlg.btnOK.PerformClick()), Function(t) t.StartsWith("GIS Module"))
+        Assert.False(dlg.OkPressed)
+        Assert.NotEqual(0, AppOptions.ColorByte + AppOptions.ValueByte)
+        dlg.txtSelBuff.Text = buffer
         dlg.chkShading.Checked = True
         dlg._rbColorScheme_2.Checked = True
         dlg.txtUTMGridWidth.Text = "3"
