@@ -537,6 +537,7 @@ Partial Friend Class frmOptions
                 MissingCount = MissingCount + 1
                 MissingFonts(MissingCount) = fntsym.FontName
             End If
+            sTempFont.Dispose()
         Next
         Dim fs As New Collection
         If MissingCount > 0 Then
