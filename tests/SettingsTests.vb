@@ -188,9 +188,10 @@ Public Class SettingsTests
         Dim buffer As String = dlg.txtSelBuff.Text
         dlg.txtSelBuff.Text = "abc"
         dlg.chkShading.Checked = False
+        AppOptions.ColorByte = 3
         Assert.Contains(TestSupport.Answering(Sub() dlg.btnOK.PerformClick()), Function(t) t.StartsWith("GIS Module"))
         Assert.False(dlg.OkPressed)
-        Assert.NotEqual(0, AppOptions.ColorByte + AppOptions.ValueByte)
+        Assert.Equal(3, AppOptions.ColorByte)
         dlg.txtSelBuff.Text = buffer
         dlg.chkShading.Checked = True
         dlg._rbColorScheme_2.Checked = True
