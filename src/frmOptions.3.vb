@@ -5,12 +5,18 @@ Partial Friend Class frmOptions
     'Track changes to frmOptions which need a validation check for the email settings
     'before sending/retrieving messages
 
+    ''' <summary>
+    ''' True when the selection buffer, grid widths and font size hold numbers; else shows a message.
+    ''' </summary>
+    Private Function NumbersEntered() As Boolean
+        If IsNumeric(txtSelBuff.Text) And IsNumeric(txtUTMGridWidth.Text) And IsNumeric(txtLatLonGridDegrees.Text) And IsNumeric(txtLatLonGridMinutes.Text) And IsNumeric(cbxFontSize.Text) Then Return True
+        MsgBox("The selection buffer, grid widths and font size must be numbers.", MsgBoxStyle.OkOnly, "GIS Module")
+        Return False
+    End Function
+
     Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
         ' Nothing is changed while a box that must hold a number does not.
-        If Not (IsNumeric(txtSelBuff.Text) And IsNumeric(txtUTMGridWidth.Text) And IsNumeric(txtLatLonGridDegrees.Text) And IsNumeric(txtLatLonGridMinutes.Text) And IsNumeric(cbxFontSize.Text)) Then
-            MsgBox("The selection buffer, grid widths and font size must be numbers.", MsgBoxStyle.OkOnly, "GIS Module")
-            Exit Sub
-        End If
+        If Not NumbersEntered() Then Exit Sub
         If chkShading.Checked = True Then
             'use the selected options for value and color
             If rbDataDisplay(0).Checked = True Then AppOptions.ValueByte = 1

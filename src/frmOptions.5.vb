@@ -340,10 +340,7 @@ ErrHandler:
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' Nothing is changed while a box that must hold a number does not.
-        If Not (IsNumeric(txtSelBuff.Text) And IsNumeric(txtUTMGridWidth.Text) And IsNumeric(txtLatLonGridDegrees.Text) And IsNumeric(txtLatLonGridMinutes.Text) And IsNumeric(cbxFontSize.Text)) Then
-            MsgBox("The selection buffer, grid widths and font size must be numbers.", MsgBoxStyle.OkOnly, "GIS Module")
-            Exit Sub
-        End If
+        If Not NumbersEntered() Then Exit Sub
         ' General
         If chkShading.Checked = True Then
             ' ValueByte is 1 or 2 and ColorByte is 1 to 3, following the radio index plus one. If
