@@ -1,16 +1,6 @@
 Imports MapWinGIS
 
 Public Class MapTests
-    Private Shared Sub AddLine(ByVal sf As MapWinGIS.Shapefile, ByVal name As String, ByVal ParamArray xy() As Double)
-        Dim shp As New Shape With {.ShapeType = ShpfileType.SHP_POLYLINE}
-        For i As Integer = 0 To xy.Length - 1 Step 2
-            shp.InsertPoint(New MapWinGIS.Point With {.X = xy(i), .Y = xy(i + 1)}, shp.numPoints)
-        Next
-        Dim idx As Integer = sf.NumShapes
-        sf.EditInsertShape(shp, idx)
-        sf.EditCellValue(0, idx, name)
-    End Sub
-
     <Fact>
     Public Sub OpenShapefileCreatesTheLayoutThenOpensWithoutOverwriting()
         Dim dir As String = TestSupport.NewFolder()
@@ -79,9 +69,8 @@ Public Class MapTests
     Public Sub RouteBuffersComeBackAfterTheMapIsOpenedAgain()
         TestSupport.Start()
         Dim saved As String = DefaultMapPath
-        DefaultMapPath = TestSupport.NewFolder()
         Try
-            Dim sf As MapWinGIS.Shapefile = Module1.OpenShapefile(DefaultMapPath, "Routes_LN")
+            Dim sf As MapWinGIS.Shapefile = TestSupport.NewRoutesFile()
             AddLine(sf, "Ridge", 0, 0, 1000, 0)
             sf.EditCellValue(3, 0, 42)
             sf.StopEditingShapes()
@@ -116,9 +105,8 @@ Public Class MapTests
     Public Sub HandMadeRoutesFileShowsAsRoutesAndLayers()
         TestSupport.Start()
         Dim saved As String = DefaultMapPath
-        DefaultMapPath = TestSupport.NewFolder()
         Try
-            Dim sf As MapWinGIS.Shapefile = Module1.OpenShapefile(DefaultMapPath, "Routes_LN")
+            Dim sf As MapWinGIS.Shapefile = TestSupport.NewRoutesFile()
             AddLine(sf, "North trail", 0, 0, 100, 100)
             AddLine(sf, "Creek trail", 0, 100, 100, 0)
             sf.StopEditingShapes()

@@ -287,15 +287,9 @@ Public Class ScreenJobTests
     Public Sub LabelLayerShowsLabelsAndReplacesTheStoredChoice()
         TestSupport.Start()
         Dim saved As frmGISMain = frmMain, savedPath As String = DefaultMapPath
-        DefaultMapPath = TestSupport.NewFolder()
-        Dim sf As MapWinGIS.Shapefile = Module1.OpenShapefile(DefaultMapPath, "Routes_LN")
-        For i As Integer = 0 To 1
-            Dim shp As New MapWinGIS.Shape With {.ShapeType = MapWinGIS.ShpfileType.SHP_POLYLINE}
-            shp.InsertPoint(New MapWinGIS.Point With {.X = i, .Y = 0}, 0)
-            shp.InsertPoint(New MapWinGIS.Point With {.X = i, .Y = 10}, 1)
-            sf.EditInsertShape(shp, i)
-            sf.EditCellValue(0, i, "Route " & i)
-        Next
+        Dim sf As MapWinGIS.Shapefile = TestSupport.NewRoutesFile()
+        TestSupport.AddLine(sf, "Route 0", 0, 0, 0, 10)
+        TestSupport.AddLine(sf, "Route 1", 1, 0, 1, 10)
         sf.StopEditingShapes()
         pDefaultTrailsCol.Clear()
         frmMain = New frmGISMain

@@ -19,6 +19,23 @@ Public Module TestSupport
         Return dir
     End Function
 
+    ''' <summary>Points DefaultMapPath at a new folder and returns its routes file, open for editing.</summary>
+    Public Function NewRoutesFile() As MapWinGIS.Shapefile
+        DefaultMapPath = NewFolder()
+        Return Module1.OpenShapefile(DefaultMapPath, "Routes_LN")
+    End Function
+
+    ''' <summary>Appends a polyline through the points xy (x0, y0, x1, y1, ...) whose first field is name.</summary>
+    Public Sub AddLine(ByVal sf As MapWinGIS.Shapefile, ByVal name As String, ByVal ParamArray xy() As Double)
+        Dim shp As New MapWinGIS.Shape With {.ShapeType = MapWinGIS.ShpfileType.SHP_POLYLINE}
+        For i As Integer = 0 To xy.Length - 1 Step 2
+            shp.InsertPoint(New MapWinGIS.Point With {.X = xy(i), .Y = xy(i + 1)}, shp.numPoints)
+        Next
+        Dim idx As Integer = sf.NumShapes
+        sf.EditInsertShape(shp, idx)
+        sf.EditCellValue(0, idx, name)
+    End Sub
+
     ''' <summary>Runs a form's event handler, as a click on a control of a tab page that is not shown would.</summary>
     Public Sub Raise(ByVal Form As Object, ByVal Handler As String)
         Form.GetType().GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {Form, EventArgs.Empty})
