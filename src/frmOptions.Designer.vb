@@ -111,7 +111,7 @@ Partial Class frmOptions
         Me.Frame5 = New System.Windows.Forms.GroupBox
         Me.Label21 = New System.Windows.Forms.Label
         Me.Label16 = New System.Windows.Forms.Label
-        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.txtRounding = New System.Windows.Forms.TextBox
         Me.lblRounding = New System.Windows.Forms.Label
         Me.cbxFontSize = New System.Windows.Forms.ComboBox
         Me.cbxFont = New System.Windows.Forms.ComboBox
@@ -1259,7 +1259,7 @@ Partial Class frmOptions
         Me.Frame5.BackColor = System.Drawing.SystemColors.Control
         Me.Frame5.Controls.Add(Me.Label21)
         Me.Frame5.Controls.Add(Me.Label16)
-        Me.Frame5.Controls.Add(Me.TextBox1)
+        Me.Frame5.Controls.Add(Me.txtRounding)
         Me.Frame5.Controls.Add(Me.lblRounding)
         Me.Frame5.Controls.Add(Me.cbxFontSize)
         Me.Frame5.Controls.Add(Me.cbxFont)
@@ -1307,12 +1307,12 @@ Partial Class frmOptions
         Me.Label16.TabIndex = 54
         Me.Label16.Text = "(default 1Km.)"
         '
-        'TextBox1
+        'txtRounding
         '
-        Me.TextBox1.Location = New System.Drawing.Point(11, 172)
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(172, 20)
-        Me.TextBox1.TabIndex = 53
+        Me.txtRounding.Location = New System.Drawing.Point(11, 172)
+        Me.txtRounding.Name = "txtRounding"
+        Me.txtRounding.Size = New System.Drawing.Size(172, 20)
+        Me.txtRounding.TabIndex = 53
         '
         'lblRounding
         '

@@ -70,7 +70,7 @@ Partial Friend Class frmOptions
             txtLatLonGridDegrees.Text = AppOptions.LatLonGridWidthDeg
             txtLatLonGridMinutes.Text = AppOptions.LatLonGridWidthMin
             ' Default rounding value, kept only when neither grid is shown.
-            TextBox1.Text = "100"
+            txtRounding.Text = "100"
 
             chkUseMetric.Checked = AppOptions.UseMetric
             If chkUseMetric.Checked = True Then
@@ -85,13 +85,13 @@ Partial Friend Class frmOptions
             chkShowUTMGrid.Checked = AppOptions.ShowUTMGrid
 
             If AppOptions.ShowLatLonGrid Then
-                TextBox1.Text = AppOptions.GratRounding
+                txtRounding.Text = AppOptions.GratRounding
                 lblRounding.Text = "Round Lat/Long grid values to (minutes):"
             End If
             ' Runs after the Lat/Long check, so when both grids are shown the UTM rounding and
             ' label win.
             If AppOptions.ShowUTMGrid Then
-                TextBox1.Text = AppOptions.GridRounding
+                txtRounding.Text = AppOptions.GridRounding
                 If AppOptions.UseMetric Then
                     lblRounding.Text = "Round UTM grid values to (meters):"
                 Else

@@ -105,8 +105,8 @@ Partial Friend Class frmOptions
         AppOptions.LatLonGridWidthMin = latM
 
         If chkShowUTMGrid.Checked = True Then
-            AppOptions.GridRounding = CInt(TextBox1.Text)
-            AppOptions.GratRounding = CInt(TextBox1.Text)
+            AppOptions.GridRounding = CInt(txtRounding.Text)
+            AppOptions.GratRounding = CInt(txtRounding.Text)
         End If
 
         ' A zero grid width forces the grid off, whatever the checkbox says.

@@ -311,10 +311,10 @@ ErrHandler:
         If Me.chkShowLatLonGrid.Checked = True Then
             Me.chkShowUTMGrid.Checked = False
             ' The rounding field is disabled while the lat/lon grid is shown.
-            Me.TextBox1.Enabled = False
+            Me.txtRounding.Enabled = False
 
         Else
-            Me.TextBox1.Enabled = True
+            Me.txtRounding.Enabled = True
 
         End If
     End Sub
@@ -325,15 +325,15 @@ ErrHandler:
     ''' "2.5" becomes "2" because CInt rounds half to even. A number outside the Integer range
     ''' passes IsNumeric but throws in CInt.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        If Not IsNumeric(Me.TextBox1.Text) Then
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRounding.TextChanged
+        If Not IsNumeric(Me.txtRounding.Text) Then
             MsgBox("This value must be of type integer.  Please enter a different value.", , "GRID Spacing")
-            Me.TextBox1.Text = "10"
+            Me.txtRounding.Text = "10"
         Else
-            Me.TextBox1.Text = CStr(CInt(Me.TextBox1.Text))
+            Me.txtRounding.Text = CStr(CInt(Me.txtRounding.Text))
         End If
-        If CInt(Me.TextBox1.Text) < 1 Then
-            Me.TextBox1.Text = 1
+        If CInt(Me.txtRounding.Text) < 1 Then
+            Me.txtRounding.Text = 1
         End If
 
     End Sub
@@ -454,9 +454,9 @@ ErrHandler:
         AppOptions.LatLonGridWidthDeg = degrees
         AppOptions.LatLonGridWidthMin = minutes
         If chkShowUTMGrid.Checked = True Then
-            AppOptions.GridRounding = CInt(TextBox1.Text)
+            AppOptions.GridRounding = CInt(txtRounding.Text)
         Else
-            AppOptions.GratRounding = CInt(TextBox1.Text)
+            AppOptions.GratRounding = CInt(txtRounding.Text)
         End If
 
         ' A grid with zero width is never shown, even if its box is checked.

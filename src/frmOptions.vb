@@ -71,7 +71,7 @@ Partial Friend Class frmOptions
 	Friend WithEvents cboEncrypt As System.Windows.Forms.ComboBox
 	Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
 	Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
-	Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+	Friend WithEvents txtRounding As System.Windows.Forms.TextBox
 	Friend WithEvents lblRounding As System.Windows.Forms.Label
 	Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
 	Friend WithEvents cbxAutoSave As System.Windows.Forms.CheckBox

@@ -197,7 +197,7 @@ Public Class SettingsTests
         dlg._rbColorScheme_2.Checked = True
         dlg.txtUTMGridWidth.Text = "3"
         dlg.chkShowUTMGrid.Checked = True
-        dlg.TextBox1.Text = "250"
+        dlg.txtRounding.Text = "250"
         dlg.txtLatLonGridDegrees.Text = "1"
         dlg.cbxAutoSave.Checked = True
         dlg.txtAutoSaveFreq.Text = "5"
