@@ -1,9 +1,7 @@
 #Region "Imports"
-Imports AlteDor.Interfaces
 Imports System
 Imports MapWinUtility
 Imports System.Drawing.Text
-Imports limWorldWind
 #End Region
 
 Partial Friend Class frmOptions
@@ -363,7 +361,7 @@ Partial Friend Class frmOptions
         Dim cntX, cntY As Integer
         Dim fntsym As clsFontSymbol
         Dim YN As Boolean
-        Dim m_graphics As System.Drawing.Graphics
+        Dim g As System.Drawing.Graphics
         Dim pen As New System.Drawing.Pen(Color.Black)
         Dim brush As New System.Drawing.SolidBrush(Color.Black)
         Dim numPoints1(2) As Point
@@ -376,7 +374,7 @@ Partial Friend Class frmOptions
         Dim Ans As Short
 
 
-        m_graphics = eventArgs.Graphics
+        g = eventArgs.Graphics
 
         ' Once PaintErr is set, nothing is drawn at all.
         If PaintErr = True Then
@@ -395,14 +393,14 @@ Partial Friend Class frmOptions
             Dim square As New Rectangle(shpLeft, shpTop, shpSize, shpSize)
             ' square options
             cntX = shpLeft + (square.Width \ 2) + 3
-            m_graphics.FillRectangle(brush, square)
+            g.FillRectangle(brush, square)
 
             ' dCircle
             ' circle body
             shpLeft = shpLeft + 33
             Dim circle As New Rectangle(shpLeft, shpTop, shpSize, shpSize)
             ' circle options
-            m_graphics.FillEllipse(brush, circle)
+            g.FillEllipse(brush, circle)
 
             ' dDiamond
             ' diamond body
@@ -419,7 +417,7 @@ Partial Friend Class frmOptions
             pnt(2).Y = diamond.Top + diamond.Height
             pnt(3).X = shpLeft
             pnt(3).Y = cntY
-            m_graphics.FillPolygon(brush, pnt)
+            g.FillPolygon(brush, pnt)
 
             ' dTriangle Up
             ' triangle body
@@ -433,7 +431,7 @@ Partial Friend Class frmOptions
             numPoints1(1).Y = shpTop
             numPoints1(2).X = shpLeft + triangleup.Width
             numPoints1(2).Y = shpTop + triangleup.Height
-            m_graphics.FillPolygon(brush, numPoints1)
+            g.FillPolygon(brush, numPoints1)
 
             ' dTriangle Down
             ' triangle body
@@ -447,7 +445,7 @@ Partial Friend Class frmOptions
             numPoints1(1).Y = triangledown.Top
             numPoints1(2).X = cntX
             numPoints1(2).Y = triangledown.Top + triangledown.Height
-            m_graphics.FillPolygon(brush, numPoints1)
+            g.FillPolygon(brush, numPoints1)
 
             ' dTriangle Right
             ' triangle body
@@ -461,7 +459,7 @@ Partial Friend Class frmOptions
             numPoints1(1).Y = shpTop
             numPoints1(2).X = shpLeft + triangleright.Width
             numPoints1(2).Y = shpTop + triangleright.Height
-            m_graphics.FillPolygon(brush, numPoints1)
+            g.FillPolygon(brush, numPoints1)
 
             ' dTriangle Left
             ' triangle body
@@ -475,7 +473,7 @@ Partial Friend Class frmOptions
             numPoints1(1).Y = cntY
             numPoints1(2).X = shpLeft
             numPoints1(2).Y = shpTop + triangleleft.Height
-            m_graphics.FillPolygon(brush, numPoints1)
+            g.FillPolygon(brush, numPoints1)
 
             pen.Dispose()
             brush.Dispose()
@@ -504,11 +502,11 @@ Partial Friend Class frmOptions
         X1 = 0
         Y1 = 0
 
-        Dim g As New System.Drawing.Pen(Color.White)
-        Dim b As New System.Drawing.SolidBrush(Color.White)
+        Dim whitePen As New System.Drawing.Pen(Color.White)
+        Dim whiteBrush As New System.Drawing.SolidBrush(Color.White)
         Try
-            m_graphics.DrawRectangle(g, 0, 0, FontDisplay.Width, FontDisplay.Height)
-            m_graphics.FillRectangle(b, 0, 0, FontDisplay.Width, FontDisplay.Height)
+            g.DrawRectangle(whitePen, 0, 0, FontDisplay.Width, FontDisplay.Height)
+            g.FillRectangle(whiteBrush, 0, 0, FontDisplay.Width, FontDisplay.Height)
         Catch ex As System.Exception
             MsgBox(ex.Message, , "GIS Module")
         End Try
@@ -517,8 +515,8 @@ Partial Friend Class frmOptions
             If slPosition > 0 And slPosition <= FontSymbols.Count + 7 Then
                 Dim pen2 As New Pen(SystemColors.ControlLight)
                 Dim brush2 As New SolidBrush(SystemColors.ControlLight)
-                m_graphics.DrawRectangle(pen2, PosX, PosY, CellSize, CellSize)
-                m_graphics.FillRectangle(brush2, PosX, PosY, CellSize, CellSize)
+                g.DrawRectangle(pen2, PosX, PosY, CellSize, CellSize)
+                g.FillRectangle(brush2, PosX, PosY, CellSize, CellSize)
             End If
         Catch s As Exception
             MsgBox("POSITION ERROR: " & s.Message, , "GIS Module")
@@ -585,12 +583,12 @@ Partial Friend Class frmOptions
             ' Chr(CharNumber).
             If Len(CStr(fntsym.CharNumber)) = 1 Then
                 stringvar = "00" & CStr(fntsym.CharNumber)
-                m_graphics.DrawString(Chr(CInt(stringvar)), font2, drawBrush, X, Y)
+                g.DrawString(Chr(CInt(stringvar)), font2, drawBrush, X, Y)
             ElseIf Len(CStr(fntsym.CharNumber)) = 2 Then
                 stringvar = "0" & CStr(fntsym.CharNumber)
-                m_graphics.DrawString(Chr(CInt(stringvar)), font2, drawBrush, X, Y)
+                g.DrawString(Chr(CInt(stringvar)), font2, drawBrush, X, Y)
             Else
-                m_graphics.DrawString(Chr(fntsym.CharNumber), font2, drawBrush, X, Y)
+                g.DrawString(Chr(fntsym.CharNumber), font2, drawBrush, X, Y)
             End If
 
             sList = sList & fntsym.CharNumber & ", " & fntsym.FontName & ", " & vbCrLf

@@ -279,41 +279,41 @@ ErrHand:
     End Sub
 
     Public Function PixelsToTwips(ByVal p As System.Drawing.PointF) As PointF
-        Dim _frm As System.Drawing.Graphics
+        Dim g As System.Drawing.Graphics
         Dim pt As PointF = New PointF
-        _frm = CreateGraphics()
+        g = CreateGraphics()
         ' There are 1440 twips per inch, so at 96 DPI one pixel is 15 twips and 10 px becomes 150
         ' twips.
-        pt.X = (1440 / _frm.DpiX) * p.X
-        pt.Y = (1440 / _frm.DpiY) * p.Y
-        _frm.Dispose()
+        pt.X = (1440 / g.DpiX) * p.X
+        pt.Y = (1440 / g.DpiY) * p.Y
+        g.Dispose()
         Return pt
     End Function
 
     Public Function PixelsToTwipsX(ByVal x As Short) As Short
-        Dim _frm As System.Drawing.Graphics = CreateGraphics()
+        Dim g As System.Drawing.Graphics = CreateGraphics()
         ' The result must fit in a Short, which means at most 32767 twips, about 2184 px at 96
         ' DPI.
-        Dim v As Short = CShort((1440 / _frm.DpiX) * x)
-        _frm.Dispose()
+        Dim v As Short = CShort((1440 / g.DpiX) * x)
+        g.Dispose()
         Return v
     End Function
     Public Function PixelsToTwipsY(ByVal y As Short) As Short
-        Dim _frm As System.Drawing.Graphics = CreateGraphics()
-        Dim v As Short = CShort((1440 / _frm.DpiY) * y)
-        _frm.Dispose()
+        Dim g As System.Drawing.Graphics = CreateGraphics()
+        Dim v As Short = CShort((1440 / g.DpiY) * y)
+        g.Dispose()
         Return v
     End Function
 
     Public Function TwipsToPixels(ByVal t As System.Drawing.PointF) As System.Drawing.PointF
-        Dim _frm As System.Drawing.Graphics
+        Dim g As System.Drawing.Graphics
         Dim p As PointF = New PointF
-        _frm = CreateGraphics()
+        g = CreateGraphics()
         ' This is the inverse conversion, so 150 twips at 96 DPI becomes 10 px.
-        p.X = t.X / 1440 * _frm.DpiX
+        p.X = t.X / 1440 * g.DpiX
 
-        p.Y = t.Y / 1440 * _frm.DpiY
-        _frm.Dispose()
+        p.Y = t.Y / 1440 * g.DpiY
+        g.Dispose()
         Return p
     End Function
 
@@ -367,7 +367,7 @@ ErrHand:
         Dim CharBrush As SolidBrush
 
         Try
-            F = New Font(CurrentFont, 26, CType(0, FontStyle), GraphicsUnit.Pixel)
+            F = New Font(CurrentFont, 26, FontStyle.Regular, GraphicsUnit.Pixel)
             ' CellSize is set here, so hit-testing in FontDisplay_MouseDown depends on the grid
             ' having been drawn once. The 26 px glyphs leave a margin inside each 34 px cell.
             CellSize = 34
