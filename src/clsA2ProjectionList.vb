@@ -741,7 +741,7 @@ Public Class clsA2ProjectionList
                 Dim RowParts() As String = Split(CStr(myDataSet.Tables(0).Rows(i)("srtext")), Chr(34))
                 ' Items are added in row order, so the list index returned as Idx is also the row
                 ' index.
-                frmPick.ListBox1.Items.Add(RowParts(1))
+                frmPick.lstProjections.Items.Add(RowParts(1))
             Next
             frmPick.ShowDialog()
             If frmPick.OkSelected Then

@@ -24,9 +24,9 @@ Partial Class frmPickProj
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
-        Me.ListBox1 = New System.Windows.Forms.ListBox
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.lstProjections = New System.Windows.Forms.ListBox
+        Me.btnCancel = New System.Windows.Forms.Button
+        Me.btnSelect = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Label1
@@ -50,40 +50,40 @@ Partial Class frmPickProj
         Me.Label2.Text = "The projection selected appears to be unknown.  Following are some potential proje" & _
             "ctions.  Please select one and continue."
         '
-        'ListBox1
+        'lstProjections
         '
-        Me.ListBox1.FormattingEnabled = True
-        Me.ListBox1.Location = New System.Drawing.Point(12, 87)
-        Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(264, 147)
-        Me.ListBox1.TabIndex = 2
+        Me.lstProjections.FormattingEnabled = True
+        Me.lstProjections.Location = New System.Drawing.Point(12, 87)
+        Me.lstProjections.Name = "lstProjections"
+        Me.lstProjections.Size = New System.Drawing.Size(264, 147)
+        Me.lstProjections.TabIndex = 2
         '
-        'Button1
+        'btnCancel
         '
-        Me.Button1.Location = New System.Drawing.Point(200, 241)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 3
-        Me.Button1.Text = "Cancel"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnCancel.Location = New System.Drawing.Point(200, 241)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.btnCancel.TabIndex = 3
+        Me.btnCancel.Text = "Cancel"
+        Me.btnCancel.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnSelect
         '
-        Me.Button2.Location = New System.Drawing.Point(119, 241)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
-        Me.Button2.TabIndex = 4
-        Me.Button2.Text = "Select"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnSelect.Location = New System.Drawing.Point(119, 241)
+        Me.btnSelect.Name = "btnSelect"
+        Me.btnSelect.Size = New System.Drawing.Size(75, 23)
+        Me.btnSelect.TabIndex = 4
+        Me.btnSelect.Text = "Select"
+        Me.btnSelect.UseVisualStyleBackColor = True
         '
         'frmPickProj
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(292, 276)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.ListBox1)
+        Me.Controls.Add(Me.btnSelect)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.lstProjections)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Name = "frmPickProj"
@@ -94,7 +94,7 @@ Partial Class frmPickProj
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents lstProjections As System.Windows.Forms.ListBox
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnSelect As System.Windows.Forms.Button
 End Class

@@ -11,17 +11,17 @@ Public Class frmPickProj
         OkSelected = False
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        If ListBox1.SelectedItems.Count = 0 Or ListBox1.SelectedItems.Count > 1 Then
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
+        If lstProjections.SelectedItems.Count = 0 Or lstProjections.SelectedItems.Count > 1 Then
             MessageBox.Show("You must select a single projection.", "Selection Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Else
             OkSelected = True
-            Idx = ListBox1.SelectedIndex
+            Idx = lstProjections.SelectedIndex
             Me.Hide()
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         OkSelected = False
         ' Idx 0 is also the first list entry, so callers must check OkSelected.
         Idx = 0

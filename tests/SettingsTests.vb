@@ -26,15 +26,15 @@ Public Class SettingsTests
         Dim listed As New List(Of String)
         TestSupport.Answering(Sub() Call New clsA2ProjectionList().GetParametersFromProj4("+proj=utm +zone=10 +ellps=GRS80 +units=m +no_defs "), Sub(f)
                                                                                                                                               Dim pick = CType(f, frmPickProj)
-                                                                                                                                              listed.AddRange(pick.ListBox1.Items.Cast(Of String)())
-                                                                                                                                              pick.ListBox1.SelectedIndex = 1
-                                                                                                                                              pick.Button2.PerformClick()
+                                                                                                                                              listed.AddRange(pick.lstProjections.Items.Cast(Of String)())
+                                                                                                                                              pick.lstProjections.SelectedIndex = 1
+                                                                                                                                              pick.btnSelect.PerformClick()
                                                                                                                                           End Sub)
         Assert.Equal({"NAD83(CSRS) / UTM zone 10N", "NAD83(HARN) / UTM zone 10N"}, listed.OrderBy(Function(n) n).ToArray())
         ' OK with nothing selected, then the close box: no choice was made.
         Dim picker As New frmPickProj
-        picker.ListBox1.Items.Add("NAD83(CSRS) / UTM zone 10N")
-        TestSupport.Answering(Sub() picker.ShowDialog(), Sub(f) If TypeOf f Is frmPickProj Then picker.Button2.PerformClick())
+        picker.lstProjections.Items.Add("NAD83(CSRS) / UTM zone 10N")
+        TestSupport.Answering(Sub() picker.ShowDialog(), Sub(f) If TypeOf f Is frmPickProj Then picker.btnSelect.PerformClick())
         Assert.False(picker.OkSelected)
     End Sub
 
