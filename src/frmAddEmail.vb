@@ -10,10 +10,8 @@ Public Class frmAddEmail
     Public OkPressedAll As Boolean
     Private Sub frmAddEmail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         OkPressed = False
-        Dim xmlfile As New XmlProjectFile
         Dim icfolder As String = XmlProjectFile.GetApplicationDataDir()
-        Dim emaillist As Object
-        emaillist = System.IO.Path.Combine(icfolder, "sargisemail.txt")
+        Dim emaillist As String = System.IO.Path.Combine(icfolder, "sargisemail.txt")
 
         If System.IO.File.Exists(emaillist) = True Then
             Dim objStreamReader As StreamReader
@@ -25,9 +23,9 @@ Public Class frmAddEmail
             objStreamReader.Close()
         Else
             ' Creates an empty list file, so later reads find one.
-            Dim aa As StreamWriter
-            aa = File.CreateText(emaillist)
-            aa.Close()
+            Dim writer As StreamWriter
+            writer = File.CreateText(emaillist)
+            writer.Close()
         End If
     End Sub
 
@@ -39,39 +37,37 @@ Public Class frmAddEmail
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        Dim xmlfile As New XmlProjectFile
         Dim icfolder As String = XmlProjectFile.GetApplicationDataDir()
-        Dim emaillist As Object
-        emaillist = System.IO.Path.Combine(icfolder, "sargisemail.txt")
+        Dim emaillist As String = System.IO.Path.Combine(icfolder, "sargisemail.txt")
 
-        Dim newemail As Boolean
-        newemail = False
+        Dim emailSaved As Boolean
+        emailSaved = False
         If System.IO.File.Exists(emaillist) = True Then
             Dim objStreamReader As StreamReader
             objStreamReader = File.OpenText(emaillist)
 
             While objStreamReader.Peek <> -1
-                ' This is an exact, case-sensitive match against each saved line. newemail ends
+                ' This is an exact, case-sensitive match against each saved line. emailSaved ends
                 ' True when the address is already saved, so the prompt below runs only for
                 ' unsaved addresses.
                 If objStreamReader.ReadLine = cbxEmailAddress.Text Then
-                    newemail = True
+                    emailSaved = True
                 End If
             End While
             objStreamReader.Close()
         Else
-            Dim aa As StreamWriter
-            aa = File.CreateText(emaillist)
-            aa.Close()
+            Dim writer As StreamWriter
+            writer = File.CreateText(emaillist)
+            writer.Close()
         End If
-        If newemail = False Then
+        If emailSaved = False Then
             Dim dialog As MsgBoxResult = MsgBox("Do you wish to add this email address to your ICPro email contacts?", MsgBoxStyle.YesNo, "Email Contacts")
             If dialog = MsgBoxResult.Yes Then
-                Dim aa As StreamWriter
-                aa = File.AppendText(emaillist)
-                aa.WriteLine(cbxEmailAddress.Text)
+                Dim writer As StreamWriter
+                writer = File.AppendText(emaillist)
+                writer.WriteLine(cbxEmailAddress.Text)
 
-                aa.Close()
+                writer.Close()
             End If
         End If
 
