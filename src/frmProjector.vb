@@ -56,11 +56,11 @@ Friend Class frmProjector
 	
 	Private Sub ConfigureType()
         Dim GCS(,) As String
-        Dim Projctns(,) As String
+        Dim Projections(,) As String
 		Dim intcount As Short
         Dim projection As New clsA2ProjectionList
 
-        Projctns = projection.GetGridProjections()
+        Projections = projection.GetGridProjections()
         GCS = projection.GetGCSProjections()
         cboCoordinateSystem.Items.Clear()
         If rbProjected.Checked Then
@@ -68,8 +68,8 @@ Friend Class frmProjector
 
             ' Row 0 of each array holds the display name, and the second dimension runs over the
             ' systems. cmdClose_Click looks the system up again by this text.
-            For intcount = 0 To UBound(Projctns, 2)
-                cboCoordinateSystem.Items.Add(Projctns(0, intcount))
+            For intcount = 0 To UBound(Projections, 2)
+                cboCoordinateSystem.Items.Add(Projections(0, intcount))
             Next intcount
         Else
             cboCoordinateSystem.Items.Clear()
@@ -116,7 +116,6 @@ Friend Class frmProjector
         Dim projection As New clsA2ProjectionList
 		Dim CS As String
 		
-        Dim g_options As New AppOptions
 		
 		If ShowParams Then
 			Me.Close()
