@@ -23,9 +23,9 @@ Partial Class frmErrorLog
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmErrorLog))
         Me.lblSubMessage = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.btnSend = New System.Windows.Forms.Button()
+        Me.btnClear = New System.Windows.Forms.Button()
+        Me.txtLog = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
         '
         'lblSubMessage
@@ -39,47 +39,47 @@ Partial Class frmErrorLog
             "rror or wish to submit them to the developer, click Send Error Data."
         Me.lblSubMessage.UseWaitCursor = True
         '
-        'Button1
+        'btnSend
         '
-        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.Button1.Location = New System.Drawing.Point(494, 226)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(106, 21)
-        Me.Button1.TabIndex = 2
-        Me.Button1.Text = "&Send Error Data"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnSend.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnSend.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnSend.Location = New System.Drawing.Point(494, 226)
+        Me.btnSend.Name = "btnSend"
+        Me.btnSend.Size = New System.Drawing.Size(106, 21)
+        Me.btnSend.TabIndex = 2
+        Me.btnSend.Text = "&Send Error Data"
+        Me.btnSend.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnClear
         '
-        Me.Button2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Button2.Location = New System.Drawing.Point(382, 226)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(106, 21)
-        Me.Button2.TabIndex = 3
-        Me.Button2.Text = "&Clear Log"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnClear.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnClear.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClear.Location = New System.Drawing.Point(382, 226)
+        Me.btnClear.Name = "btnClear"
+        Me.btnClear.Size = New System.Drawing.Size(106, 21)
+        Me.btnClear.TabIndex = 3
+        Me.btnClear.Text = "&Clear Log"
+        Me.btnClear.UseVisualStyleBackColor = True
         '
-        'TextBox1
+        'txtLog
         '
-        Me.TextBox1.Anchor =System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
-        Me.TextBox1.Location = New System.Drawing.Point(10, 41)
-        Me.TextBox1.Multiline = True
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.ScrollBars = ScrollBars.Both
-        Me.TextBox1.Size = New System.Drawing.Size(590, 179)
-        Me.TextBox1.TabIndex = 9
-        Me.TextBox1.WordWrap = False
+        Me.txtLog.Anchor =System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.txtLog.Location = New System.Drawing.Point(10, 41)
+        Me.txtLog.Multiline = True
+        Me.txtLog.Name = "txtLog"
+        Me.txtLog.ScrollBars = ScrollBars.Both
+        Me.txtLog.Size = New System.Drawing.Size(590, 179)
+        Me.txtLog.TabIndex = 9
+        Me.txtLog.WordWrap = False
         '
         'frmErrorLog
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(609, 256)
-        Me.Controls.Add(Me.TextBox1)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.txtLog)
+        Me.Controls.Add(Me.btnClear)
+        Me.Controls.Add(Me.btnSend)
         Me.Controls.Add(Me.lblSubMessage)
         Me.Icon = CType(resources.GetObject("$this.Icon"),System.Drawing.Icon)
         Me.MaximizeBox = false
@@ -93,8 +93,8 @@ Partial Class frmErrorLog
 
 End Sub
     Public WithEvents lblSubMessage As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents btnSend As System.Windows.Forms.Button
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents txtLog As System.Windows.Forms.TextBox
 
 End Class

@@ -9,45 +9,43 @@ Imports Microsoft.Win32
 ''' </summary>
 Public Class frmErrorLog
 
-    Private m_e As System.Exception = Nothing
-
 	'Add one or more errors
 	'(only visible if not closed)
-	Public Sub Add(ByVal m_e As System.Exception)
+	Public Sub Add(ByVal ex As System.Exception)
         ' Order matters: ignored exceptions return first, and the two known server cases only show
         ' a message box and are never written to the log.
-        If TypeOf (m_e) Is Threading.ThreadAbortException Then
+        If TypeOf (ex) Is Threading.ThreadAbortException Then
             'Don't log thread abort exceptions!
             Return
-        ElseIf m_e.ToString.ToLower.Contains("time-out") Or m_e.ToString.ToLower.Contains("timed out") OrElse m_e.ToString.Contains("Empty String") Then
+        ElseIf ex.ToString.ToLower.Contains("time-out") Or ex.ToString.ToLower.Contains("timed out") OrElse ex.ToString.Contains("Empty String") Then
             'Don't log time outs
             Return
-        ElseIf m_e.ToString.ToLower.Contains("respond after a period of time") Then
+        ElseIf ex.ToString.ToLower.Contains("respond after a period of time") Then
             'Don't log servers that fail to respond
             Return
-        ElseIf (m_e.ToString.ToLower.Contains("thread") And m_e.ToString.ToLower.Contains("aborted")) Then
+        ElseIf (ex.ToString.ToLower.Contains("thread") And ex.ToString.ToLower.Contains("aborted")) Then
             'Don't log thread abort exceptions
             Return
 
-        ElseIf m_e.ToString.ToLower.Contains("could not be resolved") Then
+        ElseIf ex.ToString.ToLower.Contains("could not be resolved") Then
             MsgBox("The server address could not be resolved. This could indicate that the remote server is under maintenance or unavailable." & vbCrLf & vbCrLf & _
                    "Full Error:" & vbCrLf & _
-                   m_e.Message, MsgBoxStyle.Exclamation, "Server Cannot Be Resolved")
-        ElseIf m_e.ToString.ToLower.Contains("parameter is not valid") Then
+                   ex.Message, MsgBoxStyle.Exclamation, "Server Cannot Be Resolved")
+        ElseIf ex.ToString.ToLower.Contains("parameter is not valid") Then
             MsgBox("The server didn't respond with an image as expected. Consider using 'Force This URL?' option as a possible fix.", MsgBoxStyle.Exclamation, "Server Response Not Understood")
 
         Else
             ' Line breaks are stripped so each exception takes one line, with the timestamp
             ' directly in front of its text.
-            TextBox1.Text &= vbCrLf & Now.ToString() & m_e.ToString.Replace(Environment.NewLine, "")
+            txtLog.Text &= vbCrLf & Now.ToString() & ex.ToString.Replace(Environment.NewLine, "")
             Me.Show()
         End If
 
 	End Sub
 
-	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
 		'Clear log
-		TextBox1.Text = ""
+		txtLog.Text = ""
 		' FormClosing turns this close into a hide, so the same instance can be shown again.
 		Me.Close()
 	End Sub
@@ -64,11 +62,11 @@ Public Class frmErrorLog
 		End Try
 	End Function
 
-	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
 		' Nothing is sent while the log is empty or only whitespace.
-		If TextBox1.Text.Trim = "" Then Return
+		If txtLog.Text.Trim = "" Then Return
 		Dim r As New clsCommunications(Nothing)
-        Dim url As String = "prog=OnlineDataPlugin-" & GetVersionString() & "-&ex=" & System.Web.HttpUtility.UrlEncode(TextBox1.Text) & "&comments=Last Server: " & System.Web.HttpUtility.UrlEncode(clsUnhandledExceptionHandler.m_LastServerUsed)
+        Dim url As String = "prog=OnlineDataPlugin-" & GetVersionString() & "-&ex=" & System.Web.HttpUtility.UrlEncode(txtLog.Text) & "&comments=Last Server: " & System.Web.HttpUtility.UrlEncode(clsUnhandledExceptionHandler.m_LastServerUsed)
 		Try
             r.ExecuteUrlTextNoPrg("http://www.midator.com/sitetools/AutoReportError.php", url, True)
 
@@ -78,7 +76,7 @@ Public Class frmErrorLog
 			Debug.WriteLine(ex.ToString)
 		End Try
         MsgBox("Thank you! The data has been submitted.", MsgBoxStyle.Information, "Thank you!")
-        TextBox1.Text = ""
+        txtLog.Text = ""
 		Me.Close()
 	End Sub
 
@@ -93,7 +91,7 @@ Public Class frmErrorLog
 #End Region
 
 #Region "Save form location in registry"
-	Private Sub frmUnhandledEx_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+	Private Sub frmErrorLog_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 		' Only application exit, Windows shutdown and Task Manager really close the form. Any
 		' other close is cancelled and hidden.
 		If e.CloseReason <> CloseReason.ApplicationExitCall And _
@@ -105,7 +103,7 @@ Public Class frmErrorLog
 		End If
 	End Sub
 	'Try to set us up near to where we where last closed...
-	Private Sub frmUnhandledEx_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub frmErrorLog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Cursor = Cursors.Default
 
 		' A missing key or value, or an unparsable number, throws here and leaves the designer's

@@ -102,9 +102,9 @@ Public Class ScreenTests
     Public Sub ErrorLogShowsTheExceptionAndSendsThroughTheProxy()
         Dim log As New frmErrorLog
         log.Add(CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Threading.ThreadAbortException)), Exception))
-        Assert.Equal("", log.TextBox1.Text)
+        Assert.Equal("", log.txtLog.Text)
         log.Add(New InvalidOperationException("map broke"))
-        Assert.Contains("map broke", log.TextBox1.Text)
+        Assert.Contains("map broke", log.txtLog.Text)
         Dim listener As New Net.HttpListener
         listener.Prefixes.Add("http://*:18765/")
         listener.Start()
@@ -117,7 +117,7 @@ Public Class ScreenTests
         Dim saved = Net.WebRequest.DefaultWebProxy
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:18765/")
         Try
-            TestSupport.Answering(Sub() log.Button1.PerformClick())
+            TestSupport.Answering(Sub() log.btnSend.PerformClick())
             server.Wait(5000)
         Finally
             Net.WebRequest.DefaultWebProxy = saved
@@ -126,7 +126,7 @@ Public Class ScreenTests
         Assert.StartsWith("prog=OnlineDataPlugin-", body)
         Assert.Contains("map+broke", body)
         Assert.Contains("comments=Last Server", body)
-        Assert.Equal("", log.TextBox1.Text)
+        Assert.Equal("", log.txtLog.Text)
     End Sub
 
     <Fact>
@@ -376,15 +376,15 @@ Public Class ScreenJobTests
         Dim handler As New clsUnhandledExceptionHandler
         handler.OnThreadException(Nothing, New Threading.ThreadExceptionEventArgs(New InvalidOperationException("layer broke")))
         Dim log As frmErrorLog = Application.OpenForms.OfType(Of frmErrorLog)().Last()
-        Assert.Contains("layer broke", log.TextBox1.Text)
-        Assert.Single(log.TextBox1.Text.Trim().Split(ControlChars.Lf))
+        Assert.Contains("layer broke", log.txtLog.Text)
+        Assert.Single(log.txtLog.Text.Trim().Split(ControlChars.Lf))
         log.Close()
         Dim known As New frmErrorLog
         Dim seen As List(Of String) = TestSupport.Answering(Sub() known.Add(New Exception("The remote name could not be resolved: 'x'")))
         Assert.Contains(seen, Function(t) t.StartsWith("Server Cannot Be Resolved"))
-        Assert.Equal("", known.TextBox1.Text)
+        Assert.Equal("", known.txtLog.Text)
         known.Show()
-        Assert.Empty(TestSupport.Answering(Sub() known.Button1.PerformClick()))
+        Assert.Empty(TestSupport.Answering(Sub() known.btnSend.PerformClick()))
         Assert.True(known.Visible)
         known.Close()
     End Sub
