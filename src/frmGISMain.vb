@@ -307,7 +307,7 @@ Public Class frmGISMain
         Dim dlg As New frmTrailName
         dlg.ShowDialog()
         If Not dlg.OkClicked Then Exit Sub
-        Dim pText As New clsText With {.Text = dlg.Text1.Text, .Font = dlg.cboFontList.Text, .size = CInt(dlg.cboFontSizes.Text), .Color = dlg.FontColor}
+        Dim pText As New clsText With {.Text = dlg.txtMapText.Text, .Font = dlg.cboFontList.Text, .size = CInt(dlg.cboFontSizes.Text), .Color = dlg.FontColor}
         MapMain.PixelToProj(e.X, e.Y, pText.x, pText.y)
         pTextCol.Add(pText)
         UpdateMapStyle()
@@ -333,7 +333,7 @@ Public Class frmGISMain
     Private Sub mnuWmsUrl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuWmsUrl.Click
         Dim dlg As New frmTrapWMSURL
         dlg.ShowDialog()
-        lblStatus.Text = "WMS URL: " & dlg.TextBox1.Text
+        lblStatus.Text = "WMS URL: " & dlg.txtUrl.Text
     End Sub
 
     Private Sub mnuRegistration_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRegistration.Click

@@ -23,8 +23,8 @@
 	Public ToolTip1 As System.Windows.Forms.ToolTip
 	Public WithEvents cboFontSizes As System.Windows.Forms.ComboBox
 	Public WithEvents cboFontList As System.Windows.Forms.ComboBox
-	Public WithEvents Command1 As System.Windows.Forms.Button
-	Public WithEvents Text1 As System.Windows.Forms.TextBox
+	Public WithEvents btnOK As System.Windows.Forms.Button
+	Public WithEvents txtMapText As System.Windows.Forms.TextBox
 	Public WithEvents Label2 As System.Windows.Forms.Label
 	Public WithEvents Label1 As System.Windows.Forms.Label
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
@@ -33,8 +33,8 @@
 		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
 		Me.cboFontSizes = New System.Windows.Forms.ComboBox
 		Me.cboFontList = New System.Windows.Forms.ComboBox
-		Me.Command1 = New System.Windows.Forms.Button
-		Me.Text1 = New System.Windows.Forms.TextBox
+		Me.btnOK = New System.Windows.Forms.Button
+		Me.txtMapText = New System.Windows.Forms.TextBox
 		Me.Label2 = New System.Windows.Forms.Label
 		Me.Label1 = New System.Windows.Forms.Label
 		Me.SuspendLayout()
@@ -87,40 +87,40 @@
 		Me.cboFontList.TabStop = True
 		Me.cboFontList.Visible = True
 		Me.cboFontList.Name = "cboFontList"
-		Me.Command1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-		Me.Command1.Text = "OK"
-		Me.Command1.Size = New System.Drawing.Size(89, 25)
-		Me.Command1.Location = New System.Drawing.Point(208, 120)
-		Me.Command1.TabIndex = 1
-		Me.Command1.BackColor = System.Drawing.SystemColors.Control
-		Me.Command1.CausesValidation = True
-		Me.Command1.Enabled = True
-		Me.Command1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Command1.Cursor = System.Windows.Forms.Cursors.Default
-		Me.Command1.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Command1.TabStop = True
-		Me.Command1.Name = "Command1"
-		Me.Text1.AutoSize = False
-		Me.Text1.Size = New System.Drawing.Size(281, 19)
-		Me.Text1.Location = New System.Drawing.Point(16, 8)
-		Me.Text1.TabIndex = 0
-		Me.Text1.AcceptsReturn = True
-		Me.Text1.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
-		Me.Text1.BackColor = System.Drawing.SystemColors.Window
-		Me.Text1.CausesValidation = True
-		Me.Text1.Enabled = True
-		Me.Text1.ForeColor = System.Drawing.SystemColors.WindowText
-		Me.Text1.HideSelection = True
-		Me.Text1.ReadOnly = False
-		Me.Text1.MaxLength = 0
-		Me.Text1.Cursor = System.Windows.Forms.Cursors.IBeam
-		Me.Text1.MultiLine = False
-		Me.Text1.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Text1.ScrollBars = System.Windows.Forms.ScrollBars.None
-		Me.Text1.TabStop = True
-		Me.Text1.Visible = True
-		Me.Text1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-		Me.Text1.Name = "Text1"
+		Me.btnOK.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.btnOK.Text = "OK"
+		Me.btnOK.Size = New System.Drawing.Size(89, 25)
+		Me.btnOK.Location = New System.Drawing.Point(208, 120)
+		Me.btnOK.TabIndex = 1
+		Me.btnOK.BackColor = System.Drawing.SystemColors.Control
+		Me.btnOK.CausesValidation = True
+		Me.btnOK.Enabled = True
+		Me.btnOK.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.btnOK.Cursor = System.Windows.Forms.Cursors.Default
+		Me.btnOK.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.btnOK.TabStop = True
+		Me.btnOK.Name = "btnOK"
+		Me.txtMapText.AutoSize = False
+		Me.txtMapText.Size = New System.Drawing.Size(281, 19)
+		Me.txtMapText.Location = New System.Drawing.Point(16, 8)
+		Me.txtMapText.TabIndex = 0
+		Me.txtMapText.AcceptsReturn = True
+		Me.txtMapText.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
+		Me.txtMapText.BackColor = System.Drawing.SystemColors.Window
+		Me.txtMapText.CausesValidation = True
+		Me.txtMapText.Enabled = True
+		Me.txtMapText.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.txtMapText.HideSelection = True
+		Me.txtMapText.ReadOnly = False
+		Me.txtMapText.MaxLength = 0
+		Me.txtMapText.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.txtMapText.MultiLine = False
+		Me.txtMapText.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.txtMapText.ScrollBars = System.Windows.Forms.ScrollBars.None
+		Me.txtMapText.TabStop = True
+		Me.txtMapText.Visible = True
+		Me.txtMapText.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+		Me.txtMapText.Name = "txtMapText"
 		Me.Label2.Text = "Size"
 		Me.Label2.Size = New System.Drawing.Size(97, 17)
 		Me.Label2.Location = New System.Drawing.Point(16, 96)
@@ -153,8 +153,8 @@
 		Me.Label1.Name = "Label1"
 		Me.Controls.Add(cboFontSizes)
 		Me.Controls.Add(cboFontList)
-		Me.Controls.Add(Command1)
-		Me.Controls.Add(Text1)
+		Me.Controls.Add(btnOK)
+		Me.Controls.Add(txtMapText)
 		Me.Controls.Add(Label2)
 		Me.Controls.Add(Label1)
 		Me.ResumeLayout(False)

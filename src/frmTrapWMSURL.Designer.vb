@@ -24,28 +24,28 @@ Partial Class frmTrapWMSURL
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.TextBox1 = New System.Windows.Forms.TextBox
+        Me.txtUrl = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
         '
-        'TextBox1
+        'txtUrl
         '
-        Me.TextBox1.Location = New System.Drawing.Point(13, 79)
-        Me.TextBox1.Multiline = True
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(951, 61)
-        Me.TextBox1.TabIndex = 0
+        Me.txtUrl.Location = New System.Drawing.Point(13, 79)
+        Me.txtUrl.Multiline = True
+        Me.txtUrl.Name = "txtUrl"
+        Me.txtUrl.Size = New System.Drawing.Size(951, 61)
+        Me.txtUrl.TabIndex = 0
         '
         'frmTrapWMSURL
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(990, 266)
-        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.txtUrl)
         Me.Name = "frmTrapWMSURL"
         Me.Text = "frmTrapWMSURL"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtUrl As System.Windows.Forms.TextBox
 End Class

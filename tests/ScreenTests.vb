@@ -330,8 +330,8 @@ Public Class ScreenJobTests
         Dim clickMap As Action = Sub() frmMain.GetType().GetMethod("MapMain_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMain, {frmMain.MapMain, New MouseEventArgs(MouseButtons.Left, 1, 40, 30, 0)})
         TestSupport.Answering(AddressOf frmMain.mnuEnterText.PerformClick)
         TestSupport.Answering(clickMap, Click(Of frmTrailName)(Sub(f)
-                                                                    f.Text1.Text = "Command post"
-                                                                    f.Command1.PerformClick()
+                                                                    f.txtMapText.Text = "Command post"
+                                                                    f.btnOK.PerformClick()
                                                                 End Sub))
         Dim x, y As Double
         frmMain.MapMain.PixelToProj(40, 30, x, y)
@@ -345,7 +345,7 @@ Public Class ScreenJobTests
         pTextCol.Clear()
         TestSupport.Answering(Sub() frmMain.mnuKmlAction.PerformClick(), Click(Of frmKmlAction)(Sub(f) f.btnKmlEmail.PerformClick()))
         Assert.Equal("KML: e-mail", frmMain.lblStatus.Text)
-        TestSupport.Answering(Sub() frmMain.mnuWmsUrl.PerformClick(), Click(Of frmTrapWMSURL)(Sub(f) f.TextBox1.Text = "http://127.0.0.1/wms"))
+        TestSupport.Answering(Sub() frmMain.mnuWmsUrl.PerformClick(), Click(Of frmTrapWMSURL)(Sub(f) f.txtUrl.Text = "http://127.0.0.1/wms"))
         Assert.Equal("WMS URL: http://127.0.0.1/wms", frmMain.lblStatus.Text)
         TestSupport.Answering(AddressOf frmMain.mnuWait.PerformClick)
         Dim wait As frmSynchronousWait = Application.OpenForms.OfType(Of frmSynchronousWait)().Last()
