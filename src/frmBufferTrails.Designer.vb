@@ -19,10 +19,10 @@ Partial Class frmBufferTrails
     Private components As System.ComponentModel.IContainer
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents btnClose As System.Windows.Forms.Button
-    Public WithEvents bntBuffer As System.Windows.Forms.Button
+    Public WithEvents btnBuffer As System.Windows.Forms.Button
     Public WithEvents txtBuffer1 As System.Windows.Forms.TextBox
-    Public WithEvents Check1 As System.Windows.Forms.CheckBox
-    Public WithEvents Combo1 As System.Windows.Forms.ComboBox
+    Public WithEvents chkShowBuffers As System.Windows.Forms.CheckBox
+    Public WithEvents cboRoute As System.Windows.Forms.ComboBox
     Public WithEvents Label2 As System.Windows.Forms.Label
     Public WithEvents Label1 As System.Windows.Forms.Label
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -32,10 +32,10 @@ Partial Class frmBufferTrails
         Me.components = New System.ComponentModel.Container
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.btnClose = New System.Windows.Forms.Button
-        Me.bntBuffer = New System.Windows.Forms.Button
+        Me.btnBuffer = New System.Windows.Forms.Button
         Me.txtBuffer1 = New System.Windows.Forms.TextBox
-        Me.Check1 = New System.Windows.Forms.CheckBox
-        Me.Combo1 = New System.Windows.Forms.ComboBox
+        Me.chkShowBuffers = New System.Windows.Forms.CheckBox
+        Me.cboRoute = New System.Windows.Forms.ComboBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.ColorDialog1 = New System.Windows.Forms.ColorDialog
@@ -112,20 +112,20 @@ Partial Class frmBufferTrails
         Me.btnClose.Text = "Close"
         Me.btnClose.UseVisualStyleBackColor = False
         '
-        'bntBuffer
+        'btnBuffer
         '
-        Me.bntBuffer.BackColor = System.Drawing.SystemColors.Control
-        Me.bntBuffer.Cursor = System.Windows.Forms.Cursors.Default
-        Me.bntBuffer.Enabled = False
-        Me.bntBuffer.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.bntBuffer.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.bntBuffer.Location = New System.Drawing.Point(193, 325)
-        Me.bntBuffer.Name = "bntBuffer"
-        Me.bntBuffer.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.bntBuffer.Size = New System.Drawing.Size(73, 25)
-        Me.bntBuffer.TabIndex = 4
-        Me.bntBuffer.Text = "OK"
-        Me.bntBuffer.UseVisualStyleBackColor = False
+        Me.btnBuffer.BackColor = System.Drawing.SystemColors.Control
+        Me.btnBuffer.Cursor = System.Windows.Forms.Cursors.Default
+        Me.btnBuffer.Enabled = False
+        Me.btnBuffer.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnBuffer.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnBuffer.Location = New System.Drawing.Point(193, 325)
+        Me.btnBuffer.Name = "btnBuffer"
+        Me.btnBuffer.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.btnBuffer.Size = New System.Drawing.Size(73, 25)
+        Me.btnBuffer.TabIndex = 4
+        Me.btnBuffer.Text = "OK"
+        Me.btnBuffer.UseVisualStyleBackColor = False
         '
         'txtBuffer1
         '
@@ -140,30 +140,30 @@ Partial Class frmBufferTrails
         Me.txtBuffer1.Size = New System.Drawing.Size(142, 20)
         Me.txtBuffer1.TabIndex = 2
         '
-        'Check1
+        'chkShowBuffers
         '
-        Me.Check1.BackColor = System.Drawing.SystemColors.Control
-        Me.Check1.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Check1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Check1.Location = New System.Drawing.Point(13, 330)
-        Me.Check1.Name = "Check1"
-        Me.Check1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Check1.Size = New System.Drawing.Size(100, 17)
-        Me.Check1.TabIndex = 1
-        Me.Check1.Text = "Show Buffer(s)"
-        Me.Check1.UseVisualStyleBackColor = False
+        Me.chkShowBuffers.BackColor = System.Drawing.SystemColors.Control
+        Me.chkShowBuffers.Cursor = System.Windows.Forms.Cursors.Default
+        Me.chkShowBuffers.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.chkShowBuffers.Location = New System.Drawing.Point(13, 330)
+        Me.chkShowBuffers.Name = "chkShowBuffers"
+        Me.chkShowBuffers.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.chkShowBuffers.Size = New System.Drawing.Size(100, 17)
+        Me.chkShowBuffers.TabIndex = 1
+        Me.chkShowBuffers.Text = "Show Buffer(s)"
+        Me.chkShowBuffers.UseVisualStyleBackColor = False
         '
-        'Combo1
+        'cboRoute
         '
-        Me.Combo1.BackColor = System.Drawing.SystemColors.Window
-        Me.Combo1.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Combo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.Combo1.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.Combo1.Location = New System.Drawing.Point(10, 26)
-        Me.Combo1.Name = "Combo1"
-        Me.Combo1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Combo1.Size = New System.Drawing.Size(335, 21)
-        Me.Combo1.TabIndex = 0
+        Me.cboRoute.BackColor = System.Drawing.SystemColors.Window
+        Me.cboRoute.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cboRoute.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboRoute.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cboRoute.Location = New System.Drawing.Point(10, 26)
+        Me.cboRoute.Name = "cboRoute"
+        Me.cboRoute.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cboRoute.Size = New System.Drawing.Size(335, 21)
+        Me.cboRoute.TabIndex = 0
         '
         'Label2
         '
@@ -756,10 +756,10 @@ Partial Class frmBufferTrails
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.btnClose)
-        Me.Controls.Add(Me.bntBuffer)
+        Me.Controls.Add(Me.btnBuffer)
         Me.Controls.Add(Me.txtBuffer1)
-        Me.Controls.Add(Me.Check1)
-        Me.Controls.Add(Me.Combo1)
+        Me.Controls.Add(Me.chkShowBuffers)
+        Me.Controls.Add(Me.cboRoute)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Cursor = System.Windows.Forms.Cursors.Default

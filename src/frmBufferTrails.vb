@@ -38,7 +38,7 @@ Friend Class frmBufferTrails
     ''' Trail.numBuffer ends as the number of the last box whose store step finished without an
     ''' exception.
     ''' </summary>
-    Private Sub bntBuffer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bntBuffer.Click
+    Private Sub bntBuffer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnBuffer.Click
         Dim uomMeters As UnitOfMeasure = MapWinGeoProc.UnitConverter.StringToUOM(frmMain.Project.MapUnits)
         ' Widths are typed in the unit the labels show: meters, or feet when UseMetric is off.
         Dim toMeters As Double = If(AppOptions.UseMetric, 1, 0.3048)
@@ -690,7 +690,7 @@ Friend Class frmBufferTrails
             End Try
 
             ' Taken from the checkbox on every OK that got past the first-box check.
-            Trail.BufferVisible = Check1.Checked
+            Trail.BufferVisible = chkShowBuffers.Checked
             ' Mission selects the same collection that Combo1_SelectedIndexChanged read Trail
             ' from. The two tests must stay the same, or a trail is written into the wrong
             ' collection.
@@ -698,20 +698,20 @@ Friend Class frmBufferTrails
                 If Not Trail Is Nothing Then
                     ' Collection is 1-based, so combo index 0 is item 1. The edited trail goes
                     ' back at its old position, so the combo list keeps matching.
-                    pTrailsCol.Remove(Combo1.SelectedIndex + 1)
-                    If Combo1.SelectedIndex + 1 > pTrailsCol.Count Then
+                    pTrailsCol.Remove(cboRoute.SelectedIndex + 1)
+                    If cboRoute.SelectedIndex + 1 > pTrailsCol.Count Then
                         pTrailsCol.Add(Trail)
                     Else
-                        pTrailsCol.Add(Trail, , Combo1.SelectedIndex + 1)
+                        pTrailsCol.Add(Trail, , cboRoute.SelectedIndex + 1)
                     End If
                 End If
             Else
                 If Not Trail Is Nothing Then
-                    pDefaultTrailsCol.Remove(Combo1.SelectedIndex + 1)
-                    If Combo1.SelectedIndex + 1 > pDefaultTrailsCol.Count Then
+                    pDefaultTrailsCol.Remove(cboRoute.SelectedIndex + 1)
+                    If cboRoute.SelectedIndex + 1 > pDefaultTrailsCol.Count Then
                         pDefaultTrailsCol.Add(Trail)
                     Else
-                        pDefaultTrailsCol.Add(Trail, , Combo1.SelectedIndex + 1)
+                        pDefaultTrailsCol.Add(Trail, , cboRoute.SelectedIndex + 1)
                     End If
                 End If
             End If
@@ -733,19 +733,19 @@ Friend Class frmBufferTrails
     ''' disabled first. Each box without a stored buffer is then re-enabled and emptied, so only
     ''' slots that already have buffers stay locked.
     ''' </summary>
-    Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.SelectedIndexChanged
+    Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboRoute.SelectedIndexChanged
         Dim Reset As Boolean = False
         NewBuffer = True
         ' Disabled until a route is loaded. This keeps bntBuffer_Click from running with no Trail.
-        bntBuffer.Enabled = False
+        btnBuffer.Enabled = False
         ' SelectedIndex is -1 when nothing is selected. The form is then left with OK disabled.
-        If Combo1.SelectedIndex > -1 Then
+        If cboRoute.SelectedIndex > -1 Then
             If Mission > 0 Then
                 ' Items are 1-based, so combo index 0 maps to Item(1). This assumes the combo
                 ' lists trails in the same order as the collection.
-                Trail = pTrailsCol.Item(Combo1.SelectedIndex + 1)
+                Trail = pTrailsCol.Item(cboRoute.SelectedIndex + 1)
             Else
-                Trail = pDefaultTrailsCol.Item(Combo1.SelectedIndex + 1)
+                Trail = pDefaultTrailsCol.Item(cboRoute.SelectedIndex + 1)
             End If
             ' When Buffer1 is absent, boxes 2 to 10 that have stored buffers keep whatever Enabled
             ' state the previous route left.
@@ -831,13 +831,13 @@ Friend Class frmBufferTrails
                 txtBuffer10.Enabled = True
                 txtBuffer10.Text = ""
             End If
-            bntBuffer.Enabled = True
+            btnBuffer.Enabled = True
             ' Overridden right below. The final state follows Trail.BufferVisible.
-            Check1.Checked = True
+            chkShowBuffers.Checked = True
             If Trail.BufferVisible = True Then
-                Check1.CheckState = System.Windows.Forms.CheckState.Checked
+                chkShowBuffers.CheckState = System.Windows.Forms.CheckState.Checked
             Else
-                Check1.CheckState = System.Windows.Forms.CheckState.Unchecked
+                chkShowBuffers.CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
 
         End If
@@ -861,11 +861,11 @@ Friend Class frmBufferTrails
         If TrailsColl.Count > 0 Then
             For i = 1 To TrailsColl.Count
                 trailItem = TrailsColl.Item(i)
-                Combo1.Items.Add(trailItem.TrailName)
+                cboRoute.Items.Add(trailItem.TrailName)
             Next i
             ' With DropDownList, setting Text to an existing item selects it. That raises
             ' SelectedIndexChanged and loads the first route.
-            Combo1.Text = CStr(Combo1.Items.Item(0))
+            cboRoute.Text = CStr(cboRoute.Items.Item(0))
             ' Runs after the selection handler, so it replaces the NewBuffer value that handler
             ' set.
             NewBuffer = False

@@ -24,7 +24,7 @@ Partial Class frmLabelEdit
     Private Sub InitializeComponent()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btnFont = New System.Windows.Forms.Button
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
         Me.cboSize = New System.Windows.Forms.ComboBox
@@ -41,7 +41,7 @@ Partial Class frmLabelEdit
         Me.lr = New System.Windows.Forms.RadioButton
         Me.Label4 = New System.Windows.Forms.Label
         Me.btnCancel = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.btnOK = New System.Windows.Forms.Button
         Me.cbxJustify = New System.Windows.Forms.ComboBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.cbxField = New System.Windows.Forms.ComboBox
@@ -67,14 +67,14 @@ Partial Class frmLabelEdit
         Me.Label1.TabIndex = 1
         Me.Label1.Text = "Colour"
         '
-        'Button1
+        'btnFont
         '
-        Me.Button1.Location = New System.Drawing.Point(13, 66)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(26, 23)
-        Me.Button1.TabIndex = 2
-        Me.Button1.Text = "..."
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnFont.Location = New System.Drawing.Point(13, 66)
+        Me.btnFont.Name = "btnFont"
+        Me.btnFont.Size = New System.Drawing.Size(26, 23)
+        Me.btnFont.TabIndex = 2
+        Me.btnFont.Text = "..."
+        Me.btnFont.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -216,15 +216,15 @@ Partial Class frmLabelEdit
         Me.btnCancel.Text = "Cancel"
         Me.btnCancel.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnOK
         '
-        Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.Location = New System.Drawing.Point(75, 196)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
-        Me.Button2.TabIndex = 18
-        Me.Button2.Text = "OK"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnOK.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnOK.Location = New System.Drawing.Point(75, 196)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(75, 23)
+        Me.btnOK.TabIndex = 18
+        Me.btnOK.Text = "OK"
+        Me.btnOK.UseVisualStyleBackColor = True
         '
         'cbxJustify
         '
@@ -269,7 +269,7 @@ Partial Class frmLabelEdit
         Me.Controls.Add(Me.cbxField)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.cbxJustify)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.lr)
@@ -284,7 +284,7 @@ Partial Class frmLabelEdit
         Me.Controls.Add(Me.cboSize)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnFont)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.PictureBox1)
         Me.Name = "frmLabelEdit"
@@ -296,7 +296,7 @@ Partial Class frmLabelEdit
     End Sub
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnFont As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cboSize As System.Windows.Forms.ComboBox
@@ -313,7 +313,7 @@ Partial Class frmLabelEdit
     Friend WithEvents lr As System.Windows.Forms.RadioButton
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents btnCancel As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents cbxJustify As System.Windows.Forms.ComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents cbxField As System.Windows.Forms.ComboBox

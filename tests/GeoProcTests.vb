@@ -83,11 +83,11 @@ Public Class GeoProcTests
         dlg.UpdateValues()
         dlg.Show()
         dlg.txtBuffer1.Text = "abc"
-        dlg.bntBuffer.PerformClick()
+        dlg.btnBuffer.PerformClick()
         Assert.Equal(before, frmMain.DrawingSF.NumShapes)
         dlg.txtBuffer1.Text = "100"
         dlg.txtBuffer2.Text = "200"
-        dlg.bntBuffer.PerformClick()
+        dlg.btnBuffer.PerformClick()
         Assert.True(dlg.okclicked)
         Assert.Equal(before + 2, frmMain.DrawingSF.NumShapes)
         Dim stored As clsTrail = pDefaultTrailsCol(1)
@@ -98,13 +98,13 @@ Public Class GeoProcTests
         Assert.Equal(dlg.PictureBox1.BackColor.R & "|" & dlg.PictureBox1.BackColor.G & "|" & dlg.PictureBox1.BackColor.B, frmMain.DrawingSF.CellValue(17, before))
         ' The next route starts with empty boxes, and with UseMetric off its width is in feet.
         dlg.Show()
-        dlg.Combo1.SelectedIndex = 1
+        dlg.cboRoute.SelectedIndex = 1
         Assert.Equal("", dlg.txtBuffer2.Text)
         Dim metric As Boolean = AppOptions.UseMetric
         AppOptions.UseMetric = False
         Try
             dlg.txtBuffer1.Text = "100"
-            dlg.bntBuffer.PerformClick()
+            dlg.btnBuffer.PerformClick()
         Finally
             AppOptions.UseMetric = metric
         End Try

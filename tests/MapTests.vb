@@ -80,7 +80,7 @@ Public Class MapTests
             dlg.UpdateValues()
             dlg.Show()
             dlg.txtBuffer1.Text = "100"
-            dlg.bntBuffer.PerformClick()
+            dlg.btnBuffer.PerformClick()
             pDefaultTrailsCol.Clear()
             main = New frmGISMain
             Dim trail As clsTrail = pDefaultTrailsCol(1)
@@ -92,7 +92,7 @@ Public Class MapTests
             dlg.Show()
             Assert.False(dlg.txtBuffer1.Enabled)
             dlg.txtBuffer2.Text = "200"
-            dlg.bntBuffer.PerformClick()
+            dlg.btnBuffer.PerformClick()
             Assert.Equal("Buffer2", main.DrawingSF.CellValue(1, 1))
             dlg.Close()
         Finally

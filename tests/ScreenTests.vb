@@ -304,7 +304,7 @@ Public Class ScreenJobTests
                                                                                                               f.cbxField.SelectedIndex = 0
                                                                                                               f.cboSize.SelectedIndex = f.cboSize.Items.IndexOf(CInt(size))
                                                                                                               If size = "12" Then f.cm.Checked = True : f.clr = 255 : f.fnt = "DejaVu Serif"
-                                                                                                              f.Button2.PerformClick()
+                                                                                                              f.btnOK.PerformClick()
                                                                                                           End Sub))
                 If size = "14" Then Assert.Equal("12", shown) : Assert.True(ticked)
             Next
