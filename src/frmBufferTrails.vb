@@ -1,5 +1,4 @@
 Imports MapWinGeoProc
-Imports AlteDor.Interfaces
 
 ''' <summary>
 ''' Dialog that buffers one chosen route at up to ten widths. Each accepted width appends one
