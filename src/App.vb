@@ -4,9 +4,8 @@
 Module App
     Friend ReadOnly Property Path() As String
         Get
-            Dim MWFullName As String = Application.ExecutablePath
             ' Keeps the folder, with no trailing separator.
-            Path = System.IO.Path.GetDirectoryName(MWFullName)
+            Path = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
         End Get
     End Property
     Friend ReadOnly Property Major() As Integer
@@ -31,11 +30,9 @@ Module App
     End Property
     Friend ReadOnly Property VersionString() As String
         Get
-            Dim vTemp As String
             Dim MWVersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
             ' Gives major.minor.build only, leaving out the fourth number.
-            vTemp = CStr(MWVersionFile.FileMajorPart) & "." & CStr(MWVersionFile.FileMinorPart) & "." & CStr(MWVersionFile.FileBuildPart)
-            VersionString = vTemp
+            VersionString = CStr(MWVersionFile.FileMajorPart) & "." & CStr(MWVersionFile.FileMinorPart) & "." & CStr(MWVersionFile.FileBuildPart)
         End Get
     End Property
 End Module

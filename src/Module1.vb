@@ -155,7 +155,6 @@ Module Module1
         'PURPOSE:   returns all trails in mission and/or 72-hr collections
 
         Dim i As Short
-        Dim pExistingCol As Collection
         Dim pTrail As clsTrail
         Dim EmptyColl As New Collection
 
@@ -209,7 +208,6 @@ Module Module1
 
     Public Sub SetCallSignCoordSys()
         Dim p2ProjList As New clsA2ProjectionList
-        Dim optionsTmp As New AppOptions
 
         ' Index 5 of the array from GetProjInfoFromEPSG is taken as the proj string. A code of 0
         ' falls back to the fixed UTM zone 10 NAD83 string. There is no error handler, so failures
@@ -227,7 +225,6 @@ Module Module1
         On Error GoTo errHand
 
         Dim p2ProjList As New clsA2ProjectionList
-        Dim optionsTmp As New AppOptions
 
         If Options.GPSProjection <> 0 Then
             GPSDisplay = p2ProjList.GetProjInfoFromEPSG(Options.GPSProjection)(5)
