@@ -11,28 +11,28 @@ Module App
     Friend ReadOnly Property Major() As Integer
         Get
             ' The version comes from the file holding this module and is read again on every call.
-            Dim MWVersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
-            Major = MWVersionFile.FileMajorPart
+            Dim VersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
+            Major = VersionFile.FileMajorPart
         End Get
     End Property
     Friend ReadOnly Property Minor() As Integer
         Get
-            Dim MWVersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
-            Minor = MWVersionFile.FileMinorPart
+            Dim VersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
+            Minor = VersionFile.FileMinorPart
         End Get
     End Property
     Friend ReadOnly Property Revision() As Integer
         Get
-            Dim MWVersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
+            Dim VersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
             ' FileBuildPart, the third number, is reported as the revision.
-            Revision = MWVersionFile.FileBuildPart
+            Revision = VersionFile.FileBuildPart
         End Get
     End Property
     Friend ReadOnly Property VersionString() As String
         Get
-            Dim MWVersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
+            Dim VersionFile As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
             ' Gives major.minor.build only, leaving out the fourth number.
-            VersionString = CStr(MWVersionFile.FileMajorPart) & "." & CStr(MWVersionFile.FileMinorPart) & "." & CStr(MWVersionFile.FileBuildPart)
+            VersionString = CStr(VersionFile.FileMajorPart) & "." & CStr(VersionFile.FileMinorPart) & "." & CStr(VersionFile.FileBuildPart)
         End Get
     End Property
 End Module
