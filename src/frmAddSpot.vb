@@ -27,8 +27,6 @@ Public Class frmAddSpot
         txtCallSign.Focus()
 
         'load font symbols
-        Dim sFont As New Font("Wingdings", 10)
-
         ' The upper bound is Count - 1, so 5 symbols give mNames(4), which holds "Item 0" to "Item
         ' 4".
         Dim many As Integer = FontSymbols.Count - 1
@@ -45,7 +43,7 @@ Public Class frmAddSpot
 
         ' This adds the sizes 6 to 22 inclusive, which is 17 entries.
         For i = 6 To 22
-            cboCharSize.Items.Add(CType(i, Integer))
+            cboCharSize.Items.Add(i)
         Next
         cboCharSize.Text = CStr(cboCharSize.Items(0))
         cboPointStyle.Text = CStr(cboPointStyle.Items(0))
@@ -66,7 +64,6 @@ Public Class frmAddSpot
             Dim symb As clsFontSymbol
             ' select the correct pointchar
             For j = 1 To FontSymbols.Count
-                symb = New clsFontSymbol
                 ' FontSymbols is indexed from 1 while the combo is indexed from 0, so symbol j
                 ' maps to item j - 1. If several symbols share the stored character, the last one
                 ' wins; if none match, item 0 stays selected.
@@ -120,7 +117,7 @@ Public Class frmAddSpot
     End Sub
 
     Private Sub cboPointStyle_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles cboPointStyle.DrawItem
-        Dim symb As New clsFontSymbol
+        Dim symb As clsFontSymbol
         If e.Index <> -1 Then
             ' e.Index is -1 when there is no item to draw, and the +1 shifts the zero-based combo
             ' index onto the one-based FontSymbols collection.
