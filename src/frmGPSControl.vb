@@ -51,7 +51,7 @@ Partial Public Class frmGPSControl
     ''' <remarks></remarks>
     Private Sub createNewTrackFile(ByVal path As String)
         'Sets text box value for Form to display path of default file from settings
-        txtbxTrackPath.Text = CStr(path)
+        txtbxTrackPath.Text = path
 
         'Saves settings so that track Points File path can be set
         SaveSettings()
@@ -152,7 +152,7 @@ Partial Public Class frmGPSControl
     ''' <remarks></remarks>
     Private Sub appendToTrackFile(ByVal path As String)
         Dim idx As Integer
-        txtbxTrackPath.Text = CStr(path)
+        txtbxTrackPath.Text = path
 
         ' Settings are saved before the file is touched, so the stored path is updated even if
         ' opening the file fails.
@@ -269,7 +269,7 @@ Partial Public Class frmGPSControl
     ''' <remarks></remarks>
     Private Sub createNewTrackLineFile(ByVal path As String)
         'sets value for UI path
-        txtbxTrackLine.Text = CStr(path)
+        txtbxTrackLine.Text = path
 
         'saves settings for track line path
         SaveSettings()
@@ -333,11 +333,9 @@ Partial Public Class frmGPSControl
         ' New units start with point display; the dialog can change it.
         frmSettings.Display = "Point"
         frmSettings.ShowDialog()
-        Dim bool As Boolean
-        Dim ls As XmlProjectFile
-        bool = frmSettings.OkSelected
+        Dim config As XmlProjectFile
 
-        If bool = True Then
+        If frmSettings.OkSelected = True Then
             If frmSettings.txtUnitId.Text = "" Then
                 result = MessageBox.Show("You have not selected a call sign to assign to this SPOT beacon.  Please try again.", "GIS Module", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
@@ -391,8 +389,8 @@ Partial Public Class frmGPSControl
         pGps = New clsGpsMic
         frmSettings.Close()
         ' The configuration is saved after every add dialog, including when it was cancelled.
-        ls = New XmlProjectFile
-        ls.SaveConfig()
+        config = New XmlProjectFile
+        config.SaveConfig()
         frmSettings = New frmGpsMic 'clear the object instance so they get new id's
     End Sub
 
