@@ -93,7 +93,7 @@ Public Class frmSpotSetup
         frmMain.UpdateMapStyle()
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 
@@ -102,7 +102,7 @@ Public Class frmSpotSetup
     End Sub
 
     Private Sub frmSpotSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sp As New clsSpot
+        Dim sp As clsSpot
         If pSpotBeaconsCol.Count > 0 Then
             SpotGrid.Rows.Add(pSpotBeaconsCol.Count)
         End If
