@@ -9,9 +9,8 @@ Public Class frmGpsMic
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim gpscount As Integer
         Dim Message As Boolean
-        gpscount = 1
         For gpscount = 1 To pGpsUnitsCol.Count()
-            Dim mic As New clsGpsMic
+            Dim mic As clsGpsMic
             mic = pGpsUnitsCol(gpscount)
             ' The duplicate check runs only when ConType is not "attached" in any letter case. A
             ' unit with the same UnitID is skipped, so a unit being edited does not conflict with
@@ -53,7 +52,6 @@ Public Class frmGpsMic
         txtUnitId.Focus()
         rbBase.Checked = True
         'load the combo box with the point symbol styles
-        Dim newFont As New Font("Wingdings", 10)
         Dim localSymbolStrings(FontSymbols.Count - 1) As String
         For i As Integer = 1 To FontSymbols.Count
             localSymbolStrings(i - 1) = "Item " & CStr(i - 1)
@@ -80,7 +78,6 @@ Public Class frmGpsMic
             txtGroup.Text = GPS.GroupID
             txtDesc.Text = GPS.Description
             PictureBox1.BackColor = MapWinUtility.Colors.IntegerToColor(GPS.pColor)
-            PictureBox1.BackColor = MapWinUtility.Colors.IntegerToColor(GPS.pColor)
             cbxCallSign.Checked = GPS.ShowCallSign
             ' Any type other than "Attached" loads as transmitted.
             If GPS.Type = "Attached" Then
@@ -89,7 +86,7 @@ Public Class frmGpsMic
                 rbTransmit.Checked = True
             End If
             For i As Integer = 1 To FontSymbols.Count
-                Dim objFontSymbol As New clsFontSymbol
+                Dim objFontSymbol As clsFontSymbol
                 objFontSymbol = FontSymbols(i)
                 If GPS.CharNum = objFontSymbol.CharNumber Then
                     ' The match sets combo index i - 1 for symbol i. If no CharNumber matches, the
