@@ -15,52 +15,52 @@ Public Class frmSynchronousWait
     End Sub
 
     Private Sub frmSynchronousWait_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim regMapWin As Microsoft.Win32.RegistryKey
+        Dim regKey As Microsoft.Win32.RegistryKey
         ' Completes the designer sentence that ends in "complete in ".
         Me.lblSubMessage.Text += m_TimeoutLength.ToString & " seconds."
         Try
             ' A missing key or value throws inside the Try, leaving the designer size and
             ' centred position.
-            regMapWin = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\\AlteDorODP", False)
-            If regMapWin.GetValue(Me.Name & "_x").ToString <> "" _
-                And regMapWin.GetValue(Me.Name & "_y").ToString <> "" _
-                And regMapWin.GetValue(Me.Name & "_w").ToString <> "" _
-                And regMapWin.GetValue(Me.Name & "_h").ToString <> "" Then
+            regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\\AlteDorODP", False)
+            If regKey.GetValue(Me.Name & "_x").ToString <> "" _
+                And regKey.GetValue(Me.Name & "_y").ToString <> "" _
+                And regKey.GetValue(Me.Name & "_w").ToString <> "" _
+                And regKey.GetValue(Me.Name & "_h").ToString <> "" Then
                 ' Values are written as integers and parsed invariantly, so saved bounds read
                 ' back unchanged. Manual keeps the centred start position from replacing them.
                 Me.StartPosition = FormStartPosition.Manual
-                Me.Location = New System.Drawing.Point(Double.Parse(regMapWin.GetValue(Me.Name & "_x").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_y").ToString, System.Globalization.CultureInfo.InvariantCulture()))
-                Me.Size = New System.Drawing.Size(Double.Parse(regMapWin.GetValue(Me.Name & "_w").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regMapWin.GetValue(Me.Name & "_h").ToString, System.Globalization.CultureInfo.InvariantCulture()))
+                Me.Location = New System.Drawing.Point(Double.Parse(regKey.GetValue(Me.Name & "_x").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regKey.GetValue(Me.Name & "_y").ToString, System.Globalization.CultureInfo.InvariantCulture()))
+                Me.Size = New System.Drawing.Size(Double.Parse(regKey.GetValue(Me.Name & "_w").ToString, System.Globalization.CultureInfo.InvariantCulture()), Double.Parse(regKey.GetValue(Me.Name & "_h").ToString, System.Globalization.CultureInfo.InvariantCulture()))
             End If
-            regMapWin.Close()
+            regKey.Close()
         Catch
         End Try
         m_Loaded = True
     End Sub
 
     Private Sub form_Move(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Move
-        Dim regMapWin As Microsoft.Win32.RegistryKey
-        regMapWin = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
+        Dim regKey As Microsoft.Win32.RegistryKey
+        regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
         ' Nothing is stored while hidden, as during designer setup, or while minimized, so
         ' only on-screen bounds persist.
         If m_Loaded And Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
-            regMapWin.SetValue(Me.Name & "_x", Me.Location.X)
-            regMapWin.SetValue(Me.Name & "_y", Me.Location.Y)
-            regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)
-            regMapWin.SetValue(Me.Name & "_h", Me.Size.Height)
+            regKey.SetValue(Me.Name & "_x", Me.Location.X)
+            regKey.SetValue(Me.Name & "_y", Me.Location.Y)
+            regKey.SetValue(Me.Name & "_w", Me.Size.Width)
+            regKey.SetValue(Me.Name & "_h", Me.Size.Height)
         End If
-        regMapWin.Close()
+        regKey.Close()
     End Sub
 
     Private Sub form_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
-        Dim regMapWin As Microsoft.Win32.RegistryKey
-        regMapWin = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
+        Dim regKey As Microsoft.Win32.RegistryKey
+        regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\AlteDorODP")
         If m_Loaded And Me.Visible = True And Me.WindowState <> System.Windows.Forms.FormWindowState.Minimized Then
-            regMapWin.SetValue(Me.Name & "_x", Me.Location.X)
-            regMapWin.SetValue(Me.Name & "_y", Me.Location.Y)
-            regMapWin.SetValue(Me.Name & "_w", Me.Size.Width)
-            regMapWin.SetValue(Me.Name & "_h", Me.Size.Height)
+            regKey.SetValue(Me.Name & "_x", Me.Location.X)
+            regKey.SetValue(Me.Name & "_y", Me.Location.Y)
+            regKey.SetValue(Me.Name & "_w", Me.Size.Width)
+            regKey.SetValue(Me.Name & "_h", Me.Size.Height)
         End If
-        regMapWin.Close()
+        regKey.Close()
     End Sub
 End Class
