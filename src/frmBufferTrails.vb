@@ -10,8 +10,8 @@ Friend Class frmBufferTrails
     Inherits System.Windows.Forms.Form
     Public NewBuffer As Boolean
     ''' <summary>
-    ''' The route loaded by Combo1_SelectedIndexChanged. The OK button stays disabled until a route
-    ''' is loaded, so this is set whenever bntBuffer_Click runs.
+    ''' The route loaded by cboRoute_SelectedIndexChanged. The OK button stays disabled until a route
+    ''' is loaded, so this is set whenever btnBuffer_Click runs.
     ''' </summary>
     Public Trail As clsTrail
     ''' <summary>
@@ -37,7 +37,7 @@ Friend Class frmBufferTrails
     ''' Trail.numBuffer ends as the number of the last box whose store step finished without an
     ''' exception.
     ''' </summary>
-    Private Sub bntBuffer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnBuffer.Click
+    Private Sub btnBuffer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnBuffer.Click
         Dim uomMeters As UnitOfMeasure = MapWinGeoProc.UnitConverter.StringToUOM(frmMain.Project.MapUnits)
         ' Widths are typed in the unit the labels show: meters, or feet when UseMetric is off.
         Dim toMeters As Double = If(AppOptions.UseMetric, 1, 0.3048)
@@ -690,7 +690,7 @@ Friend Class frmBufferTrails
 
             ' Taken from the checkbox on every OK that got past the first-box check.
             Trail.BufferVisible = chkShowBuffers.Checked
-            ' Mission selects the same collection that Combo1_SelectedIndexChanged read Trail
+            ' Mission selects the same collection that cboRoute_SelectedIndexChanged read Trail
             ' from. The two tests must stay the same, or a trail is written into the wrong
             ' collection.
             If Mission > 0 Then
@@ -732,10 +732,10 @@ Friend Class frmBufferTrails
     ''' disabled first. Each box without a stored buffer is then re-enabled and emptied, so only
     ''' slots that already have buffers stay locked.
     ''' </summary>
-    Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboRoute.SelectedIndexChanged
+    Private Sub cboRoute_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboRoute.SelectedIndexChanged
         Dim Reset As Boolean = False
         NewBuffer = True
-        ' Disabled until a route is loaded. This keeps bntBuffer_Click from running with no Trail.
+        ' Disabled until a route is loaded. This keeps btnBuffer_Click from running with no Trail.
         btnBuffer.Enabled = False
         ' SelectedIndex is -1 when nothing is selected. The form is then left with OK disabled.
         If cboRoute.SelectedIndex > -1 Then
@@ -872,7 +872,7 @@ Friend Class frmBufferTrails
     End Sub
 
     ''' <summary>
-    ''' Only the label text changes here. bntBuffer_Click turns feet into meters.
+    ''' Only the label text changes here. btnBuffer_Click turns feet into meters.
     ''' </summary>
     Private Sub frmBufferTrails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If AppOptions.UseMetric = True Then

@@ -43,7 +43,7 @@ Public Class frmErrorLog
 
 	End Sub
 
-	Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
+	Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
 		'Clear log
 		txtLog.Text = ""
 		' FormClosing turns this close into a hide, so the same instance can be shown again.
@@ -62,7 +62,7 @@ Public Class frmErrorLog
 		End Try
 	End Function
 
-	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
+	Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
 		' Nothing is sent while the log is empty or only whitespace.
 		If txtLog.Text.Trim = "" Then Return
 		Dim r As New clsCommunications(Nothing)

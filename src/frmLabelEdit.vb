@@ -93,7 +93,7 @@ Public Class frmLabelEdit
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
+    Private Sub btnFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
         'show the font dialog
         FontDialog1.ShowDialog()
 
@@ -148,7 +148,7 @@ Public Class frmLabelEdit
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim Lyr, Lcn As Integer
         Dim LLabel As clsLayerLabel
         Dim pLayerlabel As New clsLayerLabel

@@ -7,7 +7,7 @@ Friend Class frmTrailName
 	Public OkClicked As Boolean = False
 	Public FontColor As Integer
 
-	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
+	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
 		OkClicked = True
 		' Hide, not Close, so the caller can still read the controls; OkClicked stays False on any
 		' other dismissal.
