@@ -325,7 +325,7 @@ ErrHandler:
     ''' "2.5" becomes "2" because CInt rounds half to even. A number outside the Integer range
     ''' passes IsNumeric but throws in CInt.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRounding.TextChanged
+    Private Sub txtRounding_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRounding.TextChanged
         If Not IsNumeric(Me.txtRounding.Text) Then
             MsgBox("This value must be of type integer.  Please enter a different value.", , "GRID Spacing")
             Me.txtRounding.Text = "10"

@@ -11,7 +11,7 @@ Public Class frmPickProj
         OkSelected = False
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
+    Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         If lstProjections.SelectedItems.Count = 0 Or lstProjections.SelectedItems.Count > 1 Then
             MessageBox.Show("You must select a single projection.", "Selection Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Else
@@ -21,7 +21,7 @@ Public Class frmPickProj
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         OkSelected = False
         ' Idx 0 is also the first list entry, so callers must check OkSelected.
         Idx = 0
