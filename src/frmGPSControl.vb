@@ -515,7 +515,7 @@ Partial Public Class frmGPSControl
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLicense.Click
+    Private Sub btnLicense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLicense.Click
         Dim frm As New frmLicense
         frm.ShowDialog()
         frm.Close()
@@ -650,7 +650,7 @@ Partial Public Class frmGPSControl
 
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
+    Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
         Dim box As New AboutBox1
         box.ShowDialog()
     End Sub
