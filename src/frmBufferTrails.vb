@@ -38,7 +38,6 @@ Friend Class frmBufferTrails
     ''' exception.
     ''' </summary>
     Private Sub btnBuffer_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnBuffer.Click
-        Dim uomMeters As UnitOfMeasure = MapWinGeoProc.UnitConverter.StringToUOM(frmMain.Project.MapUnits)
         ' Widths are typed in the unit the labels show: meters, or feet when UseMetric is off.
         Dim toMeters As Double = If(AppOptions.UseMetric, 1, 0.3048)
         Dim DD As Double
