@@ -283,7 +283,7 @@ Public Class clsTarget
     ''' view changes. DrawTargets recomputes it on each redraw.
     ''' </summary>
     Public Function PixelRadius(ByVal CircleIndex As Integer) As Double
-        Dim intX1 As Double, intX2 As Double, intY1 As Double, intY2 As Double
+        Dim intX1 As Double, intY1 As Double, intY2 As Double
         Dim PixelDimension As Double
 
         With m_circles(CircleIndex)
@@ -302,8 +302,8 @@ Public Class clsTarget
             ProjRadiusY = .Center.y + (.Radius * CInt(.RadiusUnits) / CInt(m_MapUnits))
 
             'Convert both projected points to pixel coords
-            m_Map.ProjToPixel(CDbl(.Center.x), CDbl(ProjRadiusY), intX1, intY1)
-            m_Map.ProjToPixel(CDbl(.Center.x), CDbl(.Center.y), intX1, intY2)
+            m_Map.ProjToPixel(.Center.x, ProjRadiusY, intX1, intY1)
+            m_Map.ProjToPixel(.Center.x, .Center.y, intX1, intY2)
 
             'Set radius to pixel difference
             PixelDimension = Math.Abs(intY1 - intY2)
