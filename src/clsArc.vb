@@ -1,9 +1,9 @@
 Public Class clsArc
 
-    Private mvarAreaColor As Integer
+    Private mvarArcColor As Integer
     Private mvarMapObjects As MapWinGIS.Shape
     Private pmoPolygon As MapWinGIS.Shape
-    Private pTrailName As String
+    Private pArcName As String
     Private pIDs As Integer
     Public Selected As Boolean
     Public Visible As Boolean
@@ -14,18 +14,18 @@ Public Class clsArc
 
     Property ArcName() As String
         Get
-            ArcName = pTrailName
+            ArcName = pArcName
         End Get
         Set(ByVal Value As String)
-            pTrailName = Value
+            pArcName = Value
         End Set
     End Property
     Property ArcColor() As Integer
         Get
-            ArcColor = mvarAreaColor
+            ArcColor = mvarArcColor
         End Get
         Set(ByVal value As Integer)
-            mvarAreaColor = value
+            mvarArcColor = value
         End Set
     End Property
     Property ArcId() As Integer

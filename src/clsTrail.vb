@@ -9,7 +9,7 @@ Imports MapWinGIS
 ''' class is registered under.
 ''' </summary>
 <System.Runtime.InteropServices.ProgIdAttribute("clsTrail_NET.clsTrail")> Public Class clsTrail
-    Private mvarAreaColor As Integer
+    Private mvarTrailColor As Integer
     Public TrailLine As Shape
     Private mvarMapObjects As Shape
     Private pmoPolygon As Shape
@@ -94,14 +94,14 @@ Imports MapWinGIS
     End Property
 
     ''' <summary>
-    ''' Reads and writes mvarAreaColor only.
+    ''' Reads and writes mvarTrailColor only.
     ''' </summary>
     Public Property TrailColor() As Integer
         Get        'DON'T CHANGE THE FOLLOWING LINE
-            TrailColor = mvarAreaColor
+            TrailColor = mvarTrailColor
         End Get
         Set(ByVal Value As Integer)
-            mvarAreaColor = Value
+            mvarTrailColor = Value
         End Set
     End Property
 
