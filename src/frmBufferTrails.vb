@@ -694,23 +694,15 @@ Friend Class frmBufferTrails
             ' collection.
             If Mission > 0 Then
                 If Not Trail Is Nothing Then
-                    ' Collection is 1-based, so combo index 0 is item 1. The edited trail goes
-                    ' back at its old position, so the combo list keeps matching.
-                    pTrailsCol.Remove(cboRoute.SelectedIndex + 1)
-                    If cboRoute.SelectedIndex + 1 > pTrailsCol.Count Then
-                        pTrailsCol.Add(Trail)
-                    Else
-                        pTrailsCol.Add(Trail, , cboRoute.SelectedIndex + 1)
-                    End If
+                    ' Collection is 1-based, so combo index 0 is item 1. The edited trail goes in
+                    ' before its old entry, which is then removed, so the combo list keeps matching.
+                    pTrailsCol.Add(Trail, , cboRoute.SelectedIndex + 1)
+                    pTrailsCol.Remove(cboRoute.SelectedIndex + 2)
                 End If
             Else
                 If Not Trail Is Nothing Then
-                    pDefaultTrailsCol.Remove(cboRoute.SelectedIndex + 1)
-                    If cboRoute.SelectedIndex + 1 > pDefaultTrailsCol.Count Then
-                        pDefaultTrailsCol.Add(Trail)
-                    Else
-                        pDefaultTrailsCol.Add(Trail, , cboRoute.SelectedIndex + 1)
-                    End If
+                    pDefaultTrailsCol.Add(Trail, , cboRoute.SelectedIndex + 1)
+                    pDefaultTrailsCol.Remove(cboRoute.SelectedIndex + 2)
                 End If
             End If
             okclicked = True
