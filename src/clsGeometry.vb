@@ -252,7 +252,6 @@ Public Class clsGeometry
             'first create a shapefile that will eventually be clipped to the extents of the
             'selected area
             '*************************************************************************************
-            cx = extents.xMin + offset
             ' Grows the shorter side by the full length difference at both ends. With xlen 1000
             ' and ylen 600, y spans 1400. Extents is an object, so SetBounds also changes the
             ' caller's extents. tcp stays the center because the growth is symmetric.
